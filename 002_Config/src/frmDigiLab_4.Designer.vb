@@ -1,0 +1,52 @@
+Partial Class frmDigiLab
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents imgStretchD As System.Windows.Forms.PictureBox
+    Public WithEvents imgFillingBlock As System.Windows.Forms.PictureBox
+    Public WithEvents imgClassroomUp As System.Windows.Forms.PictureBox
+    Public WithEvents imgBorderLeft As System.Windows.Forms.PictureBox
+    Public WithEvents imgCornerBtmLeft As System.Windows.Forms.PictureBox
+    Public WithEvents _imgClose_2 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgClose_1 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgClose_0 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgMin_2 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgMin_1 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgMin_0 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgHLP_2 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgHLP_1 As System.Windows.Forms.PictureBox
+    Public WithEvents _imgHLP_0 As System.Windows.Forms.PictureBox
+    Public WithEvents imgCornerUpRight As System.Windows.Forms.PictureBox
+    Public WithEvents imgICONoSelection As System.Windows.Forms.PictureBox
+    Public WithEvents imgICOFinger As System.Windows.Forms.PictureBox
+    Public WithEvents lblStatusbar As System.Windows.Forms.Label
+    Public WithEvents imgStretchB As System.Windows.Forms.PictureBox
+    Public WithEvents imgClassroomBottom As System.Windows.Forms.PictureBox
+    Public WithEvents lblTest As System.Windows.Forms.Label
+    Public WithEvents imgCornerBtmRight As System.Windows.Forms.PictureBox
+    Public WithEvents imgBtn1000 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgBtn1500 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgBtn2000 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgBtn2700 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgBtn3300 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgBtnCloseSes As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgClose As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgDD As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgHLP As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgMBClose As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgMainMenu As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgMin As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgScrollArrowDown As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgScrollArrowUp As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgStud As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgStudRec As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgStudRec_big As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgStud_big As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents lblStudentName As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Public WithEvents lblStudentPair As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Public WithEvents mnuAlign As Microsoft.VisualBasic.Compatibility.VB6.ToolStripMenuItemArray
+    Public WithEvents mnuWS As Microsoft.VisualBasic.Compatibility.VB6.ToolStripMenuItemArray
+    Public WithEvents mnuClass As Microsoft.VisualBasic.Compatibility.VB6.ToolStripMenuItemArray
+    Public WithEvents picStudent As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents txtStudentColor As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+    Public WithEvents txtStudentColor_big As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+End Class

@@ -1,0 +1,1179 @@
+Imports Scripting
+
+Partial Public Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Private m_bModal As Boolean
+    Private m_bCboType As Boolean
+    Private m_lLabelVertAlign As Integer
+    ''' <summary>
+    ''' 1-based index of the highlighted row, or 0 when none is highlighted.
+    ''' </summary>
+    Private m_lCurrentIndex As Short
+    Public MenuItems As New Collection
+    Private cKeys_MenuItems As New Collection
+    Public isSubMenuShown As Boolean
+    Private SubMenus As New Collection
+    Private fSubMenu As frmMenu
+    Public parentSubmenuIndex As Integer
+    Private m_fParent As frmMenu
+    Public sFolderPath As String 'used for submenus
+    ''' <summary>
+    ''' Each entry is the number of items above the separator, keyed by that number as text.
+    ''' </summary>
+    Private cSeparators As New Collection
+    Private m_bOKButtonPressed As Boolean
+    Private WithEvents fSimpleMessage As frmSimpleMessage
+    Private WithEvents fSaveSeatingPlan As frmSaveSeatingPlan
+    ''' <summary>
+    ''' Pixels above the first row; row positions and the hit test start below it.
+    ''' </summary>
+    Private Const TOP_AREA_HEIGHT As Short = 8
+    Private Const OFFSET_ITEMTEXT As Integer = 13
+    Public Event MenuClick(ByRef lIndex As Integer, ByRef sMenukey As String, ByRef sMenuText As String)
+    Public Event ChkBoxClick(ByRef lIndex As Integer, ByRef sMenukey As String, ByRef sMenuText As String)
+    Public Event MenuHide()
+    Private Const SEPARATORNAME As String = "separatorLine"
+
+    'properties
+    Public WriteOnly Property MenuItemFontSize() As Integer
+        Set(ByVal iFontSize As Integer)
+            lblMenuItem(0).Font = New System.Drawing.Font(lblMenuItem(0).Font.FontFamily, CSng(iFontSize))
+
+        End Set
+    End Property
+    ''' <summary>
+    ''' A modal menu is shown with ShowDialog and is not hidden by the click handling.
+    ''' </summary>
+    Public WriteOnly Property CboBoxModal() As Boolean
+        Set(ByVal vNewValue As Boolean)
+            m_bModal = vNewValue
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Selects the light colour scheme, backdrop image 1, and the caller-supplied row height.
+    ''' </summary>
+    Public WriteOnly Property CboBoxType() As Boolean
+        Set(ByVal vNewValue As Boolean)
+            m_bCboType = vNewValue
+        End Set
+    End Property
+
+    Public Function HasMenuItem(ByVal sMenukey As String) As Boolean
+        Dim bReturnValue As Boolean = False
+
+        If KeyExists(sMenukey, cKeys_MenuItems) Then bReturnValue = True
+
+        HasMenuItem = bReturnValue
+
+    End Function
+
+    Public Function AddMenuItem(ByVal sMenuText As String, ByVal sMenukey As String, _
+                        Optional ByVal bDisabled As Boolean = False, Optional ByVal CheckBox As Boolean = False, _
+                        Optional ByVal IsChecked As Boolean = False) As Boolean
+
+        Dim bReturnValue As Boolean
+
+        ' Duplicate keys, compared without case, are rejected and the item is not added.
+        If KeyExists(sMenukey, cKeys_MenuItems) Then
+            bReturnValue = False
+            GoTo AddMenuItemExit
+        End If
+
+        Dim cNewMenuItem As New clsMenuItem
+        With cNewMenuItem
+            .sMenuText = sMenuText
+            .sIdentifier = sMenukey
+            If bDisabled Then .bDisabled = True
+            If CheckBox Then .bIsCheckBox = True
+            If CheckBox And IsChecked Then .binitiallyChecked = True
+        End With
+        MenuItems.Add(cNewMenuItem, sMenukey)
+
+        ' The key list is kept in step with MenuItems. Its count serves as the item count for hit
+        ' testing and highlighting.
+        cKeys_MenuItems.Add(sMenukey, sMenukey)
+
+        cNewMenuItem = Nothing
+
+        AddMenuItem = bReturnValue
+
+AddMenuItemExit:
+
+        Exit Function
+    End Function
+
+    Public Function AddSeparator() As Boolean
+        Dim bReturnValue As Boolean
+
+        If MenuItems Is Nothing Then
+            Exit Function
+        Else
+            ' An empty menu gets no separator, and the function returns False.
+            If MenuItems.Count <> 0 Then
+                If cSeparators.Count > 0 Then
+                    ' Two separators in a row would share the same item count. That count is also
+                    ' the collection key, so adding the second would throw; it is skipped here
+                    ' instead.
+                    If cSeparators.Item(cSeparators.Count) = MenuItems.Count Then Exit Function
+                End If
+                cSeparators.Add(MenuItems.Count, MenuItems.Count.ToString)
+                bReturnValue = True
+            End If
+        End If
+        AddSeparator = bReturnValue
+
+    End Function
+
+    Public Function AddSubMenu(ByVal sMenuText As String, ByVal sMenukey As String, _
+                        Optional ByVal bDisabled As Boolean = False) As Boolean
+
+        Dim bReturnValue As Boolean
+
+        If KeyExists(sMenukey, cKeys_MenuItems) Then
+            GoTo AddMenuItemExit
+        End If
+
+
+        Dim cNewMenuItem As New clsMenuItem
+        With cNewMenuItem
+            ' Submenu entries show " >>" and are also recorded in SubMenus, which the timer checks
+            ' to decide whether a row opens a child menu.
+            .sMenuText = sMenuText & " >>"
+            .sIdentifier = sMenukey
+            .bDisabled = bDisabled
+        End With
+        MenuItems.Add(cNewMenuItem, sMenukey)
+
+        SubMenus.Add(cNewMenuItem, sMenukey)
+
+        cKeys_MenuItems.Add(sMenukey, sMenukey)
+
+        cNewMenuItem = Nothing
+
+        AddSubMenu = True
+
+AddMenuItemExit:
+
+
+    End Function
+    Public Function AddSeatingPlansMenu(ByRef sDirectoryPath As String) As Boolean
+        Dim lCounter As Integer
+        Dim sTmp As String
+        Dim sName As String
+        Dim sFileNameKey As String
+        Dim fsoFolder As New FileSystemObject()
+        Dim cFolder As Folder
+        Dim lNrOfItems As Integer
+        If Not fsoFolder.FolderExists(UI.sSeatingPlanFolderRoot & "\" & sDirectoryPath) Then
+            If CreateFolder(UI.sSeatingPlanFolderRoot & "\" & sDirectoryPath) = False Then
+                AddSeatingPlansMenu = False
+                GoTo AddSeatingPlansMenuExit
+            End If
+        End If
+        cFolder = fsoFolder.GetFolder(UI.sSeatingPlanFolderRoot & "\" & sDirectoryPath)
+        Dim cSortedFiles As Collection = frmReplicate.sort(cFolder.Files)
+
+        lNrOfItems = cSortedFiles.Count
+        For lCounter = 1 To lNrOfItems
+            sTmp = cSortedFiles.Item(lCounter).ToString.ToUpper
+            ' The upper-cased comparison matches the extension in any letter case.
+            If sTmp.EndsWith(".CLF") Then
+                sName = CStr(cSortedFiles.Item(lCounter))
+                ' The key is the path relative to the seating-plan root, for example
+                ' "Year7\Smith.clf", while the item text is "Smith". Files at the root use the
+                ' bare file name as the key.
+                sFileNameKey = sDirectoryPath & "\" & sName
+                If sDirectoryPath = vbNullString Then sFileNameKey = sName
+                ' Drops the 4-character ".clf" extension.
+                sTmp = sName.Substring(0, Len(sName) - 4)
+                AddMenuItem(sTmp, sFileNameKey)
+            End If
+        Next lCounter
+        AddSeatingPlansMenu = True
+
+        ' Only the top-level menu gets the file commands. Submenus only offer folder removal.
+        If m_fParent Is Nothing Then
+            AddMenuItem(TRANSLATION.text(10504, ""), TRANSLATION.text(10504, ""))
+        End If
+        AddSeparator()
+        If m_fParent Is Nothing Then
+            AddMenuItem(TRANSLATION.text(10759, ""), "openSP")
+            AddMenuItem(TRANSLATION.text(10752, ""), "saveSP")
+            AddMenuItem(TRANSLATION.text(11149, ""), "ReportSP")
+
+        Else
+            AddMenuItem(TRANSLATION.text(10754, ""), "removeF")
+        End If
+AddSeatingPlansMenuExit:
+
+    End Function
+
+    ''' <summary>
+    ''' Keys are compared case-insensitively by scanning every entry. A missing collection counts as
+    ''' no match.
+    ''' </summary>
+    Private Function KeyExists(ByRef sKey As String, ByRef cKeysCollection As Collection) As Boolean
+        Dim bReturnValue As Boolean = False
+        Dim vItem As Object
+
+        If cKeysCollection Is Nothing Then
+            KeyExists = False
+            GoTo KeyExistsExit
+        End If
+
+        For Each vItem In cKeysCollection
+            If UCase(vItem) = UCase(sKey) Then
+                bReturnValue = True
+                Exit For
+            End If
+        Next vItem
+
+KeyExistsExit:
+        KeyExists = bReturnValue
+    End Function
+
+    Public Function ClearMenu() As Boolean
+        Dim lCount As Integer
+        Dim lCounter As Integer
+
+        If Not MenuItems Is Nothing Then
+            lCount = MenuItems.Count
+            ' Removing index 1 Count times empties the collection, because the remaining items
+            ' shift down after each removal.
+            For lCounter = 1 To lCount
+                MenuItems.Remove(1)
+            Next lCounter
+        End If
+
+        If Not cKeys_MenuItems Is Nothing Then
+            lCount = cKeys_MenuItems.Count
+            For lCounter = 1 To lCount
+                cKeys_MenuItems.Remove(1)
+            Next lCounter
+        End If
+
+        If Not SubMenus Is Nothing Then
+            lCount = SubMenus.Count
+            For lCounter = 1 To lCount
+                SubMenus.Remove(1)
+            Next lCounter
+        End If
+
+        If Not cSeparators Is Nothing Then
+            lCount = cSeparators.Count
+            For lCounter = 1 To lCount
+                cSeparators.Remove(1)
+            Next lCounter
+        End If
+
+        For Each ctlLocaCtrl As System.Windows.Forms.Control In Me.Controls
+            If ctlLocaCtrl.Name = SEPARATORNAME Then
+                Me.Controls.Remove(ctlLocaCtrl)
+                ctlLocaCtrl.Dispose()
+                ctlLocaCtrl = Nothing
+            End If
+        Next ctlLocaCtrl
+
+        If Not fSubMenu Is Nothing Then
+            fSubMenu.Close()
+            fSubMenu = Nothing
+        End If
+
+
+    End Function
+
+    Public Sub DisplayMenuItems(ByRef ctlOwnerControl As System.Windows.Forms.Control, _
+                                Optional ByRef x_pos As Integer = 0, _
+                                Optional ByRef y_pos As Integer = 0, _
+                                Optional ByRef lWidth As Integer = 0, _
+                                Optional ByRef lHeight As Integer = 0)
+        Dim lMaxTextLength As Integer
+        Dim iCounter As Integer
+        Dim cMenuItem As clsMenuItem
+        Dim lMaxLabelWidth As Integer
+        Dim lOwnerX As Integer
+        Dim lOwnerY As Integer
+        Dim ctlParent As Object
+        Dim lMaxIndex As Integer
+        Dim lMenuWidth As Integer
+        Dim frm As System.Windows.Forms.Form
+
+        'Remove all extra labels created last time a menu was used
+        For Each ctlLocCtrl As System.Windows.Forms.Control In Me.Controls
+            ' Labels loaded for an earlier display share the template's name. Every such label
+            ' except the template itself is dropped.
+            If ctlLocCtrl.Name = _lblMenuItem_0.Name Then
+                If Not _lblMenuItem_0.Equals(ctlLocCtrl) Then
+                    Me.Controls.Remove(ctlLocCtrl)
+                    ctlLocCtrl = Nothing
+                End If
+            End If
+        Next ctlLocCtrl
+
+        If m_bCboType Then
+            Me.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(221, 231, 239))
+            ' In combo mode the caller's lHeight becomes the row height. Every row position and
+            ' the mouse hit test depend on it, so callers in this mode must pass a positive
+            ' height.
+            imgTxMenuHilit.Height = lHeight
+        Else
+            Me.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
+        End If
+
+        imgMenuItemBack.Visible = False
+
+        ' The 15 factor scales pixels to the unit used for window positions in this form. With row
+        ' height 24 and label height 16: (360 - 240) \ 2 = 60.
+        m_lLabelVertAlign = (15 * imgTxMenuHilit.Height - 15 * lblMenuItem(0).Height) \ 2
+
+        lMaxIndex = MenuItems.Count
+
+        'find max text length
+        For Each cMenuItem In MenuItems
+            If cMenuItem.sMenuText.Length > lMaxTextLength Then lMaxTextLength = cMenuItem.sMenuText.Length
+        Next cMenuItem
+
+        'Make the right number of labels
+        For iCounter = lblMenuItem.Count To lMaxIndex
+            lblMenuItem.Load(CShort(iCounter))
+
+            chkboxMenuItem.Load(CShort(iCounter))
+
+        Next iCounter
+
+
+        'assign labels and parameters
+        iCounter = 0
+        Dim MenuLabel As Label
+        Dim iTextOffset As Integer
+        For Each cMenuItem In MenuItems
+            iCounter = iCounter + 1
+            MenuLabel = lblMenuItem.Item(CShort(iCounter))
+            iTextOffset = 0
+
+            If (cMenuItem.bIsCheckBox = True) Then
+                chkboxMenuItem(CShort(iCounter)).Text = ""
+
+                iTextOffset = chkboxMenuItem(CShort(iCounter)).Width + 2
+                chkboxMenuItem(CShort(iCounter)).Location = New System.Drawing.Point(OFFSET_ITEMTEXT, TOP_AREA_HEIGHT + (iCounter - 1) * imgTxMenuHilit.Height + 1)
+                chkboxMenuItem(CShort(iCounter)).Visible = True
+                chkboxMenuItem(CShort(iCounter)).Checked = cMenuItem.binitiallyChecked
+
+            End If
+
+            MenuLabel.Height = imgTxMenuHilit.Height
+            MenuLabel.TextAlign = ContentAlignment.MiddleLeft
+            ' Rows are stacked from the top area down. With height 24, item 3 sits at 8 + 2 * 24 =
+            ' 56. A checkbox on the row shifts the text right by the checkbox width plus 2.
+            MenuLabel.Location = New System.Drawing.Point(OFFSET_ITEMTEXT + iTextOffset, TOP_AREA_HEIGHT + (iCounter - 1) * imgTxMenuHilit.Height)
+            If UI.bRightToLeft Then
+                ' Right-to-left menus pad on the left so the text stays against the right edge.
+                ' Padding to the longest text gives every label the same character count.
+                MenuLabel.Text = cMenuItem.sMenuText.PadLeft(lMaxTextLength, Convert.ToChar(" "))
+
+            Else
+                MenuLabel.Text = cMenuItem.sMenuText.PadRight(lMaxTextLength, Convert.ToChar(" "))
+            End If
+
+            MenuLabel.Tag = cMenuItem.sIdentifier
+            MenuLabel.Font = New System.Drawing.Font(LANGUAGE.CurrentFont, 10.0!, FontStyle.Bold)
+            If m_bCboType Then
+                MenuLabel.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(221, 231, 239))
+            Else
+                MenuLabel.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
+            End If
+
+            If m_bCboType Then
+                If cMenuItem.bDisabled Then
+                    MenuLabel.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(133, 133, 133))
+                Else
+                    MenuLabel.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(36, 26, 23))
+                End If
+            Else
+                If cMenuItem.bDisabled Then
+                    MenuLabel.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(133, 133, 133))
+                Else
+                    MenuLabel.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(237, 237, 237))
+                End If
+            End If
+            MenuLabel.Parent = Me
+            MenuLabel.Visible = True
+            MenuLabel.BringToFront()
+
+            If lWidth = 0 Then
+                ' The label width is read here before it is overwritten below, so this measurement
+                ' must stay ahead of that assignment. With a widest label of 150, the menu is 150
+                ' + 2 * 13 = 176 wide.
+                If lblMenuItem(CShort(iCounter)).Width > lMaxLabelWidth Then lMaxLabelWidth = lblMenuItem(CShort(iCounter)).Width
+                lMenuWidth = lMaxLabelWidth + OFFSET_ITEMTEXT * 2
+            Else
+                lMenuWidth = lWidth
+            End If
+
+            MenuLabel.Width = lWidth
+            MenuLabel = Nothing
+        Next cMenuItem
+
+        Dim lseparator As Label
+        For iCounter = 1 To cSeparators.Count
+            lseparator = New Label
+            Me.Controls.Add(lseparator)
+            With lseparator
+                .Parent = Me
+                .Name = SEPARATORNAME
+                .BackColor = System.Drawing.ColorTranslator.FromOle(RGB(237, 237, 237))
+                .Left = OFFSET_ITEMTEXT
+                .Width = lMaxLabelWidth
+                ' A separator entry is the number of items above it. The line sits 4 px above the
+                ' next row. With row height 24 and 3 items above it: 8 - 4 + 3 * 24 = 76, while
+                ' row 4 starts at 8 + 3 * 24 = 80.
+                .Top = TOP_AREA_HEIGHT - 4 + CInt(cSeparators.Item(iCounter)) * imgTxMenuHilit.Height
+                .Height = 1
+                .AutoSize = False
+                .Visible = iCounter < MenuItems.Count
+                .BringToFront()
+            End With
+        Next iCounter
+        lseparator = Nothing
+
+
+        'make the background image bigger
+        'resize
+        Me.Width = lMenuWidth
+        ' Window height is rows times row height, plus the top area, plus 3. For example, 5 rows
+        ' of 24 give 131.
+        Me.Height = MenuItems.Count * imgTxMenuHilit.Height + TOP_AREA_HEIGHT + 3
+
+        'find the parent object left and top
+        ctlParent = ctlOwnerControl
+        frm = ctlOwnerControl.FindForm
+
+        lOwnerY = frm.Top + ctlOwnerControl.Height
+        lOwnerX = frm.Left + ctlOwnerControl.Left
+        ctlParent = ctlParent.Parent
+
+        ' Zero means "use the owner's position", so a menu cannot be placed at exactly 0.
+        If x_pos <> 0 Then lOwnerX = x_pos
+        If y_pos <> 0 Then lOwnerY = y_pos
+
+        With picMenuItemHilit
+            'The  size and top does not seem to be able to be set using design
+            'mode for the object array
+            If m_bCboType Then
+                .Image = imgBack(1).Image
+            Else
+                .Image = imgBack(0).Image
+            End If
+            .Left = 0
+            .Top = 0
+            .Width = Me.Width
+            .Height = imgTxMenuHilit.Height
+
+            .BringToFront()
+        End With
+        With imgMenuItemBack
+            .Image = picMenuItemHilit.Image
+            .Height = imgMenuItemBack.Height
+            .Width = Me.Width
+            .Left = 0
+            ' Reads label 1, so the menu must hold at least one item before it is displayed.
+            .Top = lblMenuItem(1).Top - m_lLabelVertAlign
+        End With
+        m_lCurrentIndex = 0
+        Me.Owner = frm
+        StartPosition = Windows.Forms.FormStartPosition.Manual
+        Me.Location = New System.Drawing.Point(lOwnerX, lOwnerY)
+        ' A modal menu blocks here until it closes.
+        If Not m_bModal Then
+            Me.Show(frm)
+        Else
+            Me.ShowDialog(frm)
+        End If
+
+
+    End Sub
+
+    Public Function RemoveMenuItem(ByVal sMenukey As String) As Boolean
+        Dim bReturnValues As Boolean
+
+        If Not KeyExists(sMenukey, cKeys_MenuItems) Then
+            bReturnValues = False
+            GoTo RemovePlayItemExit
+        End If
+
+        ' Both keyed collections must be updated together.
+        MenuItems.Remove(sMenukey)
+        cKeys_MenuItems.Remove(sMenukey)
+
+        RemoveMenuItem = True
+
+RemovePlayItemExit:
+
+
+    End Function
+    ''' <summary>
+    ''' An empty collection short-circuits. A missing key raises ArgumentException, which is turned
+    ''' into False with its error number. Other exceptions are not caught.
+    ''' </summary>
+    Private Function KeyExistsInCollection(ByVal vKey As Object, ByRef cTestCollection As Collection, ByRef lErrCode As Integer) As Boolean
+        Dim vReturnValue As Boolean
+        Dim vTestObj As Object
+
+        If cTestCollection.Count = 0 Then
+            lErrCode = 0
+            vReturnValue = False
+            GoTo KeyExistsInCollectionExit
+        End If
+        Try
+            vTestObj = cTestCollection.Item(vKey)
+            vTestObj = Nothing
+            vReturnValue = True
+            lErrCode = 0
+        Catch ex As ArgumentException
+            lErrCode = Err.Number
+            vReturnValue = False
+        End Try
+
+KeyExistsInCollectionExit:
+        KeyExistsInCollection = vReturnValue
+
+    End Function
+    ''' <summary>
+    ''' While a child submenu is open, losing focus to it must not hide this menu. A child that
+    ''' loses focus tells its parent to hide too, then closes, so the whole chain goes away.
+    ''' </summary>
+    Public Sub frmMenu_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Deactivate
+
+        If isSubMenuShown Then Exit Sub
+
+        If m_fParent Is Nothing Then 'If no parent menu
+            If UI.bMenuWindowLoaded Then UI.bMenuWindowVisible = False
+            If UI.bSPMenuWindowLoaded Then UI.bSPMenuWindowVisible = False
+            ' The top-level menu is hidden, not closed, so the same instance can be shown again.
+            picMenuItemHilit.Image = Nothing
+            Me.Hide()
+            Me.Owner.BringToFront()
+
+            RaiseEvent MenuHide()
+        Else 'if this is a child form
+            m_fParent.isSubMenuShown = False
+            m_fParent.frmMenu_Deactivate(Nothing, New System.EventArgs())
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub frmMenu_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        isSubMenuShown = False
+        m_lCurrentIndex = 0
+    End Sub
+
+    Private Sub frmMenu_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+        Dim X As Integer = eventArgs.X
+        Dim y As Integer = eventArgs.Y
+        Dim l_selectedIndex As Integer
+
+        If eventArgs.Button = System.Windows.Forms.MouseButtons.None Then
+            ' Converts the mouse Y into a 1-based row. CInt rounds to the nearest value rather
+            ' than truncating. With row height 24 and y = 32, (32 - 8) / 24 = 1.0 gives row 2,
+            ' while y = 21 gives 0.54, which rounds to 1 and so row 2.
+            l_selectedIndex = CInt((y - TOP_AREA_HEIGHT) / imgTxMenuHilit.Height) + 1
+            ' The strip above the first row maps to 0, meaning no row is highlighted.
+            If y < TOP_AREA_HEIGHT Then l_selectedIndex = 0
+            ' Below the last row the index is clamped to the last item.
+            If l_selectedIndex > cKeys_MenuItems.Count Then l_selectedIndex = cKeys_MenuItems.Count
+            selectedIndexChanged(l_selectedIndex)
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' After closing, MenuItems is Nothing, so this instance cannot be filled again.
+    ''' </summary>
+    Private Sub frmMenu_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+
+        Dim Cancel As Boolean = eventArgs.Cancel
+        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
+        ClearMenu()
+        MenuItems = Nothing
+        If Not (UI Is Nothing) Then
+            UI.bMenuWindowLoaded = False
+            UI.bSPMenuWindowLoaded = False
+        End If
+        eventArgs.Cancel = Cancel
+    End Sub
+
+    Private Sub fSaveSeatingPlan_ButtonPressed(ByRef iButtonID As Short, ByRef sFileName As String) Handles fSaveSeatingPlan.ButtonPressed
+        Dim sFile As String
+        Dim lFolderSeparatorLocation As Integer
+        sFile = UI.sSeatingPlanFolderRoot & "\" & sFileName & ".CLF"
+        Select Case iButtonID
+            Case 0
+                If SaveNewSeatingPlanFile(sFile) Then
+
+                    ' Splits the relative name at its last backslash. "Year7\Smith" gives folder
+                    ' "Year7" and name "Smith". Without a backslash the folder is "" and the whole
+                    ' string is the name.
+                    lFolderSeparatorLocation = InStrRev(sFileName, "\")
+                    If lFolderSeparatorLocation > 0 Then
+                        UI.sSeatingPlanFolder = sFileName.Substring(0, lFolderSeparatorLocation - 1)
+                    Else
+                        UI.sSeatingPlanFolder = ""
+                    End If
+                    UI.sTeacherName = Mid(sFileName, lFolderSeparatorLocation + 1, Len(sFileName) - lFolderSeparatorLocation)
+
+                Else
+                    Dim sTitleCaption As String = TRANSLATION.text(10571, "") & " " & 7000
+                    Dim sMessage As String = TRANSLATION.text(10845, "") & "__" & TRANSLATION.text(10576, "") & TRANSLATION.text(10506, "") & Space(5) & sFileName
+                    ShowMessage(sTitleCaption, sMessage, 15 * fSaveSeatingPlan.Left, 15 * fSaveSeatingPlan.Top)
+                End If
+            Case 1
+        End Select
+
+        frmDigiLab.m_lMode = LESSON_MODE.OBSERVE
+        frmDigiLab.m_lSessionState = DigiSessionState.NONE
+
+
+        fSaveSeatingPlan.Close()
+    End Sub
+    Private Sub fSimpleMessage_ButtonPressed(ByRef iButtonID As Short) Handles fSimpleMessage.ButtonPressed
+        Select Case iButtonID
+            Case 0
+                'OK
+                m_bOKButtonPressed = True
+            Case 1
+                'CANCEL
+                m_bOKButtonPressed = False
+        End Select
+
+
+        frmDigiLab.m_lMode = LESSON_MODE.OBSERVE
+
+        frmDigiLab.m_lSessionState = DigiSessionState.NONE
+
+
+        fSimpleMessage.Close()
+    End Sub
+    Private Sub imgMenuItemBack_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles imgMenuItemBack.Click
+
+        ' Clicks on the highlight image act as a click on the highlighted row.
+        lblMenuItem_Click(lblMenuItem.Item(m_lCurrentIndex), New System.EventArgs())
+    End Sub
+
+
+    Private Sub reportSeatingPlan()
+        Dim ReportWindow As New frmReport
+        With ReportWindow
+            .ReportType = frmReport.REPORT_TYPE.SEATING_PLAN
+            .TitleCaption = TRANSLATION.text(11148, "")
+            .TitleColor = RGB(213, 43, 30)
+            .ID = 0
+            UI.cReportWindows.Add(ReportWindow, 0)
+
+            If UI.bRightToLeft Then
+                .RightToLeft = System.Windows.Forms.RightToLeft.Yes
+                .RightToLeftLayout = True
+                ' Right-to-left is applied to the form and each of its top-level controls before
+                ' it is shown.
+                For Each FControl As System.Windows.Forms.Control In .Controls
+                    FControl.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+                Next
+            Else
+                .RightToLeft = System.Windows.Forms.RightToLeft.No
+                .RightToLeftLayout = False
+                For Each FControl As System.Windows.Forms.Control In .Controls
+                    FControl.RightToLeft = System.Windows.Forms.RightToLeft.No
+                Next
+            End If
+            ReportWindow.ShowDialog(frmDigiLab)
+        End With
+        ReportWindow = Nothing
+
+
+    End Sub
+
+    ''' <summary>
+    ''' The index is the 1-based row position, the same as the label index.
+    ''' </summary>
+    Public Sub SetCheck(ByVal index As Integer, ByVal value As Boolean)
+
+        chkboxMenuItem(index).Checked = value
+
+    End Sub
+
+    Public Function GetCheck(ByVal index As Integer) As Boolean
+        GetCheck = chkboxMenuItem(index).Checked
+    End Function
+
+    Public Function GetKey(ByVal index As Integer) As String
+        GetKey = MenuItems.Item(index)
+    End Function
+    Private Sub chkboxMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkboxMenuItem.Click
+        Dim lIndex As Short = chkboxMenuItem.GetIndex(eventSender)
+        Dim sMenuKey As String
+
+        sMenuKey = CStr(lblMenuItem.Item(lIndex).Tag)
+
+        RaiseEvent ChkBoxClick(lIndex, sMenuKey, MenuItems.Item(sMenuKey).sMenuText)
+
+    End Sub
+    Private Sub lblMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblMenuItem.Click
+        Dim lIndex As Short = lblMenuItem.GetIndex(eventSender)
+        Dim sMenuKey As String
+
+
+        ' Label indices match 1-based positions in MenuItems, because DisplayMenuItems fills
+        ' labels in the collection's enumeration order. The Short index therefore looks items up
+        ' by position, not by key.
+        If MenuItems.Item(lIndex).bDisabled Then Exit Sub
+
+        ' Clicks are ignored while a child submenu is open.
+        If isSubMenuShown Then Exit Sub
+        sMenuKey = CStr(lblMenuItem.Item(lIndex).Tag)
+        Select Case sMenuKey
+            Case "openSP"
+                openSeatingPlan()
+            Case "saveSP"
+                saveSeatingPlan()
+            Case "removeSP"
+                removeSeatingPlan()
+            Case "removeF"
+                removeFolder()
+            Case "emptyF"
+                emptyFolder()
+            Case "ReportSP"
+                reportSeatingPlan()
+
+            Case Else
+                If Not m_fParent Is Nothing Then
+                    escalateEvent(lIndex, sMenuKey, MenuItems.Item(sMenuKey).sMenuText)
+                Else
+                    ' The menu is hidden and MenuHide raised before MenuClick, so the click
+                    ' handler runs with the menu already gone.
+                    If Not m_bModal Then Me.Hide()
+                    Me.Refresh()
+                    UI.bMenuWindowVisible = False
+                    UI.bSPMenuWindowVisible = False
+
+                    picMenuItemHilit.Image = Nothing
+                    Me.SendToBack()
+                    Me.Hide()
+                    RaiseEvent MenuHide()
+
+                    RaiseEvent MenuClick(lIndex, sMenuKey, MenuItems.Item(sMenuKey).sMenuText)
+                End If
+        End Select
+
+        ' A child closes after any click and clears its parent's open-submenu flag.
+        If Not m_bModal Then Me.Hide()
+        If Not m_fParent Is Nothing Then
+            'If this is a child form, return focus to the parent and tell
+            'the parent to not to show its menu again
+
+            m_fParent.isSubMenuShown = False
+            m_fParent.frmMenu_Deactivate(Nothing, New System.EventArgs())
+
+            Me.Close()
+        End If
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Walks up to the root menu. Only the root raises MenuClick, and each child closes itself once
+    ''' its parent has handled the event.
+    ''' </summary>
+    Public Sub escalateEvent(ByRef lIndex As Integer, ByRef sMenukey As String, ByRef sMenuText As String)
+
+        If Not m_fParent Is Nothing Then
+            m_fParent.escalateEvent(lIndex, sMenukey, sMenuText)
+            m_fParent.isSubMenuShown = False
+            Me.Close()
+        Else
+            UI.bMenuWindowVisible = False
+            UI.bSPMenuWindowVisible = False
+
+            picMenuItemHilit.Image = Nothing
+            Me.SendToBack()
+            Me.Hide()
+            RaiseEvent MenuHide()
+            RaiseEvent MenuClick(lIndex, sMenukey, sMenuText)
+
+        End If
+    End Sub
+
+
+    Private Sub lblMenuItem_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles lblMenuItem.MouseMove
+        Dim lIndex As Short = lblMenuItem.GetIndex(eventSender)
+
+        selectedIndexChanged(lIndex)
+
+    End Sub
+
+    ''' <summary>
+    ''' A submenu first re-highlights the row in its parent that opened it. This keeps the parent
+    ''' row lit while the pointer is in the child.
+    ''' </summary>
+    Public Sub selectedIndexChanged(ByRef lIndex As Integer)
+
+        If Not m_fParent Is Nothing Then
+            m_fParent.selectedIndexChanged(parentSubmenuIndex)
+        End If
+
+        If m_lCurrentIndex = lIndex Then Exit Sub
+
+        ' Out-of-range indices clear the highlight and restore the previous row's normal colour.
+        If lIndex < 1 Or lIndex > cKeys_MenuItems.Count Then
+            imgMenuItemBack.Visible = False
+            If m_bCboType Then
+                lblMenuItem(m_lCurrentIndex).BackColor = System.Drawing.ColorTranslator.FromOle(RGB(221, 231, 239))
+            Else
+                lblMenuItem(m_lCurrentIndex).BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
+            End If
+        Else
+
+            imgMenuItemBack.Location = New System.Drawing.Point(0, lblMenuItem(CShort(lIndex)).Top)
+
+            If m_bCboType Then
+                lblMenuItem(CShort(lIndex)).BackColor = System.Drawing.ColorTranslator.FromOle(RGB(243, 248, 244))
+
+                ' Guards against a previous index that is not a loaded label.
+                If (m_lCurrentIndex >= lblMenuItem.LBound()) And (m_lCurrentIndex <= lblMenuItem.UBound()) Then lblMenuItem(m_lCurrentIndex).BackColor = System.Drawing.ColorTranslator.FromOle(RGB(221, 231, 239))
+            Else
+                lblMenuItem(CShort(lIndex)).BackColor = Color.Black
+                If (m_lCurrentIndex >= lblMenuItem.LBound()) And (m_lCurrentIndex <= lblMenuItem.UBound()) Then lblMenuItem(m_lCurrentIndex).BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
+            End If
+
+            imgMenuItemBack.Visible = True
+            imgMenuItemBack.BringToFront()
+            lblMenuItem(CShort(lIndex)).BringToFront()
+            chkboxMenuItem(CShort(lIndex)).BringToFront()
+        End If
+
+        m_lCurrentIndex = CShort(lIndex)
+        If Not m_fParent Is Nothing Then
+            m_fParent.selectedIndexChanged(parentSubmenuIndex)
+        End If
+        ' Restarts the 300 ms timer. The tick decides whether a submenu opens for the row that is
+        ' still highlighted.
+        Timer1.Enabled = True
+
+    End Sub
+    ''' <summary>
+    ''' Runs once per hover pause. A submenu row opens its folder as a child menu. The same row
+    ''' hovered again closes it, and any other row closes an open child.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        Dim cMenuItem As clsMenuItem
+        Dim iErrCode As Integer
+
+        If m_lCurrentIndex >= 1 And m_lCurrentIndex <= cKeys_MenuItems.Count Then
+            cMenuItem = MenuItems.Item(m_lCurrentIndex)
+            If KeyExistsInCollection(cMenuItem.sIdentifier, SubMenus, iErrCode) Then
+                If isSubMenuShown Then
+                    If fSubMenu.parentSubmenuIndex = m_lCurrentIndex Then
+                        fSubMenu.Close()
+                        isSubMenuShown = False
+                    Else
+                        fSubMenu.Close()
+                        fSubMenu.Show()
+                        fSubMenu.m_fParent = Me
+                        fSubMenu.Parent = Me
+                        fSubMenu.parentSubmenuIndex = m_lCurrentIndex
+                        fSubMenu.sFolderPath = cMenuItem.sIdentifier
+                        If fSubMenu.AddSeatingPlansMenu(cMenuItem.sIdentifier) Then
+                            With lblMenuItem(m_lCurrentIndex)
+                                fSubMenu.DisplayMenuItems(lblMenuItem(m_lCurrentIndex), Me.Width - OFFSET_ITEMTEXT, 15 * .Height - 15 * imgTxMenuHilit.Height)
+                                isSubMenuShown = True
+                            End With
+
+                        Else
+
+                        End If
+                    End If
+                Else
+
+                    fSubMenu = New frmMenu
+
+                    fSubMenu.m_fParent = Me
+
+                    fSubMenu.parentSubmenuIndex = m_lCurrentIndex
+                    fSubMenu.sFolderPath = cMenuItem.sIdentifier
+                    ' AddSeatingPlansMenu returns False when the folder is missing and cannot be
+                    ' created. The child is then closed instead of shown.
+                    If fSubMenu.AddSeatingPlansMenu(cMenuItem.sIdentifier) Then
+                        With lblMenuItem(m_lCurrentIndex)
+                            ' The child opens at this menu's right edge. A y of 0 makes
+                            ' DisplayMenuItems fall back to the owner label's position.
+                            fSubMenu.DisplayMenuItems(lblMenuItem(m_lCurrentIndex), Me.Left + Me.Width, 0, 0)
+                            isSubMenuShown = True
+                        End With
+                    Else
+                        fSubMenu.Close()
+                        isSubMenuShown = False
+                    End If
+                End If
+            Else
+                If isSubMenuShown Then
+                    fSubMenu.Close()
+                    isSubMenuShown = False
+                End If
+            End If
+        Else
+            If isSubMenuShown Then
+                fSubMenu.Close()
+                isSubMenuShown = False
+            End If
+
+        End If
+        Timer1.Enabled = False
+
+    End Sub
+    Private Sub saveSeatingPlan()
+        Dim sFileName As String
+        Dim lFgnFolderSeparatorLocation As Integer
+        Dim lFBkSlsahSeparatorLocation As Integer
+
+        Dim sSaveDialog As New SaveFileDialog
+        sSaveDialog.Title = TRANSLATION.text(10752, "")
+        Dim iReturnValue As System.Windows.Forms.DialogResult
+        Dim sInitialDirectory As String
+        If UI.sSeatingPlanFolderRoot = vbNullString Then
+            sInitialDirectory = getCOMMON_DOC_DIR() & "\Teacher Files\" & Teacher.name & "\Seating Plans"
+        Else
+            sInitialDirectory = UI.sSeatingPlanFolderRoot
+        End If
+        sSaveDialog.InitialDirectory = sInitialDirectory
+        sSaveDialog.CheckPathExists = True
+        sSaveDialog.DefaultExt = ".CLF"
+        sSaveDialog.Filter = TRANSLATION.text(10760, "") & "|*.clf"
+
+        iReturnValue = sSaveDialog.ShowDialog(frmDigiLab)
+
+        If iReturnValue = System.Windows.Forms.DialogResult.OK Then
+            sFileName = sSaveDialog.FileName
+
+            If SaveNewSeatingPlanFile(sFileName) Then
+
+                ' Takes the text between the last backslash and the last dot. For example,
+                ' "C:\Plans\Smith.clf" gives start 10, dot 15, so Mid returns "Smith".
+                lFgnFolderSeparatorLocation = InStrRev(sFileName, "\") + 1
+                If lFgnFolderSeparatorLocation < 1 Then lFgnFolderSeparatorLocation = 1
+                lFBkSlsahSeparatorLocation = InStrRev(sFileName, ".")
+                If lFBkSlsahSeparatorLocation > Len(sFileName) Then lFBkSlsahSeparatorLocation = Len(sFileName)
+                ' If the only dot is in a folder name before the last backslash, the start is
+                ' pulled back to the dot, and the result is an empty name.
+                If lFgnFolderSeparatorLocation > lFBkSlsahSeparatorLocation Then lFgnFolderSeparatorLocation = lFBkSlsahSeparatorLocation
+                UI.sTeacherName = Mid(sFileName, lFgnFolderSeparatorLocation, lFBkSlsahSeparatorLocation - lFgnFolderSeparatorLocation)
+
+                RefreshStudentIcons(-1)
+                frmDigiLab.SetStatusBarText(TRANSLATION.text(11339, "File saved"), True)
+            Else
+                MessageBox.Show("Saving seating plan failed", "Exception", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+
+            End If
+        End If
+
+        sSaveDialog = Nothing
+
+        frmDigiLab.m_lMode = LESSON_MODE.OBSERVE
+        frmDigiLab.m_lSessionState = DigiSessionState.NONE
+        RaiseEvent MenuHide()
+    End Sub
+
+    Public Sub openSeatingPlan()
+        Dim sFileName As String
+        Dim lFgnFolderSeparatorLocation As Integer
+        Dim lFBkSlsahSeparatorLocation As Integer
+
+
+        Dim sSaveDialog As New OpenFileDialog
+        sSaveDialog.Title = TRANSLATION.text(10759, "")
+        Dim iReturnValue As System.Windows.Forms.DialogResult
+        Dim sInitialDirectory As String
+        If UI.sSeatingPlanFolderRoot = vbNullString Then
+            sInitialDirectory = getCOMMON_DOC_DIR() & "\Teacher Files\" & Teacher.name & "\Seating Plans"
+        Else
+            sInitialDirectory = UI.sSeatingPlanFolderRoot
+        End If
+        sSaveDialog.Filter = TRANSLATION.text(10760, "") & "|*.clf"
+        sSaveDialog.InitialDirectory = sInitialDirectory
+        sSaveDialog.Multiselect = False
+
+        iReturnValue = sSaveDialog.ShowDialog(frmDigiLab)
+
+        If iReturnValue = System.Windows.Forms.DialogResult.OK Then
+            sFileName = sSaveDialog.FileName
+
+            GetStudentNames(sFileName)
+
+            lFgnFolderSeparatorLocation = InStrRev(sFileName, "\") + 1
+            If lFgnFolderSeparatorLocation < 1 Then lFgnFolderSeparatorLocation = 1
+
+            lFBkSlsahSeparatorLocation = InStrRev(sFileName, ".")
+            If lFBkSlsahSeparatorLocation > Len(sFileName) Then lFBkSlsahSeparatorLocation = Len(sFileName)
+            If lFgnFolderSeparatorLocation > lFBkSlsahSeparatorLocation Then lFgnFolderSeparatorLocation = lFBkSlsahSeparatorLocation
+            UI.sTeacherName = Mid(sFileName, lFgnFolderSeparatorLocation, lFBkSlsahSeparatorLocation - lFgnFolderSeparatorLocation)
+            RefreshStudentIcons(-1)
+        End If
+
+        sSaveDialog = Nothing
+
+        frmDigiLab.m_lMode = LESSON_MODE.OBSERVE
+
+        frmDigiLab.m_lSessionState = DigiSessionState.NONE
+
+        RaiseEvent MenuHide()
+    End Sub
+
+    Private Function removeSeatingPlan() As Boolean
+        Dim sFile As String
+        Dim sMessage As String
+        Dim sTitleCaption As String
+        Dim lLeft As Integer
+        Dim lTop As Integer
+
+        ' Rebuilds the current plan's path from the folder and name stored when it was last saved
+        ' or opened.
+        sFile = UI.sSeatingPlanFolderRoot & "\" & UI.sSeatingPlanFolder & "\" & UI.sTeacherName & ".CLF"
+
+        ' Centres the dialog horizontally over the classroom picture, and places it one menu
+        ' height above its centre.
+        lLeft = 15 * frmDigiLab.Left + 15 * frmDigiLab.picClassroom.Left + 15 * frmDigiLab.picClassroom.Width / 2 - 15 * Me.Width / 2
+        lTop = 15 * frmDigiLab.Top + 15 * frmDigiLab.picClassroom.Top + 15 * frmDigiLab.picClassroom.Height / 2 - 15 * Me.Height
+
+        fSimpleMessage = New frmSimpleMessage
+        With fSimpleMessage
+            .SetMessage(TRANSLATION.text(10802, "") & "__" & Space(10) & UI.sSeatingPlanFolder & "\" & UI.sTeacherName & vbCrLf, "")
+            .SetWinPosition(lLeft, lTop)
+            .ShowDialog(frmDigiLab)
+        End With
+        fSimpleMessage = Nothing
+        ' The message form's button handler sets this flag while ShowDialog is running, so it is
+        ' read only after the dialog returns.
+        If m_bOKButtonPressed Then
+            If DeleteFile(sFile) Then
+                With frmDigiLab
+                    .UpdateStudentNames(TRANSLATION.text(10504, ""), True)
+                End With
+
+            Else
+                sTitleCaption = TRANSLATION.text(10571, "") & " " & 7000
+                sMessage = TRANSLATION.text(10834, "") & "__" & TRANSLATION.text(10576, "") & TRANSLATION.text(10506, "") & Space(5) & ParseFileName(sFile, "\")
+                ShowMessage(sTitleCaption, sMessage, lLeft, lTop)
+            End If
+        End If
+    End Function
+
+    Private Function removeFolder() As Boolean
+        Dim sFile As String
+        Dim sMessage As String
+        Dim sTitleCaption As String
+        Dim lLeft As Integer
+        Dim lTop As Integer
+        Dim bNonEmpty As Boolean
+        lLeft = 15 * frmDigiLab.Left + 15 * frmDigiLab.picClassroom.Left + 15 * frmDigiLab.picClassroom.Width / 2 - 15 * Me.Width / 2
+        lTop = 15 * frmDigiLab.Top + 15 * frmDigiLab.picClassroom.Top + 15 * frmDigiLab.picClassroom.Height / 2 - 15 * Me.Height
+
+        sTitleCaption = TRANSLATION.text(10754, "")
+        sMessage = TRANSLATION.text(10852, "") & "__" & TRANSLATION.text(10757, "") & TRANSLATION.text(10506, "") & vbCrLf & vbCrLf & sFolderPath
+
+        ShowMessage(sTitleCaption, sMessage, lLeft, lTop)
+
+        If m_bOKButtonPressed = False Then Exit Function
+
+
+        sFile = UI.sSeatingPlanFolderRoot & "\" & sFolderPath
+        bNonEmpty = False
+        ' The first attempt passes False; only after the teacher confirms is the delete repeated
+        ' with True.
+        If DeleteFolder(sFile, bNonEmpty) Then
+
+        Else
+            sMessage = TRANSLATION.text(10754, "")
+            ' Here sMessage holds the title and sTitleCaption the body. ShowMessage receives them
+            ' in that order.
+            sTitleCaption = TRANSLATION.text(10853, "") & "__" & TRANSLATION.text(10757, "") & TRANSLATION.text(10506, "") & vbCrLf & vbCrLf & sFolderPath
+
+            ShowMessage(sMessage, sTitleCaption, lLeft, lTop)
+            If m_bOKButtonPressed = False Then GoTo removeFolderExit
+
+
+            sFile = UI.sSeatingPlanFolderRoot & "\" & sFolderPath
+            bNonEmpty = True
+            If DeleteFolder(sFile, bNonEmpty) Then
+                GoTo removeFolderExit
+            End If
+
+            fSimpleMessage = New frmSimpleMessage
+            With fSimpleMessage
+                .SetTitleCaption(TRANSLATION.text(10571, ""))
+                .SetMessage("_" & TRANSLATION.text(10851, "") & "__", "")
+
+                .SetWinPosition(lLeft, lTop)
+                .SetButtonCaption(TRANSLATION.text(10621, ""), CStr(BUTTONTYPE.NOTIFICATION), CStr(BUTTONTYPE.NOTIFICATION))
+                .ShowDialog(frmDigiLab)
+            End With
+
+            fSimpleMessage.Close()
+            fSimpleMessage = Nothing
+        End If
+removeFolderExit:
+
+    End Function
+    Private Function emptyFolder() As Boolean
+        Dim sFile As String
+        Dim sMessage As String
+        Dim sTitleCaption As String
+        Dim lLeft As Integer
+        Dim lTop As Integer
+        Dim bNonEmpty As Boolean
+        lLeft = 15 * frmDigiLab.Left + 15 * frmDigiLab.picClassroom.Left + 15 * frmDigiLab.picClassroom.Width / 2 - 15 * Me.Width / 2
+        lTop = 15 * frmDigiLab.Top + 15 * frmDigiLab.picClassroom.Top + 15 * frmDigiLab.picClassroom.Height / 2 - 15 * Me.Height
+
+        sTitleCaption = TRANSLATION.text(10755, "")
+        sMessage = TRANSLATION.text(10854, "") & "__" & TRANSLATION.text(10757, "") & TRANSLATION.text(10506, "") & Space(5) & sFolderPath
+
+        ShowMessage(sTitleCaption, sMessage, lLeft, lTop)
+
+        If m_bOKButtonPressed = False Then Exit Function
+
+
+        sFile = UI.sSeatingPlanFolderRoot & "\" & sFolderPath
+        bNonEmpty = True
+        ' Emptying deletes the whole folder and then recreates it.
+        If DeleteFolder(sFile, bNonEmpty) Then
+            CreateFolder(UI.sSeatingPlanFolderRoot & "\" & sFolderPath)
+        Else
+            fSimpleMessage = New frmSimpleMessage
+            With fSimpleMessage
+
+                .SetTitleCaption(TRANSLATION.text(10571, ""))
+                .SetMessage("_" & TRANSLATION.text(10851, "") & "__", "")
+                .SetWinPosition(lLeft, lTop)
+                .SetButtonCaption(TRANSLATION.text(10621, ""), CStr(BUTTONTYPE.NOTIFICATION), CStr(BUTTONTYPE.NOTIFICATION))
+                .ShowDialog(frmDigiLab)
+            End With
+
+            fSimpleMessage.Close()
+            fSimpleMessage = Nothing
+        End If
+
+    End Function
+    ''' <summary>
+    ''' Shows a modal message. When it returns, m_bOKButtonPressed reflects the button that was
+    ''' pressed.
+    ''' </summary>
+    Private Sub ShowMessage(ByRef sTitle As String, ByRef sMessage As String, ByRef lLeft As Integer, ByRef lTop As Integer)
+        fSimpleMessage = New frmSimpleMessage
+        With fSimpleMessage
+            .SetTitleCaption(sTitle)
+            .SetMessage(sMessage, "")
+            .SetWinPosition(lLeft, lTop)
+            .ShowDialog(frmDigiLab)
+        End With
+        fSimpleMessage = Nothing
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _chkActivity_11 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_11 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_12 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_12 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_13 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_13 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_14 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_14 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_15 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_15 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_16 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_16 As System.Windows.Forms.TextBox
+    Public WithEvents _txtActivity_17 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_17 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_18 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_18 As System.Windows.Forms.CheckBox
+    Public WithEvents ucBtnDefault As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_0 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_1 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_2 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_3 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_4 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_5 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_6 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_7 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_8 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_9 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_10 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_11 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_12 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_13 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_14 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_15 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_16 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_17 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_18 As Lab100_GUI.Lab100PicButton
+    Public WithEvents _ucBtnAdv_19 As Lab100_GUI.Lab100PicButton
+    Public WithEvents lblFreeTimeAsk As System.Windows.Forms.Label
+    Public WithEvents lblModelGroup As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents _frmSheet_1 As System.Windows.Forms.GroupBox
+    Public WithEvents ucBtnOK As Lab100_GUI.Lab100PicButton
+    Public WithEvents ucBtnCancel As Lab100_GUI.Lab100PicButton
+    Public WithEvents ucBtnSheet0 As Lab100_GUI.Lab100PicButton
+    Public WithEvents ucBtnSheet1 As Lab100_GUI.Lab100PicButton
+    Public WithEvents lblTitle As System.Windows.Forms.Label
+    Public WithEvents chkActivity As Microsoft.VisualBasic.Compatibility.VB6.CheckBoxArray
+    Public WithEvents frmSheet As Microsoft.VisualBasic.Compatibility.VB6.GroupBoxArray
+    Public WithEvents txtActivity As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+End Class

@@ -1,0 +1,77 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+#Region "Windows Form Designer generated code "
+    Public WithEvents ucBtnSelectFolderQuiz As Lab100PicButton
+    Public WithEvents lblQuizFilesFolder As System.Windows.Forms.Label
+    Public WithEvents picQuiz As System.Windows.Forms.Panel
+    Public WithEvents optDSDisabled As System.Windows.Forms.RadioButton
+    Public WithEvents optDSEnabled As System.Windows.Forms.RadioButton
+    Public WithEvents ucBtnSaveCurrent As Lab100PicButton
+    Public WithEvents lblDefaultSession As System.Windows.Forms.Label
+    Public WithEvents picDefaultSession As System.Windows.Forms.Panel
+    Public WithEvents optBCDisabled As System.Windows.Forms.RadioButton
+    Public WithEvents optBCEnabled As System.Windows.Forms.RadioButton
+    Public WithEvents lblBackgroundCollection As System.Windows.Forms.Label
+    Public WithEvents picBackgroundCollection As System.Windows.Forms.Panel
+    Public WithEvents optLoginOff As System.Windows.Forms.RadioButton
+    Public WithEvents optLoginOn As System.Windows.Forms.RadioButton
+    Public WithEvents picStudentLogin As System.Windows.Forms.Panel
+    Public WithEvents optNum As System.Windows.Forms.RadioButton
+    Public WithEvents optAlfa As System.Windows.Forms.RadioButton
+    Public WithEvents lblStudentOrder As System.Windows.Forms.Label
+    Public WithEvents picStudentOrder As System.Windows.Forms.Panel
+    Public WithEvents List1 As System.Windows.Forms.ListBox
+    Public WithEvents lblSelectFolderStudentTracks As System.Windows.Forms.Label
+    Public WithEvents lblStudentLogin As System.Windows.Forms.Label
+    Public WithEvents _frmSheet_0 As System.Windows.Forms.GroupBox
+    Public WithEvents _chkActivity_19 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_19 As System.Windows.Forms.TextBox
+    Public WithEvents optDetailedFilenamesDisabled As System.Windows.Forms.RadioButton
+    Public WithEvents optDetailedFilenamesEnabled As System.Windows.Forms.RadioButton
+    Public WithEvents lblDetailedFilenames As System.Windows.Forms.Label
+    Public WithEvents picDetailedFilenames As System.Windows.Forms.Panel
+    Public WithEvents optFreeTimeAskEnabled As System.Windows.Forms.RadioButton
+    Public WithEvents optFreeTimeAskDisabled As System.Windows.Forms.RadioButton
+    Public WithEvents picFreeTimeAsk As System.Windows.Forms.Panel
+    Public WithEvents optSaveToOneFileEnabled As System.Windows.Forms.RadioButton
+    Public WithEvents optSaveToOneFileDisabled As System.Windows.Forms.RadioButton
+    Public WithEvents lblSaveToOneFile As System.Windows.Forms.Label
+    Public WithEvents picSaveToOnefile As System.Windows.Forms.Panel
+    Public WithEvents optDelegateSaveOneFileEnabled As System.Windows.Forms.RadioButton
+    Public WithEvents optDelegateSaveOneFileDisabled As System.Windows.Forms.RadioButton
+    Public WithEvents lblDelegateSave As System.Windows.Forms.Label
+    Public WithEvents picDelegateSave As System.Windows.Forms.Panel
+    Public WithEvents txtFixedFileLength As System.Windows.Forms.TextBox
+    Public WithEvents lblFixedFileLength As System.Windows.Forms.Label
+    Public WithEvents picFixedFileLength As System.Windows.Forms.Panel
+    Public WithEvents optModelGroupGroup As System.Windows.Forms.RadioButton
+    Public WithEvents optModelGroupStudent As System.Windows.Forms.RadioButton
+    Public WithEvents picModelGroup As System.Windows.Forms.Panel
+    Public WithEvents Option3 As System.Windows.Forms.RadioButton
+    Public WithEvents Option4 As System.Windows.Forms.RadioButton
+    Public WithEvents Picture3 As System.Windows.Forms.Panel
+    Public WithEvents _chkActivity_0 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_0 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_1 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_1 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_2 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_2 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_3 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_3 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_4 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_4 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_5 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_5 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_6 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_6 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_7 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_7 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_8 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_8 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_9 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_9 As System.Windows.Forms.TextBox
+    Public WithEvents _chkActivity_10 As System.Windows.Forms.CheckBox
+    Public WithEvents _txtActivity_10 As System.Windows.Forms.TextBox
+#End Region
+End Class
