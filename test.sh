@@ -1,0 +1,27 @@
+#!/usr/bin/env bash
+# Builds the projects that compile (by name) and runs every test assembly under Mono and Xvfb.
+# Prints the runner's summary of each assembly and one closing line: "N passed, N failed".
+set -uo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+projects=(
+  004_LicenseParser/src/LicenseParser.csproj
+  tests/LicenseParser.Tests/LicenseParser.Tests.csproj
+)
+for p in "${projects[@]}"; do
+  dotnet build -c Release -nologo -v q "$p" || exit 1
+done
+runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+passed=0 failed=0 status=0
+for p in "${projects[@]}"; do
+  case "$p" in tests/*) ;; *) continue ;; esac
+  name=$(basename "$p"); name=${name%.*}
+  dll=$(dirname "$p")/bin/Release/net48/$name.dll
+  xml=$(mktemp)
+  (cd "$(dirname "$dll")" && xvfb-run -a mono "$runner" "$name.dll" -noappdomain -xml "$xml") || status=1
+  passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+  failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+  rm -f "$xml"
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ] && exit $status || exit 1
