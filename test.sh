@@ -4,9 +4,24 @@
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+export PATH="$PWD/stubs/Lame:$PATH"
 projects=(
   004_LicenseParser/src/LicenseParser.csproj
   tests/LicenseParser.Tests/LicenseParser.Tests.csproj
+  001_AudioConvert/src/AudioConvert.csproj
+  tests/AudioConvert.Tests/AudioConvert.Tests.csproj
+  stubs/Microsoft.VisualBasic.Compatibility/Microsoft.VisualBasic.Compatibility.csproj
+  stubs/Microsoft.VisualBasic.PowerPacks/Microsoft.VisualBasic.PowerPacks.csproj
+  stubs/Scripting/Scripting.csproj
+  stubs/ADODB/ADODB.csproj
+  stubs/ADOX/ADOX.csproj
+  stubs/AxWMPLib/AxWMPLib.csproj
+  stubs/Treeview/Treeview.csproj
+  stubs/Pridelio.Shared/Pridelio.Shared.csproj
+  stubs/Pridelio.ActivationTool/Pridelio.ActivationTool.csproj
+  stubs/CommunicationPlatform/CommunicationPlatform.csproj
+  stubs/ScreenTransfer/ScreenTransfer.csproj
+  stubs/PcStudent/PcStudent.csproj
 )
 for p in "${projects[@]}"; do
   dotnet build -c Release -nologo -v q "$p" || exit 1

@@ -271,6 +271,7 @@ namespace AudioConvert
                 if (!resample_to_MSU_format)
                 {
                     WaveFormatConversionStream stream = new WaveFormatConversionStream(waveStream.WaveFormat, waveStream);
+                    CreateWaveFile(fileTo, stream);
                 }
                 else
                 {
