@@ -23,6 +23,7 @@ projects=(
   stubs/ScreenTransfer/ScreenTransfer.csproj
   stubs/PcStudent/PcStudent.csproj
 )
+stubs/native/setup.sh || exit 1
 for p in "${projects[@]}"; do
   dotnet build -c Release -nologo -v q "$p" || exit 1
 done

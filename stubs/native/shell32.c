@@ -1,0 +1,45 @@
+/* Stand-in for shell32.dll under Mono on Linux: the entry points that 003_Lab100GUI calls.
+ * ShellExecuteA opens a file or folder with this desktop's opener (xdg-open) when the file
+ * exists; SHBrowseForFolderA shows no picker and answers as a cancelled dialog; SHGetFileInfo
+ * has no shell icons to give; SHChangeNotify has no shell to tell. */
+#include "common.h"
+#include <spawn.h>
+#include <sys/wait.h>
+
+extern char **environ;
+#define SE_ERR_FNF 2
+#define SE_ERR_NOASSOC 31
+
+EXPORT int ShellExecuteA(int hwnd, const char *op, const char *file, const char *params, const char *dir, int show)
+{
+    char p[4096];
+    char *argv[3];
+    pid_t pid;
+    struct stat st;
+    (void)hwnd; (void)op; (void)params; (void)dir; (void)show;
+    host_path(file, p, sizeof p);
+    if (!file || stat(p, &st) != 0) return SE_ERR_FNF;
+    argv[0] = "xdg-open";
+    argv[1] = p;
+    argv[2] = NULL;
+    if (posix_spawnp(&pid, "xdg-open", NULL, NULL, argv, environ) != 0) return SE_ERR_NOASSOC;
+    return 42; /* > 32: started */
+}
+
+EXPORT int SHBrowseForFolderA(void *browseinfo) { (void)browseinfo; return 0; }
+
+EXPORT int SHGetPathFromIDListA(int pidl, char *path)
+{
+    (void)pidl;
+    if (path) path[0] = 0;
+    return 0;
+}
+
+EXPORT intptr_t SHGetFileInfo(const char *path, int attrs, void *info, int size, int flags)
+{
+    (void)path; (void)attrs; (void)flags;
+    if (info && size > 0) memset(info, 0, (size_t)size);
+    return 0;
+}
+
+EXPORT void SHChangeNotify(int event, int flags, void *item1, void *item2) { (void)event; (void)flags; (void)item1; (void)item2; }
