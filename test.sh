@@ -22,8 +22,11 @@ projects=(
   stubs/CommunicationPlatform/CommunicationPlatform.csproj
   stubs/ScreenTransfer/ScreenTransfer.csproj
   stubs/PcStudent/PcStudent.csproj
+  005_Watch2/src/Watch2.csproj
+  tests/Watch2.Tests/Watch2.Tests.csproj
 )
 stubs/native/setup.sh || exit 1
+if [ "$(id -u)" -eq 0 ]; then stubs/msu/start-msu.sh || exit 1; fi
 for p in "${projects[@]}"; do
   dotnet build -c Release -nologo -v q "$p" || exit 1
 done
