@@ -24,6 +24,8 @@ projects=(
   stubs/PcStudent/PcStudent.csproj
   005_Watch2/src/Watch2.csproj
   tests/Watch2.Tests/Watch2.Tests.csproj
+  002_Config/src/Config.vbproj
+  tests/Config.Tests/Config.Tests.vbproj
 )
 stubs/native/setup.sh || exit 1
 if [ "$(id -u)" -eq 0 ]; then stubs/msu/start-msu.sh || exit 1; fi

@@ -36,9 +36,11 @@ Class clsPrivateProfile
     "GetPrivateProfileSectionNamesA" (ByVal lpszReturnBuffer As String, _
     ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
+    ' Plain LPStr: Mono cannot pass Nothing (delete a key or section) as a Declare's default
+    ' by-reference string.
     Private Declare Function WritePrivateProfileString Lib "kernel32" Alias _
-    "WritePrivateProfileStringA" (ByVal lpSectionName As String, _
-    ByVal lpKeyName As String, ByVal lpString As String, _
+    "WritePrivateProfileStringA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpSectionName As String, _
+    <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, _
     ByVal lpFileName As String) As Integer
 
     Private Declare Function WritePrivateProfileSection Lib "kernel32" Alias _

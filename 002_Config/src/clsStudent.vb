@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Class clsStudent
+Partial Class clsStudent
 	
 	Public lStudentID As Integer
 	Public sStudentName As String

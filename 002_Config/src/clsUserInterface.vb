@@ -7,6 +7,9 @@ Class clsUserInterface
 	'------------------------------------------------------------------------------
 	Public bMenuWindowLoaded As Boolean
 	Public bMenuWindowVisible As Boolean
+	Public bSPMenuWindowLoaded As Boolean
+	Public bSPMenuWindowVisible As Boolean
+	Public bRightToLeft As Boolean
 	
 	Public bUAPPortsSaved As Boolean 'UAP Ports saved in registry
 	Public bOperModeSet As Boolean 'Has OperMode set with menu command

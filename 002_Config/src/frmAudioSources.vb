@@ -737,13 +737,129 @@ Friend Class frmAudioSources
 				.Items.Add(CStr(32))
 			Else
                 For i = 1 To UI.cPortNumbers.Count
-                    If UI.cPortNumbers(i).lPortType = CPortNumber.PortType.STS_PORTS Then
+                    If UI.cPortNumbers(i).lPortType = clsPortNumber.PortType.STS_PORTS Then
                         .Items.Add(UI.cPortNumbers(i).lPortID)
                     End If
                 Next i
             End If
 			
 		End With
+	End Sub
+
+	''' <summary>
+	''' Fills the dialog from UI.cNewProgramSources and UI.cVideoSources: a row for each source other
+	''' than the fixed STUDENT, TEACHER and NONE and the MSU source, four empty rows for new ones, the
+	''' MSU paths from MSUNew and the fixed sources' aliases.
+	''' </summary>
+	Private Sub frmAudioSources_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		Dim cRows As New Collection
+		Dim ps As clsProgramSource
+		Dim i As Short
+		Dim lRowHeight As Integer = cboSourceType(0).Height + OFFSET_Y / 15
+
+		m_lDelegateIndex = -1
+		INDEX_STS_INTERPRETER = -1
+		INDEX_STS_DELEGATES = -1
+		If STSLicensed Then
+			INDEX_STS_INTERPRETER = INDEX_TEACHER_PC + 1
+			INDEX_STS_DELEGATES = INDEX_TEACHER_PC + 2
+		End If
+		For Each ps In UI.cNewProgramSources
+			Select Case ps.sConfigName
+				Case "STUDENT", "TEACHER", "NONE", "ELICE_MEDIA"
+				Case Else
+					cRows.Add(ps)
+			End Select
+		Next ps
+
+		' The rows are loaded as copies of the empty row 0 before any row is filled.
+		For i = 1 To cRows.Count + 3
+			cboSourceType.Load(i) : txtSourceNames.Load(i) : txtCurrentPort.Load(i) : cboPortNr.Load(i)
+			cboVideoSrc.Load(i) : cboPortNr2.Load(i) : txtCombo.Load(i) : picCombo.Load(i)
+			For Each ctl As System.Windows.Forms.Control In New System.Windows.Forms.Control() {cboSourceType(i), txtSourceNames(i), txtCurrentPort(i), cboPortNr(i), cboVideoSrc(i), cboPortNr2(i), txtCombo(i), picCombo(i)}
+				ctl.Top = ctl.Top + i * lRowHeight
+				ctl.Visible = True
+			Next ctl
+		Next i
+		For i = 0 To cRows.Count + 3
+			AddSourceTypesToCombobox(cboSourceType(i))
+			AddPortNumbersToCombobox(cboPortNr(i))
+			AddPortNumbersToCombobox(cboPortNr2(i))
+			cboPortNr2(i).Visible = False
+			txtCombo(i).Visible = False
+			picCombo(i).Visible = False
+			ps = Nothing
+			If i < cRows.Count Then ps = cRows(i + 1)
+			FillVideoSources(cboVideoSrc(i), If(ps Is Nothing, 197, ps.lVideoSource))
+			If Not ps Is Nothing Then
+				Select Case ps.lType
+					Case ProgramSourceType.MEDIA_FILE : cboSourceType(i).SelectedIndex = INDEX_MEDIA_FILE
+					Case ProgramSourceType.CD_AUDIO : cboSourceType(i).SelectedIndex = INDEX_CD_AUDIO
+					Case ProgramSourceType.LINE_IN_SOURCE : cboSourceType(i).SelectedIndex = INDEX_LINEIN
+					Case ProgramSourceType.EXTERNAL_SOURCE : cboSourceType(i).SelectedIndex = INDEX_EXTERNAL
+					Case ProgramSourceType.STUDENT_MEDIA_FILE : cboSourceType(i).SelectedIndex = INDEX_STUDENTMEDIA
+					' The right channel was stored one line above its port's left one.
+					Case ProgramSourceType.DUAL_CHANNEL_PSI : cboSourceType(i).SelectedIndex = IIf(ps.LineID Mod 2 = 1, INDEX_DUAL_CHANNEL_PSI_R, INDEX_DUAL_CHANNEL_PSI_L)
+					Case ProgramSourceType.FORWARDED_PORT : cboSourceType(i).SelectedIndex = INDEX_FORWARDED_PORT
+					Case ProgramSourceType.TEACHER_PC : cboSourceType(i).SelectedIndex = INDEX_TEACHER_PC
+					Case ProgramSourceType.STS_Interpreter : cboSourceType(i).SelectedIndex = INDEX_STS_INTERPRETER
+					Case ProgramSourceType.STS_Delegates : cboSourceType(i).SelectedIndex = INDEX_STS_DELEGATES
+				End Select
+				txtSourceNames(i).Text = ps.sAliasName
+				txtCurrentPort(i).Text = GetPortIDText(ps.PortID)
+				cboPortNr(i).Text = txtCurrentPort(i).Text
+				If ps.lType = ProgramSourceType.STS_Interpreter And ps.cPorts.Count > 0 Then
+					cboPortNr2(i).Visible = True
+					cboPortNr2(i).Text = CStr(ps.cPorts(1))
+				ElseIf ps.lType = ProgramSourceType.STS_Delegates Then
+					txtCombo(i).Visible = True
+					picCombo(i).Visible = True
+					For Each vPort As Object In ps.cPorts
+						txtCombo(i).Text = txtCombo(i).Text & IIf(txtCombo(i).Text = "", "", ",") & vPort
+					Next vPort
+				End If
+			End If
+		Next i
+		frmSources.Height = cboSourceType(0).Top + (cRows.Count + 4) * lRowHeight
+		For i = 0 To cboPortNr2(0).Items.Count - 1
+			lstCombo.Items.Add(cboPortNr2(0).Items(i))
+		Next i
+		lstCombo.Visible = False
+
+		txtMsuPath.Text = MSUNew.Drive
+		txtStuPath.Text = MSUNew.SMediaPath
+		FillVideoSources(cboVideoSrcMSU, 197)
+		If UI.KeyExistsInCollection("ELICE_MEDIA", UI.cNewProgramSources, 0) Then
+			txtMSUAlias.Text = UI.cNewProgramSources("ELICE_MEDIA").sAliasName
+			FillVideoSources(cboVideoSrcMSU, UI.cNewProgramSources("ELICE_MEDIA").lVideoSource)
+		End If
+		txtMsuPath.Enabled = Trim(txtMSUAlias.Text) <> vbNullString
+		txtStuPath.Enabled = txtMsuPath.Enabled
+		Dim txtFixed() As System.Windows.Forms.TextBox = {txtStudent, txtTeacher, txtNone}
+		Dim cboFixed() As System.Windows.Forms.ComboBox = {cboVideoSrcStudent, cboVideoSrcTeacher, cboVideoSrcNone}
+		Dim sFixed() As String = {SOURCE_NAME_STUDENT, SOURCE_NAME_TEACHER, SOURCE_NAME_NONE}
+		For i = 0 To 2
+			FillVideoSources(cboFixed(i), 197)
+			If UI.KeyExistsInCollection(sFixed(i), UI.cNewProgramSources, 0) Then
+				txtFixed(i).Text = UI.cNewProgramSources(sFixed(i)).sAliasName
+				FillVideoSources(cboFixed(i), UI.cNewProgramSources(sFixed(i)).lVideoSource)
+			End If
+		Next i
+		m_bFormLoaded = True
+	End Sub
+
+	''' <summary>
+	''' Lists UI.cVideoSources in their collection order, which cmbOK_Click reads back by position,
+	''' and selects the one numbered lNo (else the first).
+	''' </summary>
+	Private Sub FillVideoSources(ByVal cboVideo As System.Windows.Forms.ComboBox, ByVal lNo As Integer)
+		Dim vs As clsVideoSource
+		cboVideo.Items.Clear()
+		For Each vs In UI.cVideoSources
+			cboVideo.Items.Add(vs.Name)
+			If vs.No = lNo Then cboVideo.SelectedIndex = cboVideo.Items.Count - 1
+		Next vs
+		If cboVideo.SelectedIndex < 0 And cboVideo.Items.Count > 0 Then cboVideo.SelectedIndex = 0
 	End Sub
 
 End Class

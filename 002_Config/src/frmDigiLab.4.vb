@@ -81,7 +81,7 @@ Partial Friend Class frmDigiLab
         PATH_APP = My.Application.Info.DirectoryPath & "\"
         TRANSLATION.LangListBranch = "Software\Pridelio\Lab\Lab100"
         ' The registry default is "1"; Val turns a non-numeric value into 0.
-        TRANSLATION.DefaultLanguage = Val(clsRegistryHandler.ReadStringValueFromSettings(clsRegistryHandler.RegistryBranch.LOCAL_MACHINE, "DefaultLanguage", CShort(1).ToString))
+        TRANSLATION.DefaultLanguage = Val(clsRegistryHandler.ReadStringValueFromSettings(clsRegistryHandler.RegistryBranch.LocalMachine, "DefaultLanguage", CShort(1).ToString))
         TRANSLATION.OriginalLanguage = TRANSLATION.DefaultLanguage
 
 

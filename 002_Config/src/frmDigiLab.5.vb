@@ -60,7 +60,7 @@ Partial Friend Class frmDigiLab
 					If eventArgs.WParam = -1 Then
 						EnableConfigButtons(True)
 					Else
-						If UI.KeyExistsInCollection(eventArgs.WParam.ToInt32, UI.cPortNumbers, port) = False Then
+						If UI.KeyExistsInCollection(eventArgs.WParam.ToString, UI.cPortNumbers, port) = False Then
 							UI.cPortNumbers.Add(objPortNumber,
 												eventArgs.WParam.ToString)
 						Else
@@ -113,7 +113,7 @@ Partial Friend Class frmDigiLab
 					If eventArgs.WParam = -1 Then
 						EnableConfigButtons(True)
 					Else
-						If UI.KeyExistsInCollection(eventArgs.WParam.ToInt32, UI.cPortNumbers, port) Then
+						If UI.KeyExistsInCollection(eventArgs.WParam.ToString, UI.cPortNumbers, port) Then
 							' Versions are compared as text, and nothing below runs unless the
 							' reported version differs from the stored one.
 							If UI.cPortNumbers.Item(eventArgs.WParam.ToString).lVersion.ToString.Equals(eventArgs.LParam.ToString) = False Then

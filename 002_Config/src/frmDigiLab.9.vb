@@ -195,7 +195,7 @@ Partial Friend Class frmDigiLab
     ''' of whatever is already gathered, and a failed or empty result changes nothing but the labels
     ''' below.
     ''' </summary>
-    Public Sub LicenseValidationResult(ByVal result As Pridelio.Shared.ValidationResult)
+    Public Sub LicenseValidationResult(ByVal result As Pridelio.Shared.ValidationResult) Implements Pridelio.Shared.IApplicationSharedAction.LicenseValidationResult
 
         Dim LicInfo As LicenseParser.LicenseInfo
         Dim sErr As String = ""

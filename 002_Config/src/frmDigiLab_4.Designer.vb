@@ -25,6 +25,7 @@ Partial Class frmDigiLab
     Public WithEvents imgCornerBtmRight As System.Windows.Forms.PictureBox
     Public WithEvents imgBtn1000 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
     Public WithEvents imgBtn1500 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents imgBtn1250 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
     Public WithEvents imgBtn2000 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
     Public WithEvents imgBtn2700 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
     Public WithEvents imgBtn3300 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray

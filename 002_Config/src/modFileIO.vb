@@ -159,7 +159,7 @@ Module modFileIO
                                           cStudent.lPosTop & CONF_SEPARATOR & _
                                           cStudent.LineID & CONF_SEPARATOR & _
                                           cStudent.lVideoConnectionID & CONF_SEPARATOR & _
-                                            Math.Abs(cStudent.bSelfAccess) & CONF_SEPARATOR & _
+                                            Math.Abs(CInt(cStudent.bSelfAccess)) & CONF_SEPARATOR & _
                                           cStudent.DeviceID)
                     End If
 

@@ -122,14 +122,30 @@ Module modMain
 
     Public Const MODE_NORMAL As Short = 0
     Public Const MODE_WAITING As Short = 1
+    ' m_Mode of the workstation search, and the STS operating mode in which frmDigiLab skips the
+    ' search; SetOperatingMode accepts no [MODE] value equal to MODE_STS.
+    Public Enum ar_eOperationModeOLD
+        MODE_NONE = MODE_NORMAL
+        MODE_STS = 3
+    End Enum
 
     Public Const SCREEN_SIZE_1024_768 As Short = 0
     Public Const SCREEN_SIZE_1600_1200 As Short = 1
     Public Const SCREEN_SIZE_SIZABLE As Short = 2
+    Public Enum ScreenResolution
+        Size_1024x768 = SCREEN_SIZE_1024_768
+        Size_1600x1200 = SCREEN_SIZE_1600_1200
+        Free = SCREEN_SIZE_SIZABLE
+    End Enum
 
     Public Const ICON_SIZE_AUTO As Short = 0
     Public Const ICON_SIZE_SMALL As Short = 1
     Public Const ICON_SIZE_LARGE As Short = 2
+    Public Enum IconSize
+        Auto = ICON_SIZE_AUTO
+        Small = ICON_SIZE_SMALL
+        Big = ICON_SIZE_LARGE
+    End Enum
 
     Public Const STUD_STATE_NORMAL As Short = 0
     Public Const STUD_STATE_MONITORING As Short = 1
@@ -201,6 +217,20 @@ Module modMain
     Public Const SOURCE_TYPE_FORWARDED_PORT As Short = 11
     Public Const SOURCE_TYPE_TEACHER_PC As Short = 12
     Public Const SOURCE_TYPE_STUDENT_MEDIA_FILE As Short = 13
+    ' The lType of a program source, as frmAudioSources names the SOURCE_TYPE_ values.
+    Public Enum ProgramSourceType
+        MSU_SOURCE = SOURCE_TYPE_ELICE_MEDIA_FILE
+        MEDIA_FILE = SOURCE_TYPE_MEDIA_FILE
+        CD_AUDIO = SOURCE_TYPE_CD_AUDIO
+        LINE_IN_SOURCE = SOURCE_TYPE_LINE_IN
+        EXTERNAL_SOURCE = SOURCE_TYPE_EXTERNAL
+        DUAL_CHANNEL_PSI = SOURCE_TYPE_DUAL_CHANNEL_PSI
+        STS_Interpreter = SOURCE_TYPE_STS_INTERPRETER
+        STS_Delegates = SOURCE_TYPE_STS_DELEGATES
+        FORWARDED_PORT = SOURCE_TYPE_FORWARDED_PORT
+        TEACHER_PC = SOURCE_TYPE_TEACHER_PC
+        STUDENT_MEDIA_FILE = SOURCE_TYPE_STUDENT_MEDIA_FILE
+    End Enum
 
     ' SetPosition Flags
     Public Const HWND_TOP As Short = 0

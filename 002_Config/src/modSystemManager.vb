@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Module modSystemManager
+Partial Module modSystemManager
 	
 	'*************************************************************************
 	' Diese Funktion wird vom System-Manager aufgerufen, um einen String vom

@@ -39,6 +39,19 @@ Public Class Lab100PicButton
 
     Friend OcxState As AxHost.State
     ''' <summary>
+    ''' Names that designer files give ButtonUpStatus; like the plain 0 of the others, each is the
+    ''' normal up state of a picture button.
+    ''' </summary>
+    Public Enum BUTTON_UP_STATUS_CONSTANTS
+        PICTURE_BUTTON = 0
+    End Enum
+    Public Enum eButtonUpStatus
+        buNone = 0
+    End Enum
+    Public Enum Status
+        Up = 0
+    End Enum
+    ''' <summary>
     ''' Raised only when the left button is released inside the button while enabled with an image.
     ''' </summary>
     Public Shadows Event Click(ByVal Sender As Object, ByVal e As System.EventArgs)

@@ -15,6 +15,59 @@ Friend Class clsLanguage
 	Private Const FONT_HEBREW As String = "MS Serif"
 	Private Const FONT_ARABIC As String = "Arabic Transparent"
 	
+	' Language numbers, as the registry's language list and clsTranslation.GetShortLangName number them.
+	Private Const LANG_UNDEFINED As Short = 0
+	Private Const LANG_ENGLISH As Short = 1
+	Private Const LANG_GERMAN As Short = 2
+	Private Const LANG_FRENCH As Short = 3
+	Private Const LANG_ITALIAN As Short = 4
+	Private Const LANG_SPANISH As Short = 5
+	Private Const LANG_SWEDISH As Short = 6
+	Private Const LANG_FINNISH As Short = 7
+	Private Const LANG_DUTCH As Short = 11
+	Private Const LANG_PORTUGUESE As Short = 12
+	Private Const LANG_LATIN As Short = 13
+	Private Const LANG_RUSSIAN As Short = 14
+	Private Const LANG_CHINESE_SIMPLIFIED As Short = 15
+	Private Const LANG_KOREAN As Short = 16
+	Private Const LANG_HINDI As Short = 17
+	Private Const LANG_JAPANESE As Short = 18
+	Private Const LANG_ARABIC As Short = 19
+	Private Const LANG_DANISH As Short = 20
+	Private Const LANG_BULGARIAN As Short = 21
+	Private Const LANG_CATALAN As Short = 22
+	Private Const LANG_CZECH As Short = 23
+	Private Const LANG_GREEK As Short = 24
+	Private Const LANG_HEBREW As Short = 25
+	Private Const LANG_POLISH As Short = 26
+	Private Const LANG_RHAETO_ROMANIC As Short = 27
+	Private Const LANG_ROMANIAN As Short = 28
+	Private Const LANG_NORWEGIAN As Short = 29
+	Private Const LANG_ICELANDIC As Short = 30
+	Private Const LANG_AFRIKAANS As Short = 40
+	Private Const LANG_ALBANIAN As Short = 41
+	Private Const LANG_BASQUE As Short = 42
+	Private Const LANG_BELARUSIAN As Short = 43
+	Private Const LANG_BRAZILIAN As Short = 44
+	Private Const LANG_BRAZILIAN_PORTUGUESE As Short = 45
+	Private Const LANG_CHINESE_TRADITIONAL As Short = 46
+	Private Const LANG_CROATIAN As Short = 47
+	Private Const LANG_ESTONIAN As Short = 48
+	Private Const LANG_FAEROESE As Short = 49
+	Private Const LANG_FARSI As Short = 50
+	Private Const LANG_HUNGARIAN As Short = 51
+	Private Const LANG_INDONESIAN As Short = 52
+	Private Const LANG_LATVIAN As Short = 53
+	Private Const LANG_LITHUANIAN As Short = 54
+	Private Const LANG_SERBIAN As Short = 55
+	Private Const LANG_SLOVAK As Short = 56
+	Private Const LANG_SLOVENIAN As Short = 57
+	Private Const LANG_THAI As Short = 58
+	Private Const LANG_TURKISH As Short = 59
+	Private Const LANG_UKRAINIAN As Short = 60
+	Private Const LANG_VIETNAMESE As Short = 61
+	Private Const LANG_EN_US As Short = 70
+	
 	Private Declare Function GetTextCharset Lib "gdi32" (ByVal hdc As Integer) As Integer
 	
 	''' <summary>

@@ -10,6 +10,7 @@ Friend Class clsMSU
     Private sIpPort As String
     Private sAppVersion As String
     Private sTempPath As String
+    Private sSMediaPath As String
     Private lDeviceID As Integer
     Private iMaxRecordTime As Integer
     Public lEliceConnectedTime As Integer
@@ -61,6 +62,18 @@ Friend Class clsMSU
         End Get
         Set(ByVal value As String)
             sTempPath = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Student media path on the unit (key SPath of the unit's section in the config file).
+    ''' </summary>
+    Public Property SMediaPath() As String
+        Get
+            SMediaPath = sSMediaPath
+        End Get
+        Set(ByVal value As String)
+            sSMediaPath = value
         End Set
     End Property
 

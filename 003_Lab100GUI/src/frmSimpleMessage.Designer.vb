@@ -32,10 +32,10 @@ Option Explicit On
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
-        Me.URLLink = New Lab100_GUI.URLLink
-        Me.ucPicBtn3rd = New Lab100_GUI.Lab100PicButton
-        Me.ucPicBtnCancel = New Lab100_GUI.Lab100PicButton
-        Me.ucPicBtnOK = New Lab100_GUI.Lab100PicButton
+        Me.URLLink = New URLLink
+        Me.ucPicBtn3rd = New Lab100PicButton
+        Me.ucPicBtnCancel = New Lab100PicButton
+        Me.ucPicBtnOK = New Lab100PicButton
         Me.txtFocus = New System.Windows.Forms.TextBox
         Me.lblTitle = New System.Windows.Forms.Label
         Me.lblMessageText = New System.Windows.Forms.Label

@@ -1,0 +1,165 @@
+Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>
+''' Config's jobs through its own code, as its buttons and windows call it (private handlers
+''' included). They share the program's globals, so they run one after another in one class.
+''' </summary>
+Public Class ConfigJobsTests
+
+    Private Shared ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "ConfigTests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Main As frmDigiLab
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(Folder)
+        APPLOG = New clsDayLog
+        APPLOG.FilePath = Folder
+        CONFIG_FILE_FULL_PATHNAME = IO.Path.Combine(Folder, Guid.NewGuid().ToString("N") & ".ECF")
+        UI = New clsUserInterface
+        UI.cVideoSources.Add(New clsVideoSource, "197")
+        GROUP.ClearGroupMembers()
+        MSU = New clsMSU : MSUNew = New clsMSU
+        ' The default instance, which the modules use; xunit runs a test on one thread.
+        Main = Global.Config.My.MyProject.Forms.frmDigiLab
+    End Sub
+
+    Private Shared Function Run(ByVal o As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(o, args)
+    End Function
+
+    ' A message from the System Manager (or the demo mode's own) to the main window.
+    Private Sub Post(ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+        Run(Main, "WndProc", Message.Create(IntPtr.Zero, msg, New IntPtr(wParam), New IntPtr(lParam)))
+    End Sub
+
+    Private Sub FindWorkstations(ByVal ParamArray ports() As Integer)
+        For Each p As Integer In ports
+            Post(32772, p, 0)
+        Next p
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsTheRefusedLicenceCheck()
+        Dim f As New frmDigiLab
+        Pridelio.ActivationTool.ActivationToolForm.CreateActivationToolInstance(f, Nothing).Show()
+        Application.DoEvents()
+        Assert.Equal("Licenses count: 0", f.lblLicTitle.Text)
+        Assert.False(BaseSystemExists)
+    End Sub
+
+    <Fact>
+    Public Sub FindWorkstationsInDemoModeAddsSixWorkstations()
+        ' Demo mode posts the panels' messages to the main window itself (user32 stand-in).
+        hWND_EVENT_RECEIVER = Main.Handle.ToInt32
+        Run(Main, "FindWorkStations", True)
+        Application.DoEvents()
+        Assert.Equal(6, GROUP.cGroupMembers.Count)
+        Assert.Equal(0, UI.cPortNumbers("6").lPortType)
+        Assert.Equal(6, Main.picStudent.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AlignLeftMovesTheSelectedIcons()
+        FindWorkstations(1, 2)
+        For Each s As clsStudent In GROUP.cGroupMembers
+            s.lStudentState = 6
+        Next s
+        Main.picStudent(1).Left = Main.picStudent(0).Left + 40
+        Main.mnuAlign_Click(Main.mnuAlign(0), EventArgs.Empty)
+        Assert.Equal(Main.picStudent(0).Left, Main.picStudent(1).Left)
+    End Sub
+
+    <Fact>
+    Public Sub LineIdTypedOnAPanelMovesTheWorkstationAndDuplicatesAreFound()
+        FindWorkstations(1, 2)
+        Assert.False(Run(Main, "IsDuplicatePortNumbers"))
+        ' Panel 1 asks to become the second position (lParam = student ID + 1).
+        Post(32770, 1, 2)
+        Assert.Equal(1, GROUP.cGroupMembers("1").PortID)
+        Assert.True(Run(Main, "IsDuplicatePortNumbers"))
+    End Sub
+
+    <Fact>
+    Public Sub AudioSourcesDialogShowsAndKeepsTheSources()
+        Dim ps As New clsProgramSource With {.sConfigName = "EXTERNAL_1", .sAliasName = "Tape", .lType = ProgramSourceType.EXTERNAL_SOURCE, .PortID = 3, .lVideoSource = 197}
+        UI.cNewProgramSources.Add(ps, ps.sConfigName)
+        Dim f As New frmAudioSources
+        Run(f, "frmAudioSources_Load", f, EventArgs.Empty)
+        Assert.Equal("External Source", f.cboSourceType(0).Text)
+        Assert.Equal("3", f.txtCurrentPort(0).Text)
+        f.txtSourceNames(0).Text = "Radio"
+        Run(f, "cmbOK_Click", f, EventArgs.Empty)
+        Assert.Equal("Radio", UI.cNewProgramSources("EXTERNAL_1").sAliasName)
+        Assert.Equal(3, UI.cNewProgramSources("EXTERNAL_1").PortID)
+        Assert.True(UI.bProgramSourcesChanged)
+    End Sub
+
+    <Fact>
+    Public Sub VideoSourcesDialogNamesTheSources()
+        Dim f As New frmVideoSources
+        Run(f, "frmVideoSources_Load", f, EventArgs.Empty)
+        f.txtSourceNames(1).Text = "Camera"
+        Run(f, "cmbOK_Click", f, EventArgs.Empty)
+        Assert.Contains(UI.cVideoSources.Cast(Of clsVideoSource)(), Function(v) v.No = 193 AndAlso v.Name = "Camera")
+    End Sub
+
+    <Fact>
+    Public Sub VideoConnectionsGiveEachWorkstationItsUnitAndSlot()
+        FindWorkstations(1, 2)
+        Dim f As New frmVideoConnections
+        Run(f, "frmVideoConnections_Load", f, EventArgs.Empty)
+        f.ChVD(1).CheckState = CheckState.Checked
+        f.txtStudentId(12 + 2).Text = "2"
+        Run(f, "cmbOK_Click", f, EventArgs.Empty)
+        Assert.Equal(4 * 1 + 2 + 1, GROUP.cGroupMembers("1").lVideoConnectionID)
+    End Sub
+
+    <Fact>
+    Public Sub DefaultSettingsDialogSetsTheValuesAndRestartsTheRunningSystemOnANewMode()
+        Dim hidden As Boolean(), f As New frmProperties
+        AddHandler f.PropertiesHide, Sub(c As Boolean, r As Boolean) hidden = {c, r}
+        UI.bSystemManagerStarted = True
+        MSUNew.IpAddress = "127.0.0.1"
+        Run(f, "frmProperties_Load", f, EventArgs.Empty)
+        f.cboMode.SelectedIndex = 1
+        f.txtCom.Text = "3"
+        f.txtClassroomName.Text = "Room 7"
+        Run(f, "cmbOK_Click", f, EventArgs.Empty)
+        Assert.Equal({False, True}, hidden)
+        Assert.Equal(OPERMODE_AALAB, UI.lOperModeInConfigFile)
+        Assert.Equal(3, UI.lComNumber)
+        Assert.Equal("Room 7", CLASSROOMNAME)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheConfigurationThatTheNextStartReads()
+        FindWorkstations(1, 2)
+        GROUP.cGroupMembers("1").bSelfAccess = True
+        UI.lOperModeInConfigFile = OPERMODE_AALAB
+        UI.lComNumber = 4
+        Assert.True(Run(Main, "SaveConfigFileItems"))
+        UI.lOperModeInConfigFile = 0 : UI.lComNumber = 0
+        Assert.True(PopulateStudents(CONFIG_FILE_FULL_PATHNAME))
+        SetOperatingMode(CONFIG_FILE_FULL_PATHNAME)
+        SetCOMPort(CONFIG_FILE_FULL_PATHNAME)
+        Assert.Equal(2, GROUP.cGroupMembers.Count)
+        Assert.Equal(2, GROUP.cGroupMembers("1").PortID)
+        Assert.True(GROUP.cGroupMembers("1").bSelfAccess)
+        Assert.False(GROUP.cGroupMembers("0").bSelfAccess)
+        Assert.Equal(15 * Main.picStudent(1).Left, GROUP.cGroupMembers("1").lPosLeft)
+        Assert.Equal(OPERMODE_AALAB, UI.lOperModeInConfigFile)
+        Assert.Equal(4, UI.lComNumber)
+    End Sub
+
+    <Fact>
+    Public Sub HelpMenuItemClickRaisesMenuClickWithItsKey()
+        Dim sKey As String = Nothing
+        Dim m As New frmMenu
+        AddHandler m.MenuClick, Sub(ByRef i As Integer, ByRef k As String, ByRef t As String) sKey = k
+        m.AddMenuItem("User guide", "UserGuide")
+        m.DisplayMenuItems(Main.picClassroom, 10, 10)
+        Run(m, "lblMenuItem_Click", m.lblMenuItem(1), EventArgs.Empty)
+        Assert.Equal("UserGuide", sKey)
+    End Sub
+End Class
