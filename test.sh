@@ -26,6 +26,7 @@ projects=(
   tests/Watch2.Tests/Watch2.Tests.csproj
   002_Config/src/Config.vbproj
   tests/Config.Tests/Config.Tests.vbproj
+  003_Lab100GUI/src/Lab100GUI.vbproj
 )
 stubs/native/setup.sh || exit 1
 if [ "$(id -u)" -eq 0 ]; then stubs/msu/start-msu.sh || exit 1; fi

@@ -6,6 +6,19 @@ Option Explicit On
 ''' so assign through the properties rather than the private fields.
 ''' </summary>
 Friend Class clsSession
+    ''' <summary>
+    ''' Requests of frmTMethod.SetSessionState. STOPPED, ARMED and PAUSE_BLOCK_REC are also the
+    ''' values that SessionState holds (0, 1 and 2 are the states with display text).
+    ''' </summary>
+    Public Enum SessionStates As Integer
+        SESSION_STOPPED = 0
+        SESSION_ARMED = 1
+        SESSION_PAUSE_BLOCK_REC = 2
+        SESSION_RESUME_BLOCK_REC = 3
+        SESSION_BLOCK_REC = 4
+        SESSION_RESUME = 5
+        SESSION_ON = 6
+    End Enum
 
     '- Config
     Public bEditMode As Boolean

@@ -13,6 +13,7 @@ Friend Class clsTranslation
 
     Private Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Integer
     Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
+    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
     Private RESOURCE_HANDLES As New Collection
     ''' <summary>
@@ -167,7 +168,7 @@ Friend Class clsTranslation
         End Get
     End Property
 
-    Public Function text(ByVal lResourceId As Integer, Optional ByVal sDefaultText As String = "") As String
+    Public Function text(ByVal TransID As Integer, Optional ByVal sDefaultText As String = "") As String
 
         Dim strBuffer As String
         Dim hLibModule As Integer
@@ -185,7 +186,7 @@ Friend Class clsTranslation
         ' Before any language is loaded the result is empty, or sDefaultText when one is given.
         If hLibModule > 0 Then
             'UCS - Ansi/Unicode chars?
-            sRetval1 = LoadString(hLibModule, lResourceId, strBuffer,
+            sRetval1 = LoadString(hLibModule, TransID, strBuffer,
                                   STRING_BUFFERSIZE)
             'If language resource file didn't have the entry, try fall-back language
             If sRetval1 = 0 Then
@@ -207,7 +208,7 @@ Friend Class clsTranslation
                     End If
                 End If
                 'UCS - Ansi/Unicode chars?
-                sRetval1 = LoadString(hLibModule, lResourceId, strBuffer,
+                sRetval1 = LoadString(hLibModule, TransID, strBuffer,
                                       STRING_BUFFERSIZE)
                 ' LoadString returns the number of characters copied, so only that prefix of the
                 ' 1024-space buffer is kept.

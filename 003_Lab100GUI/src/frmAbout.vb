@@ -112,7 +112,7 @@ Friend Class frmAbout
 		If UI.lOperMode = 0 Then
 			lblLicenseHolder.Text = TRANSLATION.text(11329)
 		Else
-			lblLicenseHolder.Text = UserName
+			lblLicenseHolder.Text = modLicense.UserName
 		End If
 		
 		lblVersion.Text = "PRIDELIO Lab 100 - Version " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor

@@ -289,7 +289,7 @@ Friend Class frmAttendance
 			'disable the timer
 			Timer1.Enabled = False
 			
-			Dim hWndForeground As Integer = Interaction.GetForegroundWindow()
+			Dim hWndForeground As Integer = GetForegroundWindow()
 			
 			'in case dialog is already on screen
             If Me.IsDisposed = False Then

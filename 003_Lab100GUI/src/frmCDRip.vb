@@ -68,7 +68,7 @@ Friend Class frmCDRip
       For Each oFile In UI.cFiles
         nCDPointPos = InStr(LCase(oFile.FileCopyFrom), ".cda")
         If nCDPointPos = 0 Then
-          nTrkNum = CInt(Right(oFile.FilePathCopyFrom, 2))
+          nTrkNum = CInt(Strings.Right(oFile.FilePathCopyFrom, 2))
         Else
           nTrkNum = CInt(Mid(oFile.FilePathCopyFrom, nCDPointPos - 2, 2))
         End If
@@ -89,7 +89,7 @@ Friend Class frmCDRip
 
           nCDPointPos = InStr(LCase(oFile.FileCopyFrom), ".cda")
           If nCDPointPos = 0 Then
-            nTrkNum = CInt(Right(oFile.FilePathCopyFrom, 2))
+            nTrkNum = CInt(Strings.Right(oFile.FilePathCopyFrom, 2))
           Else
             nTrkNum = CInt(Mid(oFile.FilePathCopyFrom, nCDPointPos - 2, 2))
           End If
@@ -149,7 +149,7 @@ Friend Class frmCDRip
 
           nCDPointPos = InStr(LCase(oFile.FileCopyFrom), ".cda")
           If nCDPointPos = 0 Then
-            nTrkNum = CInt(Right(oFile.FilePathCopyFrom, 2))
+            nTrkNum = CInt(Strings.Right(oFile.FilePathCopyFrom, 2))
           Else
             nTrkNum = CInt(Mid(oFile.FilePathCopyFrom, nCDPointPos - 2, 2))
           End If

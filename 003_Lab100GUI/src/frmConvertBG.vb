@@ -510,7 +510,7 @@ Friend Class frmConvertBG
                                     ' "03", 12 gives "12". Name shape: stem_Role_yyyyMMdd. A role
                                     ' outside the three cases keeps whatever sRoleName held from
                                     ' an earlier file.
-                                    sStudentName = "_" & sRoleName & "_" & Year(dt) & Strings.Right("0" & Month(dt), 2) & Strings.Right("0" & Day(dt), 2)
+                                    sStudentName = "_" & sRoleName & "_" & Year(dt) & Strings.Right("0" & Month(dt), 2) & Strings.Right("0" & DateAndTime.Day(dt), 2)
                                 Else
                                     sStudentName = ""
                                 End If
@@ -525,7 +525,7 @@ Friend Class frmConvertBG
                                     If UI.bDetailedFileNames Then
                                         Dim dt As Date = Now
                                         ' Two underscores, then yyyyMMdd.
-                                        sStudentName = "__" & Year(dt) & Strings.Right("0" & Month(dt), 2) & Strings.Right("0" & Day(dt), 2)
+                                        sStudentName = "__" & Year(dt) & Strings.Right("0" & Month(dt), 2) & Strings.Right("0" & DateAndTime.Day(dt), 2)
                                     Else
                                         sStudentName = ""
                                     End If

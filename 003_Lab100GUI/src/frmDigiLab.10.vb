@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Environment
-Imports Interop.TVTypeLib
+Imports TVTypeLib
 Imports Pridelio.Definitions
 Imports Pridelio.Abstractions
 Imports System.Text.RegularExpressions
@@ -514,7 +514,7 @@ Partial Friend Class frmDigiLab
             .MenuItemFontSize = 10
 
             ' This sorts all seating plans with subfolder
-            .AddSeatingPlansMenu()
+            .AddSeatingPlansMenu("")
             .DisplayMenuItems(picTeacherClass)
 
             ' While this flag is set, SetMainButtonHilit leaves all main buttons as they are.

@@ -5,12 +5,6 @@ Partial Friend Class frmDigiLab
 
     'Variables for form-border moving
 
-    ''' <summary>
-    ''' These are wParam codes of WM_DEVICECHANGE, not message numbers, so their sharing 32768 with
-    ''' the message range below is only a coincidence.
-    ''' </summary>
-    Public Const DBT_DEVICEARRIVAL = 32768
-    Public Const DBT_DEVICEREMOVECOMPLETE = 32772   '0x8004
 
     ''' <summary>
     ''' Hardware messages can arrive off the UI thread. They are re-posted with BeginInvoke and this

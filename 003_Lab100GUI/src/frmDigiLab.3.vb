@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.IO.Ports
 Imports System.Net.Sockets
 Imports System.Threading
-Imports Interop.Scripting
+Imports Scripting
 
 Imports Microsoft.VisualBasic.Compatibility.VB6
 Imports Lab100_GUI.LBL100_Constants

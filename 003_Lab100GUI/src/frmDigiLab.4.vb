@@ -5,7 +5,7 @@ Imports System.Xml.XPath
 Imports System.Data.SqlClient
 Imports System.Threading
 
-Imports Lab100_GUI.CommunicationPlatform
+Imports CommunicationPlatform
 
 Imports Pridelio.Activation.ActivationTool
 

@@ -202,6 +202,9 @@ Partial Friend Class frmDigiLab
         If m_lRetVal <> 0 Then
             ShowDLLErrorWindow(ERR_FUNC & "smRemoveSession(0)" & ERR_CANNOT_CONTINUE, False, "")
         End If
+        oma_smGetUAP_7Segments_delegate = AddressOf modSystemManager.smGetUAP_7Segments
+        oma_smGetUAP_LCD_delegate = AddressOf modSystemManager.smGetUAP_LCD
+        oma_smGetUAP_LED_delegate = AddressOf modSystemManager.smGetUAP_LED
         APPLOG.WriteLine("-> smUAPCallback(...UAP delegate addresses ...)")
         m_lRetVal = modSystemManager.smUAPCallback(oma_smGetUAP_7Segments_delegate, oma_smGetUAP_LCD_delegate, oma_smGetUAP_LED_delegate)
         If m_lRetVal <> 0 Then
@@ -216,6 +219,7 @@ Partial Friend Class frmDigiLab
             ShowDLLErrorWindow(ERR_FUNC & "smSaveCallback()" & ERR_CANNOT_CONTINUE, False, "")
         End If
 
+        oma_smMoveWavCallback_delegate = AddressOf modSystemManager.smMoveWavCallback
         APPLOG.WriteLine("-> smUAPCallback(...move wav delegate addresses ...)")
         m_lRetVal = modSystemManager.smMoveCallback(oma_smMoveWavCallback_delegate)
         If m_lRetVal <> 0 Then

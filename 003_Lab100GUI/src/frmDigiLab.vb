@@ -112,18 +112,18 @@ Partial Friend Class frmDigiLab
     ''' stays referenced here until the field is cleared.
     ''' </summary>
     Private WithEvents fAttendance As frmAttendance
-    Private WithEvents fMenu As frmMenu
-    Private WithEvents fHelpMenu As frmMenu
+    Friend WithEvents fMenu As frmMenu
+    Friend WithEvents fHelpMenu As frmMenu
     Private m_bHelpMenuDown As Boolean 'checks whether the help-menu is down
 
-    Private WithEvents fSeatingPlanMenu As frmMenu
+    Friend WithEvents fSeatingPlanMenu As frmMenu
     Private m_bMenuDown As Boolean
     Private m_bSPDown As Boolean
     ''' <summary>
     ''' The panel is held through the interface, so Handles clauses can bind only to events that the
     ''' interface declares.
     ''' </summary>
-    Private WithEvents fMonitorPanel As IMonitorPanel
+    Friend WithEvents fMonitorPanel As IMonitorPanel
     Private WithEvents fMessageDLLError As frmSimpleMessage 'DLL Error window
     Private WithEvents fMSUDoesntExist As frmSimpleMessage
     Private WithEvents fMSUError As frmSimpleMessage 'MSU Error window
@@ -146,32 +146,31 @@ Partial Friend Class frmDigiLab
     Private WithEvents fCopyFiles As frmCopyFiles
     Private WithEvents fSysinfo As frmSystemInfo
     ''' <summary>
-    ''' These lock objects are Nothing until assigned, and SyncLock on Nothing throws
-    ''' ArgumentNullException. Replacing one while a thread holds the lock lets another thread enter
+    ''' Replacing one of these lock objects while a thread holds the lock lets another thread enter
     ''' at the same time on the new object.
     ''' </summary>
-    Private syncCUtimeout As Object
+    Private syncCUtimeout As New Object
     Private scrMenu As frmScreenMenu
     Public screenServer As ScreenTransfer.Server
     Public WithEvents frmScreenView As ScreenTransferWindow
-    Public syncScreenView As Object
+    Public syncScreenView As New Object
     Public WithEvents frmAutoscanView As ScreenTransferWindow
-    Public syncAutoscan As Object
+    Public syncAutoscan As New Object
     ''' <summary>
     ''' Dictionary does not allow a write at the same time as any other access. Reading Item with a
     ''' missing key throws KeyNotFoundException while TryGetValue does not. Add with an existing key
     ''' throws ArgumentException, whereas assigning through Item overwrites the value.
     ''' </summary>
-    Private colScreenServer As Dictionary(Of Integer, String)
-    Private colModelView As Dictionary(Of Integer, ModelViewEntry)
-    Public syncModelView As Object
-    Public syncScreenToStudents As Object
+    Private colScreenServer As New Dictionary(Of Integer, String)
+    Private colModelView As New Dictionary(Of Integer, ModelViewEntry)
+    Public syncModelView As New Object
+    Public syncScreenToStudents As New Object
     ''' <summary>
     ''' List allows duplicates. Adding a session ID already present stores it twice, and one Remove
     ''' deletes only the first copy, so Contains still returns True afterwards.
     ''' </summary>
-    Public listLockedSessions As List(Of Integer)
-    Public syncLockedSessions As Object
+    Public listLockedSessions As New List(Of Integer)
+    Public syncLockedSessions As New Object
     ''' <summary>
     ''' This timer is Nothing until an instance is assigned, and WithEvents hooks its Tick handlers
     ''' only at that moment.
@@ -234,7 +233,7 @@ Partial Friend Class frmDigiLab
     Private mnuStudentCall As MenuItem
     Private mnuPrivateDiscussion As MenuItem
     Private mnuRemoveFromGroup As MenuItem
-    Private activationToolForm As Sanako.ActivationTool.ActivationToolForm
+    Private activationToolForm As Pridelio.ActivationTool.ActivationToolForm
     Private licenseInfo As LicenseParser.LicenseInfo
     Private mThumbnailsOn As Boolean
     Public ThumbnailsOnSession As Integer
@@ -246,7 +245,7 @@ Partial Friend Class frmDigiLab
     ''' This list is Nothing until one is assigned, so reading Count or adding entries before then
     ''' throws NullReferenceException.
     ''' </summary>
-    Public UnassignedPCStudents As List(Of ClientEntry)
+    Public UnassignedPCStudents As New List(Of ClientEntry)
     ''' <summary>
     ''' Dim at class level declares Private fields. Point and Rectangle are value types and start at
     ''' all zeros. A Rectangle built from two corner points has a negative Width or Height when the

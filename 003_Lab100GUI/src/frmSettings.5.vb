@@ -392,23 +392,23 @@ Partial Friend Class frmSettings
                     ' Positions 12 to 15 need either hasLicense with lOperMode other than 1 and 5,
                     ' or lOperMode 0. Position 12 also needs MSU.Exists, and positions 14 and 15
                     ' need bSTSMode.
-                    If (hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
+                    If (modLicense.hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
                         If MSU.Exists Then
                             txtActivity(i).Text = TRANSLATION.text(11011, "")
                         End If
                     End If
                 Case 13
-                    If (hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
+                    If (modLicense.hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
                         txtActivity(i).Text = TRANSLATION.text(11012, "")
                     End If
                 Case 14
-                    If (hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
+                    If (modLicense.hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
                         If bSTSMode Then
                             txtActivity(i).Text = TRANSLATION.text(11013, "")
                         End If
                     End If
                 Case 15
-                    If (hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
+                    If (modLicense.hasLicense And UI.lOperMode <> 1 And UI.lOperMode <> 5) Or UI.lOperMode = 0 Then
                         If bSTSMode Then
                             txtActivity(i).Text = TRANSLATION.text(11014, "")
                         End If

@@ -28,7 +28,7 @@ Friend Class frmSplashScreen
 			UI.sAppRegVersion = sTemp
 		End If
         'It is important that license is requested before the possible "STS" change is done to the version string - as the required indata of licence request is the regular application version
-        RequestLicense()
+        modLicense.RequestLicense()
 
 		If bSTSMode = True Then UI.sAppRegVersion = UI.sAppRegVersion & " STS"
 		

@@ -3,10 +3,10 @@ Option Explicit On
 
 Imports Pridelio.Shared
 Imports System.Text
-Imports Interop.Scripting
+Imports Scripting
 Imports System.Media
 Imports System.IO
-Imports Interop.WMPLib
+Imports WMPLib
 Imports ADODB
 
 Partial Friend Class frmTMethod

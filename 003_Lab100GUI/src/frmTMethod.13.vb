@@ -715,7 +715,7 @@ Partial Friend Class frmTMethod
 
                         ' Offered only when the default language is Finnish, and never takes a
                         ' custom name.
-                        If TRANSLATION.DefaultLanguage = Sanako.Languages.AvailableLanguages.Finnish Then
+                        If TRANSLATION.DefaultLanguage = Lab_Localization_Language.Finnish Then
                             If cActivitySelected(16) Then
                                 .AddMenuItem("YKI Testi", "YKI Testi", False, False, False)
                             End If
@@ -752,7 +752,7 @@ Partial Friend Class frmTMethod
 
                     ' Mode 0 shows activity 11 whatever the license state. Other modes need the
                     ' license and must not be 1 or 5. MSU must exist in every case.
-                    If (hasLicense And Not UI.lOperMode = 1 And Not UI.lOperMode = 5) Or (UI.lOperMode = 0) Then
+                    If (modLicense.hasLicense And Not UI.lOperMode = 1 And Not UI.lOperMode = 5) Or (UI.lOperMode = 0) Then
 
                         If MSU.Exists Then
                             If cActivitySelected(11) Then

@@ -7,7 +7,6 @@ Partial Friend Class frmTMethod
 
     'Lab100 DLL error
 
-    Public Property SessionID As Integer
 
 	Private Sub EndActivity()
 

@@ -36,7 +36,7 @@ Partial Friend Class frmTMethod
 
         RefreshStudentIcons(-1)
 
-        If lNewSessionState = clsSession.SessionState.SESSION_ARMED Then 'session start
+        If lNewSessionState = clsSession.SessionStates.SESSION_ARMED Then 'session start
 
             If bEnableSessionCall = False Then
                 If m_bSessionCallConnected = True Then
@@ -130,7 +130,7 @@ Partial Friend Class frmTMethod
                     End If
                 End If
 
-                .SessionState = clsSession.SessionState.SESSION_ARMED
+                .SessionState = clsSession.SessionStates.SESSION_ARMED
                 .MasterRecState = modSessionConstants.MasterRecState.SESSION_ON
 
                 Application.DoEvents()
@@ -171,7 +171,7 @@ Partial Friend Class frmTMethod
         End If 'Start 
 
 
-        If lNewSessionState = clsSession.SessionState.SESSION_ON Then 'Record On
+        If lNewSessionState = clsSession.SessionStates.SESSION_ON Then 'Record On
 
             timerDuration.Enabled = True
 
@@ -254,7 +254,7 @@ Partial Friend Class frmTMethod
 
             ' Record-on still leaves SessionState at SESSION_ARMED; only ActivityState shows
             ' RECORDING.
-            m_oSes.SessionState = clsSession.SessionState.SESSION_ARMED
+            m_oSes.SessionState = clsSession.SessionStates.SESSION_ARMED
             m_oSes.MasterRecState = modSessionConstants.MasterRecState.SESSION_ON
 
             UpdateSessionControls()
@@ -276,7 +276,7 @@ Partial Friend Class frmTMethod
         End If 'Resume recording
 
 
-        If lNewSessionState = clsSession.SessionState.SESSION_RESUME Then 'Resume for reanimation from Stopped part
+        If lNewSessionState = clsSession.SessionStates.SESSION_RESUME Then 'Resume for reanimation from Stopped part
 
             timerDuration.Enabled = True
 
@@ -289,7 +289,7 @@ Partial Friend Class frmTMethod
 
             UpdateTrackOptions()
 
-            m_oSes.SessionState = clsSession.SessionState.SESSION_ARMED
+            m_oSes.SessionState = clsSession.SessionStates.SESSION_ARMED
             m_oSes.MasterRecState = modSessionConstants.MasterRecState.SESSION_ON
 
             UpdateSessionControls()
@@ -298,7 +298,7 @@ Partial Friend Class frmTMethod
         End If 'resume from reanimation stopped part
 
 
-        If lNewSessionState = clsSession.SessionState.SESSION_RESUME_BLOCK_REC Then 'Resume from session end pause
+        If lNewSessionState = clsSession.SessionStates.SESSION_RESUME_BLOCK_REC Then 'Resume from session end pause
 
             timerDuration.Enabled = True
 
@@ -309,7 +309,7 @@ Partial Friend Class frmTMethod
 
             UpdateTrackOptions()
 
-            m_oSes.SessionState = clsSession.SessionState.SESSION_ARMED
+            m_oSes.SessionState = clsSession.SessionStates.SESSION_ARMED
             m_oSes.MasterRecState = modSessionConstants.MasterRecState.SESSION_ON
 
             UpdateSessionControls()
@@ -317,7 +317,7 @@ Partial Friend Class frmTMethod
 
         End If 'resume from session end pause
 
-        If lNewSessionState = clsSession.SessionState.SESSION_PAUSE_BLOCK_REC Then 'Pause mode
+        If lNewSessionState = clsSession.SessionStates.SESSION_PAUSE_BLOCK_REC Then 'Pause mode
 
 
             timerDuration.Enabled = False
@@ -380,7 +380,7 @@ Partial Friend Class frmTMethod
 
             ' Pausing clears the copy-in-process flag on the status bar but leaves any fCopyBG
             ' form open.
-            m_oSes.SessionState = clsSession.SessionState.SESSION_PAUSE_BLOCK_REC
+            m_oSes.SessionState = clsSession.SessionStates.SESSION_PAUSE_BLOCK_REC
             m_oSes.MasterRecState = modSessionConstants.MasterRecState.SESSION_PAUSED
 
             UpdateSessionControls()
@@ -394,7 +394,7 @@ Partial Friend Class frmTMethod
         End If 'end pause, but not disconnect
 
 
-        If lNewSessionState = clsSession.SessionState.SESSION_BLOCK_REC Then 'end
+        If lNewSessionState = clsSession.SessionStates.SESSION_BLOCK_REC Then 'end
 
             ' Ending sets only the master state here; SessionState is left as it is.
             m_oSes.MasterRecState = modSessionConstants.MasterRecState.SESSION_PAUSED
@@ -525,10 +525,10 @@ Partial Friend Class frmTMethod
         ' or disabled as it was.
         If m_oSes.ActivityType = 2016 Or m_oSes.ActivityType = 2017 Then
             ucBtnIntroductionSTS.ButtonState = False
-            If lNewSessionState = clsSession.SessionState.SESSION_BLOCK_REC Then
+            If lNewSessionState = clsSession.SessionStates.SESSION_BLOCK_REC Then
                 ucBtnIntroductionSTS.Enabled = True
             End If
-            If lNewSessionState = clsSession.SessionState.SESSION_ARMED Or lNewSessionState = clsSession.SessionState.SESSION_ON Or lNewSessionState = clsSession.SessionState.SESSION_PAUSE_BLOCK_REC Then
+            If lNewSessionState = clsSession.SessionStates.SESSION_ARMED Or lNewSessionState = clsSession.SessionStates.SESSION_ON Or lNewSessionState = clsSession.SessionStates.SESSION_PAUSE_BLOCK_REC Then
                 ucBtnIntroductionSTS.Enabled = False
             End If
         End If
@@ -562,10 +562,10 @@ Partial Friend Class frmTMethod
     Private Sub UpdatePairingControls()
 
         Select Case m_oSes.SessionState
-            Case clsSession.SessionState.SESSION_ARMED
+            Case clsSession.SessionStates.SESSION_ARMED
                 DisableMethodControls(True, False)
 
-            Case clsSession.SessionState.SESSION_STOPPED, clsSession.SessionState.SESSION_PAUSE_BLOCK_REC
+            Case clsSession.SessionStates.SESSION_STOPPED, clsSession.SessionStates.SESSION_PAUSE_BLOCK_REC
                 txtGroupSize.Enabled = True
                 imgGroupScrollDown.Enabled = True
                 imgGroupScrollUp.Enabled = True

@@ -9,7 +9,6 @@ Partial Friend Class frmTMethod
 #End Region
 #Region "Auto Play"
 
-    Private Property fCDPlayer As frmCDPlayer
 #End Region
 
 #Region "Quiz Cycle methods"

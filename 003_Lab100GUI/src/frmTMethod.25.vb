@@ -159,7 +159,7 @@ Partial Friend Class frmTMethod
                 If TypeOf C Is Lab100PicButton Then
                     C.FontName = LANGUAGE.CurrentFont
                 End If
-                If TypeOf C Is TreeView Then
+                If TypeOf C Is System.Windows.Forms.TreeView Then
                     C.Font.name = LANGUAGE.CurrentFont
                 End If
             Next C

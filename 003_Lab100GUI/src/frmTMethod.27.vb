@@ -193,6 +193,7 @@ Partial Friend Class frmTMethod
         CYCLE_STATE_LOADED = 3
         CYCLE_STATE_RESTORE = 4
         CYCLE_STATE_END = 5
+        CYCLE_STATE_START_QUIZ = 9
     End Enum
 
 End Class

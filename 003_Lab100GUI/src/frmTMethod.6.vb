@@ -173,7 +173,7 @@ Partial Friend Class frmTMethod
 
 
     'DirMSU adds the provided files and folders to the nodes list
-    Private Function dirMSU(ByRef trv As TreeView, ByRef folder As TreeNode, ByRef deep As Boolean, ByRef showFileIcons As Boolean)
+    Private Function dirMSU(ByRef trv As System.Windows.Forms.TreeView, ByRef folder As TreeNode, ByRef deep As Boolean, ByRef showFileIcons As Boolean)
 
         Dim extension, sLowerExt, root, fullPath As String
         Dim sizeN As Integer
@@ -315,7 +315,7 @@ Partial Friend Class frmTMethod
         If Err.Number <> 0 Then Err.Clear()
     End Function
 
-    Private Function removeChildren(ByRef trv As TreeView, ByRef Node As TreeNode)
+    Private Function removeChildren(ByRef trv As System.Windows.Forms.TreeView, ByRef Node As TreeNode)
 
         Dim child As TreeNode
         child = Node.FirstNode

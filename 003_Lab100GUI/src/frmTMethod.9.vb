@@ -38,7 +38,7 @@ Partial Friend Class frmTMethod
     End Sub
 
     Private Sub fCollectFake_FakeButtonPressed( _
-                ByRef iButtonID As Short)
+                ByRef iButtonID As Integer) Handles fCollectFake.FakeButtonPressed
 
         ' Every button marks the dialog closed and records its ID. m_bCollectClose then stays
         ' False unless a case below sets it.

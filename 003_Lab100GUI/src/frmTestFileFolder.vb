@@ -111,7 +111,7 @@ Friend Class frmTestFileFolder
 			currentDate = Today
             ' The name has the form year_MM_DD_HHmm with no separator between hour and minute;
             ' 9:05 gives 0905.
-            sDateTime = CStr(Year(currentDate)) & "_" & Month(currentDate).ToString("00") & "_" & Day(currentDate).ToString("00") & "_" & Hour(TimeOfDay).ToString("00") & Minute(TimeOfDay).ToString("00") ' Convert the string date and time into a numeric-valid filename
+            sDateTime = CStr(Year(currentDate)) & "_" & Month(currentDate).ToString("00") & "_" & DateAndTime.Day(currentDate).ToString("00") & "_" & Hour(TimeOfDay).ToString("00") & Minute(TimeOfDay).ToString("00") ' Convert the string date and time into a numeric-valid filename
 			.Text = EliminateForbiddenCharsFromAFilename(sDateTime, "") 'eliminate forbidden chars
 			' The extension is appended after cleaning, so its characters are not filtered.
 			.Text = .Text & m_sFolderNameExtension

@@ -8,7 +8,6 @@ Partial Module modMain
 	'===================
 	' REGISTRY KEY NAMES
 	'===================
-	Public Const REGKEY_THISAPPLICATIONSETTINGS As String = "Lab\Lab100\Settings"
 	
 	
 	'For dismissing startup logos

@@ -8,10 +8,6 @@ Imports System.Resources
 Partial Module modMain
 #Region "Variables"
 
-    ''' <summary>
-    ''' Also used as a colour component in HilightPair.
-    ''' </summary>
-    Public Const SWP_HIDEWINDOW As Int32 = &H80
 
 #Region "Logs and Error Checking"
 #End Region

@@ -83,6 +83,13 @@ Partial Module modMain
     End Function
 
     ''' <summary>
+    ''' The end that the system-manager error handler (modSystemManager.smErrorHandler) asks for.
+    ''' </summary>
+    Public Sub EndProgram()
+        EndProgram(eAppEnd.SYSMAN_ERROR_APP_END)
+    End Sub
+
+    ''' <summary>
     ''' Only the two listed end types get per-form handling; any other value skips it but still
     ''' shuts everything else down.
     ''' </summary>

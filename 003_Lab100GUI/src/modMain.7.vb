@@ -4,19 +4,8 @@ Imports Scripting
 
 Partial Module modMain
 
-	Public Const URL_LANGUAGE_POINT As String = "http://languageresources.example"
 	Public Const URL_PRIDELIO_WEBSITE As String = "http://www.vendor.example"
 	Public Const URL_WEBHELP As String = "http://www.vendor.example/help/lab-100/"
-	Public Declare Function SetWindowLong Lib "user32.dll" Alias "SetWindowLongA" (ByVal hWnd As Integer, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
-	Private Declare Function GetProp Lib "user32" Alias "GetPropA" (ByVal hWnd As Integer, ByVal lpString As String) As Integer
-	Private Declare Function RemoveProp Lib "user32" Alias "RemovePropA" (ByVal hWnd As Integer, ByVal lpString As String) As Integer
-	Public Declare Function SHGetFolderPath Lib "shfolder" Alias "SHGetFolderPathA" (ByVal hWndOwner As Integer, ByVal nFolder As Integer, ByVal hToken As Integer, ByVal dwFlags As Integer, ByVal pszPath As String) As Integer
-	<DllImport("user32.dll", SetLastError:=True)> _
-	Public Function RegisterDeviceNotification(ByVal IntPtr As IntPtr, ByVal NotificationFilter As IntPtr, ByVal Flags As Integer) As IntPtr
-	End Function
-	<DllImport("user32.dll", CharSet:=CharSet.Auto)> _
-	Public Function UnregisterDeviceNotification(ByVal hHandle As IntPtr) As UInteger
-	End Function
 	Public Function DateTime_Convert_String_To_Date(ByVal sDate As String) As Date
 		'Returns date from "20050429143546"
 		Dim dNewDate As Date
@@ -40,7 +29,7 @@ Partial Module modMain
 		End If
 		sNewStr = CStr(Year(dDate)) & sSeparate
 		sNewStr = sNewStr & Right("0" & CStr(Month(dDate)), 2) & sSeparate
-		sNewStr = sNewStr & Right("0" & CStr(Day(dDate)), 2) & sSeparate
+		sNewStr = sNewStr & Right("0" & CStr(DateAndTime.Day(dDate)), 2) & sSeparate
 		sNewStr = sNewStr & Right("0" & CStr(Hour(dDate)), 2)
 		sNewStr = sNewStr & Right("0" & CStr(Minute(dDate)), 2)
 		Return sNewStr
@@ -65,7 +54,7 @@ Partial Module modMain
 		Dim sRand As String
 		sYear = CStr(Year(Today))
 		sMonth = Right("0" & CStr(Month(Today)), 2)
-		sDay = Right("0" & CStr(Day(Today)), 2)
+		sDay = Right("0" & CStr(DateAndTime.Day(Today)), 2)
 		sHour = Right("0" & CStr(Hour(TimeOfDay)), 2)
 		sMinute = Right("0" & CStr(Minute(TimeOfDay)), 2)
 		Randomize()

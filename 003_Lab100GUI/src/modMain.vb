@@ -63,11 +63,6 @@ Module modMain
     ''' TEACHER_TYPE is a Structure, so assigning Teacher to another variable copies all three
     ''' fields. Changes to the copy do not reach Teacher.
     ''' </summary>
-    Public Structure TEACHER_TYPE
-        Dim sName As String
-        Dim lPassword As Integer
-        Dim sPicturePath As String
-    End Structure
     Public Teacher As TEACHER_TYPE
 
     Public sOriginalStudentNames() As STUDENT_ID_NAME
@@ -107,12 +102,8 @@ Module modMain
 
     'Blog URL
     Public Const URL_LANGUAGE_POINT As String = "http://learningblog.example"
-    'Company website URL
-    Public Const URL_PRIDELIO_WEBSITE As String = "http://www.company.example"
     'Knowledge base URL
     Public Const URL_KNOWLEDGE_BASE As String = "http://download.company.example/online/kb/lab100"
-    'Web help URL
-    Public Const URL_WEBHELP As String = "http://www.company.example/help/lab-100/"
     'Copyright info for MediaPlayer -object
     Public Const MS_COPYRIGHT1 As String = "Portions utilize  Microsoft Windows Media Technologies."
     Public Const MS_COPYRIGHT2 As String = "Copyright © 1999-2002 Microsoft Corporation. All Rights Reserved."
