@@ -27,6 +27,7 @@ projects=(
   002_Config/src/Config.vbproj
   tests/Config.Tests/Config.Tests.vbproj
   003_Lab100GUI/src/Lab100GUI.vbproj
+  tests/Lab100GUI.Tests/Lab100GUI.Tests.vbproj
 )
 stubs/native/setup.sh || exit 1
 if [ "$(id -u)" -eq 0 ]; then stubs/msu/start-msu.sh || exit 1; fi
