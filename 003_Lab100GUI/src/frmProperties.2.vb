@@ -234,6 +234,8 @@ Partial Friend Class frmProperties
 
         ' original language
         iOriginalLanguage = TRANSLATION.DefaultLanguage
+        ' the grade scale in use, which a language change or Cancel hands back to frmGrade
+        lGradetype = frmGrade.GradeType
 
         picLanguage.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
         picReplication.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
