@@ -42,8 +42,12 @@ for p in "${projects[@]}"; do
   dll=$(dirname "$p")/bin/Release/net48/$name.dll
   xml=$(mktemp)
   (cd "$(dirname "$dll")" && xvfb-run -a mono "$runner" "$name.dll" -noappdomain -xml "$xml") || status=1
-  passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
-  failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+  if grep -q '<assembly ' "$xml"; then
+    passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+    failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+  else
+    echo "$name: the runner ended without a result" >&2; failed=$((failed + 1))
+  fi
   rm -f "$xml"
 done
 echo "$passed passed, $failed failed"

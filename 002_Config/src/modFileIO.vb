@@ -1310,7 +1310,7 @@ Module modFileIO
 
                 'Delete Temp folder files
                 Try
-                    fsoFileSystem.DeleteFile(MSU2.Drive & "\temp\*.*", True)
+                    If MSU2.Drive <> "" Then fsoFileSystem.DeleteFile(MSU2.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
 
                 End Try
@@ -1338,7 +1338,7 @@ Module modFileIO
 
                 'Delete Temp folder files
                 Try
-                    fsoFileSystem.DeleteFile(MSU3.Drive & "\temp\*.*", True)
+                    If MSU3.Drive <> "" Then fsoFileSystem.DeleteFile(MSU3.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
 
                 End Try
@@ -1366,7 +1366,7 @@ Module modFileIO
 
                 'Delete Temp folder files
                 Try
-                    fsoFileSystem.DeleteFile(MSU4.Drive & "\temp\*.*", True)
+                    If MSU4.Drive <> "" Then fsoFileSystem.DeleteFile(MSU4.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
 
                 End Try

@@ -10,7 +10,7 @@ IP=127.0.0.1
 STATE=/var/lib/msu-stand-in
 ECF=/PRIDELIO/Lab100/Lab100.ecf
 
-mkdir -p "$STATE" /run/sshd "$(dirname "$ECF")" "/$IP/u02/audio/updatetemp"
+mkdir -p "$STATE" /run/sshd "$(dirname "$ECF")" "/$IP/u02/audio/updatetemp" "/$IP/u02/audio/temp"
 chmod 777 "/$IP/u02/audio/updatetemp"
 printf '[MSU]\r\nTcpip=%s\r\n' "$IP" | iconv -f UTF-8 -t UTF-16 > "$ECF"
 

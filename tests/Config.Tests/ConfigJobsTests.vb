@@ -33,6 +33,27 @@ Public Class ConfigJobsTests
         Run(Main, "WndProc", Message.Create(IntPtr.Zero, msg, New IntPtr(wParam), New IntPtr(lParam)))
     End Sub
 
+    ' Answers the message box that the action (or a later callback on this thread) shows, and
+    ' returns its text.
+    Private Shared Function AnswerMessageBox(ByVal reply As DialogResult, ByVal action As Action) As String
+        Dim sText As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
+                                   sText = String.Join(" ", f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) fi.GetValue(f)))
+                                   f.DialogResult = reply
+                               Next f
+                           End Sub
+        t.Start()
+        action()
+        Dim until As Date = Date.Now.AddSeconds(5)
+        While sText Is Nothing AndAlso Date.Now < until
+            Application.DoEvents()
+        End While
+        t.Dispose()
+        Return sText
+    End Function
+
     Private Sub FindWorkstations(ByVal ParamArray ports() As Integer)
         For Each p As Integer In ports
             Post(32772, p, 0)
@@ -46,6 +67,15 @@ Public Class ConfigJobsTests
         Application.DoEvents()
         Assert.Equal("Licenses count: 0", f.lblLicTitle.Text)
         Assert.False(BaseSystemExists)
+    End Sub
+
+    <Fact>
+    Public Sub AddLicenseShowsTheRefusalWithItsErrorText()
+        Dim f As New frmDigiLab
+        f.GetType().GetField("activationToolForm", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, Pridelio.ActivationTool.ActivationToolForm.CreateActivationToolInstance(f, Nothing))
+        Dim sText As String = AnswerMessageBox(DialogResult.OK, Sub() Run(f, "ucbtnAddLicense_Click", f.ucbtnAddLicense, EventArgs.Empty))
+        Assert.Contains("Activating license failed!  Error code 500", sText)
+        Assert.Contains(GetErrorText(500), sText)
     End Sub
 
     <Fact>
@@ -138,7 +168,12 @@ Public Class ConfigJobsTests
         GROUP.cGroupMembers("1").bSelfAccess = True
         UI.lOperModeInConfigFile = OPERMODE_AALAB
         UI.lComNumber = 4
+        ' The media unit's share: its temp files go; the absent units 2 to 4 have none.
+        Dim sTemp As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "share", "temp")).FullName
+        IO.File.WriteAllText(IO.Path.Combine(sTemp, "rec.tmp"), "")
+        MSUNew.Exists = True : MSUNew.Drive = IO.Path.Combine(Folder, "share")
         Assert.True(Run(Main, "SaveConfigFileItems"))
+        Assert.Empty(IO.Directory.GetFiles(sTemp))
         UI.lOperModeInConfigFile = 0 : UI.lComNumber = 0
         Assert.True(PopulateStudents(CONFIG_FILE_FULL_PATHNAME))
         SetOperatingMode(CONFIG_FILE_FULL_PATHNAME)
@@ -150,6 +185,29 @@ Public Class ConfigJobsTests
         Assert.Equal(15 * Main.picStudent(1).Left, GROUP.cGroupMembers("1").lPosLeft)
         Assert.Equal(OPERMODE_AALAB, UI.lOperModeInConfigFile)
         Assert.Equal(4, UI.lComNumber)
+    End Sub
+
+    <Fact>
+    Public Sub ExitWithUnsavedChangesAsksAndCancelKeepsTheProgramOpen()
+        FindWorkstations(1, 2)
+        ' Moving the window by its frame is an unsaved change.
+        Run(Main, "imgBorderLeft_MouseDown", Main.imgBorderLeft, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Run(Main, "imgBorderLeft_MouseMove", Main.imgBorderLeft, New MouseEventArgs(MouseButtons.Left, 1, 45, 35, 0))
+        Assert.True(UI.bAppInfoChanged)
+        ' Yes (after a save) and No end the process (End); Cancel keeps it open.
+        Dim sText As String = AnswerMessageBox(DialogResult.Cancel, Sub() Run(Main, "CloseProgram"))
+        Assert.Contains("Save before exiting?", sText)
+        Assert.False(Main.IsDisposed)
+        Assert.False(IO.File.Exists(CONFIG_FILE_FULL_PATHNAME))
+    End Sub
+
+    <Fact>
+    Public Sub CtrlClickOnHelpOpensSystemInfo()
+        Run(Main, "frmDigiLab_KeyDown", Main, New KeyEventArgs(Keys.Control Or Keys.ControlKey))
+        Run(Main, "picHelp_Click", Main.picHelp, EventArgs.Empty)
+        Dim info As frmSystemInfo = Application.OpenForms.OfType(Of frmSystemInfo)().Single()
+        Assert.Equal(CStr(New IO.FileInfo(Application.ExecutablePath).LastWriteTime), info.lblBuildDate.Text)
+        info.Close()
     End Sub
 
     <Fact>
