@@ -13,6 +13,75 @@ Partial Friend Class frmDigiLab
     Implements IServerControl
     Implements LocalLogger
 
+    ''' <summary>
+    ''' The start of the classroom window, which frmSplashScreen shows once the licence request is
+    ''' answered: language and settings, the windows and objects that the jobs use, Lab100.ECF
+    ''' (operating mode, units, seats, sources), the seats, and the system manager on its own
+    ''' thread.
+    ''' </summary>
+    Private Sub frmDigiLab_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Dim lValue, lPosX, lPosY As Integer
+        Me.KeyPreview = True
+        CONFIG_FILE_FULL_PATHNAME = getCOMMON_DOC_DIR() & "\Lab100.ECF"
+        TRANSLATION.LangListBranch = "Software\Pridelio\Lab\Lab100"
+        GetApplicationCommonSettingInteger(REGVAL_DEFAULTLANGUAGE, lValue, 1)
+        TRANSLATION.DefaultLanguage = lValue
+
+        fMenu = New frmMenu
+        fHelpMenu = New frmMenu
+        fSeatingPlanMenu = New frmMenu
+        fMessages = New frmMessages
+        mnuStudentCall = New MenuItem("", AddressOf mnuStudentCall_Click)
+        mnuPrivateDiscussion = New MenuItem("", AddressOf mnuPrivateDiscussion_Click)
+        mnuRemoveFromGroup = New MenuItem("", AddressOf mnuRemoveFromGroup_Click)
+        cmenuStudent = New ContextMenu(New MenuItem() {mnuStudentCall, mnuPrivateDiscussion, mnuRemoveFromGroup})
+        m_ilstCursors = New SortedList
+        m_ilstCursors.Add("Answer", GetCursorFromImage(imgICOAnswer.Image))
+        m_ilstCursors.Add("GroupSelect", GetCursorFromImage(imgICOGroupSelect.Image))
+        m_ilstCursors.Add("MoveWindow", GetCursorFromImage(imgICOMoveWindow.Image))
+        m_ilstCursors.Add("NoSelection", GetCursorFromImage(imgICONoSelection.Image))
+        m_ilstCursors.Add("SelectSource", GetCursorFromImage(imgICOSource.Image))
+        _penNew = New Pen(Color.Black)
+        del_thumbnailInvoker = AddressOf RefreshThumbnails
+        ' An organisation-local multicast group; GetNextMulticastAddress fills in the last digit.
+        m_strMulticastFormat = "239.255.100.{0}"
+
+        ' The settings; with teacher login on they are read again for the teacher who logs in.
+        GetRegistryEntries()
+        If UI.bLoginEnabled Then ShowLoginWindow() : GetRegistryEntries()
+        ' Where MoveAllWindows last left the window.
+        If GetIntegerValueFromIniFile("Lab\Lab100\Settings", "MainWindowX", lPosX, True) And GetIntegerValueFromIniFile("Lab\Lab100\Settings", "MainWindowY", lPosY, True) Then PlaceWindowByScreen(Me, lPosX, lPosY)
+
+        ' The window that smPassWindowHandle gives the system manager for its messages.
+        hWND_EVENT_RECEIVER = Me.Handle.ToInt32
+        GetScreenSize(CONFIG_FILE_FULL_PATHNAME)
+        GetIconSize(CONFIG_FILE_FULL_PATHNAME)
+        GetAppInfo(CONFIG_FILE_FULL_PATHNAME)
+        SetOperatingMode(CONFIG_FILE_FULL_PATHNAME)
+        SetCOMPort(CONFIG_FILE_FULL_PATHNAME)
+        SetMSUParameters(CONFIG_FILE_FULL_PATHNAME)
+        PopulateStudents(CONFIG_FILE_FULL_PATHNAME)
+        SetProgramSources(CONFIG_FILE_FULL_PATHNAME)
+        SetVideoSources(CONFIG_FILE_FULL_PATHNAME)
+        GetSeatingPlans()
+
+        ' Seat sizes in twips (a 46 x 39 pixel seat).
+        DEFAULT_STUDENTPIC_WIDTH = 690
+        DEFAULT_STUDENTPIC_HEIGHT = 585
+        DEFAULT_STUDENTNAME_LABEL_WIDTH = 800
+        SetCaptions()
+        UpdateClassroom()
+        RefreshStudentIcons(-1)
+        ' No PC student has connected yet.
+        SetPCOperationsGUIEnabled(False)
+        RegisterCDEvents(Me.Handle)
+
+        StartSysmanStartingThread()
+        ' The CU watchdog, and the default session's third condition (CheckPortsList sets the others).
+        timerPortCheck.Enabled = True
+        LoadDefaultSessionForAnUser()
+    End Sub
+
     Public Sub frmDigiLab_Shown(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Shown
 
         APPLOG.WriteLine("Main form shown")
