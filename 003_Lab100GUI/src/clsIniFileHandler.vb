@@ -65,13 +65,14 @@ Friend Class clsIniFileHandler
     End Function
 
     ''' <summary>
-    ''' The value of key in section, or "" when either is missing. Surrounding quotes are removed.
+    ''' The value of key in section, or Nothing when either is missing (the readers of modFileIO test
+    ''' for Nothing). Surrounding quotes are removed.
     ''' </summary>
     Public Function GetValue(ByVal sSection As String, ByVal sKey As String) As String
         Dim lEnd As Integer
         Dim i As Integer = FindKey(sSection, sKey, lEnd)
         Dim sValue As String
-        If i < 0 Then Return ""
+        If i < 0 Then Return Nothing
         sValue = m_cLines(i).Substring(m_cLines(i).IndexOf("="c) + 1).Trim()
         If sValue.Length >= 2 AndAlso sValue.StartsWith("""") AndAlso sValue.EndsWith("""") Then
             sValue = sValue.Substring(1, sValue.Length - 2)
