@@ -585,8 +585,8 @@ Friend Class frmConvertBG
                 If Not FolderExists(sTrackFolder & "\" & sFolderName) Then
                     APPLOG.WriteLine("4")
                     bResult = CreateFolder(sTrackFolder & "\" & sFolderName)
-                    m_sCollectedFilesfolder = sTrackFolder & "\" & sFolderName
                 End If
+                m_sCollectedFilesfolder = sTrackFolder & "\" & sFolderName
             Else
                 bResult = True
                 m_sCollectedFilesfolder = sTrackFolder
@@ -651,9 +651,8 @@ Friend Class frmConvertBG
             If UI.iDefaultSaveFormat = UI.lBackgroundCollectionDestFileType Then
                 If Not FolderExists(sTrackFolder & "\" & sFolderName) Then
                     bResult = CreateFolder(sTrackFolder & "\" & sFolderName)
-                    m_sCollectedFilesfolder = sTrackFolder & "\" & sFolderName
-
                 End If
+                m_sCollectedFilesfolder = sTrackFolder & "\" & sFolderName
             Else
                 bResult = True
                 m_sCollectedFilesfolder = sTrackFolder

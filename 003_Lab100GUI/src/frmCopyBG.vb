@@ -269,7 +269,7 @@ RETRY:
             With fFileSelection
                 .FolderSelectionWindow = True
                 .FileType = 1
-                .Show(Me)
+                .ShowDialog(Me)
             End With
             fFileSelection.Close()
             fFileSelection.Dispose()

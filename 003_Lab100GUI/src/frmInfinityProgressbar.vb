@@ -29,7 +29,8 @@ Friend Class frmInfinityProgressbar
         ' The form is borderless, so Width equals its 328-pixel client width.
         Me.lblTitle.Width = Me.Width ' just to fit the form
 
-        str = My.Application.Info.DirectoryPath & "\cane.gif"
+        ' Joined by the system's separator: the image loader takes no "\" for "/" here.
+        str = IO.Path.Combine(My.Application.Info.DirectoryPath, "cane.gif")
         ' Image.FromFile throws if cane.gif is missing beside the executable, and keeps the file
         ' open while the image lives.
         PictureBox1.Image = Image.FromFile(str)

@@ -42,6 +42,13 @@ Public Class frmMessages
         Next
     End Sub
 
+    Public Sub New()
+        InitializeComponent()
+        Init()
+        ' SendMessageTo invokes on this window, which gets messages before it is first shown.
+        CreateHandle()
+    End Sub
+
 #End Region
 
 

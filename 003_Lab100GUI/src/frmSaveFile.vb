@@ -567,6 +567,9 @@ Friend Class frmSaveFile
             Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
             eventArgs.Cancel = Cancel
+            ' A later background copy's messages must not reach this closed window.
+            If AudioConvert.CodecConvert.m_audioconvertmessage IsNot Nothing AndAlso AudioConvert.CodecConvert.m_audioconvertmessage.Target Is Me Then AudioConvert.CodecConvert.m_audioconvertmessage = Nothing
+            If AudioConvert.Converter.m_audioconvertmessage IsNot Nothing AndAlso AudioConvert.Converter.m_audioconvertmessage.Target Is Me Then AudioConvert.Converter.m_audioconvertmessage = Nothing
         End Sub
 
 

@@ -250,7 +250,6 @@ Friend Class frmTestFiles
     Private Sub ucBtnSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucBtnSave.Click
         Dim clfile As clsFile = New clsFile
 
-        Me.DialogResult = Global.System.Windows.Forms.DialogResult.OK
         ' The previous destination type is kept before it is overwritten.
         m_idefSaveType = UI.lBackgroundCollectionDestFileType
         UI.lBackgroundCollectionDestFileType = m_FileType
@@ -264,6 +263,8 @@ Friend Class frmTestFiles
         Else
             SaveFiles()
         End If
+        ' Set last: Mono closes a modal form (FormClosed clears the session) as soon as it is set.
+        Me.DialogResult = Global.System.Windows.Forms.DialogResult.OK
     End Sub
 
 	''' <summary>
