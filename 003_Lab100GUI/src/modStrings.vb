@@ -770,7 +770,7 @@ Module modStrings
     ' should be taken from here otherwise some old features might
     ' not compile and the old method names might interfere with the
     ' implementation of new features using new method names.
-    Public METHOD_NAME_AP_EXAM As String
+    Public METHOD_NAME_AP_EXAM As String = "AP Exam"
 
     ' ACTIVITY NAMES
     Public Const METHOD_NAME_LISTENING_COMPREHENSION As Short = 11000
