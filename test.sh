@@ -41,7 +41,7 @@ for p in "${projects[@]}"; do
   name=$(basename "$p"); name=${name%.*}
   dll=$(dirname "$p")/bin/Release/net48/$name.dll
   xml=$(mktemp)
-  (cd "$(dirname "$dll")" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -xml "$xml") || status=1
+  (cd "$(dirname "$dll")" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml") || status=1
   if grep -q '<assembly ' "$xml"; then
     passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))

@@ -60,11 +60,13 @@ Public Class OtherWindowsTests : Implements IDisposable
         Run(btn, "imgButton_MouseUp", btn.imgButton, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
     End Sub
 
-    ' Runs act on each modal window of type T that opens (until the returned timer is disposed).
+    ' Runs act on each modal window of type T that opens (until the returned timer is disposed),
+    ' once its Load is over: a Load's DoEvents lets the timer in before the window is filled.
     Private Shared Function OnOpen(Of T As Form)(ByVal act As Action(Of T), Optional ByVal ms As Integer = 50) As Timer
         Dim tm As New Timer With {.Interval = ms}
         Dim seen As New List(Of Form)
         AddHandler tm.Tick, Sub()
+                                If New StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Exit Sub
                                 For Each f As Form In Application.OpenForms
                                     If TypeOf f Is T AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                                         seen.Add(f)

@@ -32,13 +32,15 @@ Public Class StartTests : Implements IDisposable
         psi.EnvironmentVariables("LAB100_COMMON_DOCS") = Folder
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim p As Process = Process.Start(psi), err = p.StandardError.ReadToEndAsync()
-        ' The message box (caption "Lab100") waits for OK; the splash's caption is another.
-        Dim ok As Process = Process.Start("xdotool", "search --sync --name ^Lab100$ key --window %1 Return")
+        ' The message box (caption "Lab100") waits for OK; the splash's caption is another. Return
+        ' goes to it until the program ends: a key sent before the box takes input is lost.
+        Dim until As Date = Now.AddSeconds(90)
         Try
-            Assert.True(ok.WaitForExit(60000), "no licence message")
-            Assert.True(p.WaitForExit(30000), "the program did not end")
+            Do Until p.WaitForExit(1000) Or Now > until
+                Process.Start("xdotool", "search --name ^Lab100$ key --window %1 Return").WaitForExit(5000)
+            Loop
+            Assert.True(p.HasExited, "the program did not end")
         Finally
-            If Not ok.HasExited Then ok.Kill()
             If Not p.HasExited Then p.Kill()
         End Try
         Assert.Contains("validate LB090,LB100; refused with error 500", err.Result)
