@@ -35,20 +35,30 @@ for p in "${projects[@]}"; do
   dotnet build -c Release -nologo -v q "$p" || exit 1
 done
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# The session-window tests leave the program's globals (sessions, seats, menus) as a teacher
+# leaves them: that class runs in a runner of its own, the rest of its assembly in another.
+own=(Lab100GUI.Tests.MethodTests)
 passed=0 failed=0 status=0
-for p in "${projects[@]}"; do
-  case "$p" in tests/*) ;; *) continue ;; esac
-  name=$(basename "$p"); name=${name%.*}
-  dll=$(dirname "$p")/bin/Release/net48/$name.dll
+run() { # run <dir> <assembly> [runner filters]
+  local dir=$1 name=$2 xml; shift 2
   xml=$(mktemp)
-  (cd "$(dirname "$dll")" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml") || status=1
+  (cd "$dir" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml" "$@") || status=1
   if grep -q '<assembly ' "$xml"; then
     passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
   else
-    echo "$name: the runner ended without a result" >&2; failed=$((failed + 1))
+    echo "$name $*: the runner ended without a result" >&2; failed=$((failed + 1))
   fi
   rm -f "$xml"
+}
+for p in "${projects[@]}"; do
+  case "$p" in tests/*) ;; *) continue ;; esac
+  name=$(basename "$p"); name=${name%.*}
+  dir=$(dirname "$p")/bin/Release/net48
+  filters=()
+  for c in "${own[@]}"; do [[ $c == $name.* ]] && filters+=(-noclass "$c"); done
+  run "$dir" "$name" "${filters[@]}"
+  for c in "${own[@]}"; do [[ $c == $name.* ]] && run "$dir" "$name" -class "$c"; done
 done
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ] && exit $status || exit 1

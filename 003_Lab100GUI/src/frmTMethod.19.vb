@@ -97,7 +97,7 @@ Partial Friend Class frmTMethod
                             ' unique across all four groups; the first pair gets 1.
                             lPairID = lPairID + 1
 
-                            GROUP.cGroupMembers.Item(lNewID).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = lPairID
 
                             ' A partner remains only while i is below the last index; an odd-sized
                             ' group leaves its last drawn student alone.
@@ -114,14 +114,14 @@ Partial Friend Class frmTMethod
 
                                 ' Each student stores the partner's lStudentID plus one; a partner
                                 ' with lStudentID 4 gives 5.
-                                GROUP.cGroupMembers.Item(lNewID).lPairPosition = GROUP.cGroupMembers.Item(lOldID).lStudentID + 1
-                                GROUP.cGroupMembers.Item(lOldID).lPairPosition = GROUP.cGroupMembers.Item(lNewID).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lOldID)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lNewID)).lStudentID + 1
 
-                                GROUP.cGroupMembers.Item(lOldID).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairID = lPairID
                             Else
                                 ' The student left over in an odd-sized group gets pair ID 99
                                 ' instead of a shared ID.
-                                GROUP.cGroupMembers.Item(lNewID).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = 99
                             End If
                         Next
                     End If
@@ -137,7 +137,7 @@ Partial Friend Class frmTMethod
 
                             lPairID = lPairID + 1
 
-                            GROUP.cGroupMembers.Item(lNewID).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = lPairID
 
                             If i < UBound(vStudentR) Then
 
@@ -148,12 +148,12 @@ Partial Friend Class frmTMethod
                                 WriteShortName(.lblStudentName(lOldID).Text, .lblStudentPair(lNewID))
                                 WriteShortName(.lblStudentName(lNewID).Text, .lblStudentPair(lOldID))
 
-                                GROUP.cGroupMembers.Item(lNewID).lPairPosition = GROUP.cGroupMembers.Item(lOldID).lStudentID + 1
-                                GROUP.cGroupMembers.Item(lOldID).lPairPosition = GROUP.cGroupMembers.Item(lNewID).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lOldID)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lNewID)).lStudentID + 1
 
-                                GROUP.cGroupMembers.Item(lOldID).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairID = lPairID
                             Else
-                                GROUP.cGroupMembers.Item(lNewID).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = 99
                             End If
                         Next
                     End If
@@ -169,7 +169,7 @@ Partial Friend Class frmTMethod
 
                             lPairID = lPairID + 1
 
-                            GROUP.cGroupMembers.Item(lNewID).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = lPairID
 
                             If i < UBound(vStudentP) Then
 
@@ -180,12 +180,12 @@ Partial Friend Class frmTMethod
                                 WriteShortName(.lblStudentName(lOldID).Text, .lblStudentPair(lNewID))
                                 WriteShortName(.lblStudentName(lNewID).Text, .lblStudentPair(lOldID))
 
-                                GROUP.cGroupMembers.Item(lNewID).lPairPosition = GROUP.cGroupMembers.Item(lOldID).lStudentID + 1
-                                GROUP.cGroupMembers.Item(lOldID).lPairPosition = GROUP.cGroupMembers.Item(lNewID).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lOldID)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lNewID)).lStudentID + 1
 
-                                GROUP.cGroupMembers.Item(lOldID).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairID = lPairID
                             Else
-                                GROUP.cGroupMembers.Item(lNewID).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = 99
                             End If
                         Next
                     End If
@@ -200,7 +200,7 @@ Partial Friend Class frmTMethod
 
                             lPairID = lPairID + 1
 
-                            GROUP.cGroupMembers.Item(lNewID).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = lPairID
 
                             If i < UBound(v5) Then
 
@@ -211,12 +211,12 @@ Partial Friend Class frmTMethod
                                 WriteShortName(.lblStudentName(lOldID).Text, .lblStudentPair(lNewID))
                                 WriteShortName(.lblStudentName(lNewID).Text, .lblStudentPair(lOldID))
 
-                                GROUP.cGroupMembers.Item(lNewID).lPairPosition = GROUP.cGroupMembers.Item(lOldID).lStudentID + 1
-                                GROUP.cGroupMembers.Item(lOldID).lPairPosition = GROUP.cGroupMembers.Item(lNewID).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lOldID)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairPosition = GROUP.cGroupMembers.Item(CStr(lNewID)).lStudentID + 1
 
-                                GROUP.cGroupMembers.Item(lOldID).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(lOldID)).lPairID = lPairID
                             Else
-                                GROUP.cGroupMembers.Item(lNewID).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(lNewID)).lPairID = 99
                             End If
                         Next
                     End If
@@ -230,15 +230,15 @@ Partial Friend Class frmTMethod
                     If Not IsDBNull(vStudentA) Then
                         For i = 0 To UBound(vStudentA) Step 2
                             lPairID = lPairID + 1
-                            GROUP.cGroupMembers.Item(vStudentA(i)).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(vStudentA(i))).lPairID = lPairID
                             If i < UBound(vStudentA) Then
                                 WriteShortName(.lblStudentName(vStudentA(i + 1)).Text, .lblStudentPair(vStudentA(i)))
                                 WriteShortName(.lblStudentName(vStudentA(i)).Text, .lblStudentPair(vStudentA(i + 1)))
-                                GROUP.cGroupMembers.Item(vStudentA(i + 1)).lPairID = lPairID
-                                GROUP.cGroupMembers.Item(vStudentA(i)).lPairPosition = GROUP.cGroupMembers.Item(vStudentA(i + 1)).lStudentID + 1
-                                GROUP.cGroupMembers.Item(vStudentA(i + 1)).lPairPosition = GROUP.cGroupMembers.Item(vStudentA(i)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(vStudentA(i + 1))).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(vStudentA(i))).lPairPosition = GROUP.cGroupMembers.Item(CStr(vStudentA(i + 1))).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(vStudentA(i + 1))).lPairPosition = GROUP.cGroupMembers.Item(CStr(vStudentA(i))).lStudentID + 1
                             Else
-                                GROUP.cGroupMembers.Item(vStudentA(i)).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(vStudentA(i))).lPairID = 99
                             End If
                         Next
                     End If
@@ -248,15 +248,15 @@ Partial Friend Class frmTMethod
                     If Not IsDBNull(vStudentR) Then
                         For i = 0 To UBound(vStudentR) Step 2
                             lPairID = lPairID + 1
-                            GROUP.cGroupMembers.Item(vStudentR(i)).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(vStudentR(i))).lPairID = lPairID
                             If i < UBound(vStudentR) Then
                                 WriteShortName(.lblStudentName(vStudentR(i + 1)).Text, .lblStudentPair(vStudentR(i)))
                                 WriteShortName(.lblStudentName(vStudentR(i)).Text, .lblStudentPair(vStudentR(i + 1)))
-                                GROUP.cGroupMembers.Item(vStudentR(i + 1)).lPairID = lPairID
-                                GROUP.cGroupMembers.Item(vStudentR(i)).lPairPosition = GROUP.cGroupMembers.Item(vStudentR(i + 1)).lStudentID + 1
-                                GROUP.cGroupMembers.Item(vStudentR(i + 1)).lPairPosition = GROUP.cGroupMembers.Item(vStudentR(i)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(vStudentR(i + 1))).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(vStudentR(i))).lPairPosition = GROUP.cGroupMembers.Item(CStr(vStudentR(i + 1))).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(vStudentR(i + 1))).lPairPosition = GROUP.cGroupMembers.Item(CStr(vStudentR(i))).lStudentID + 1
                             Else
-                                GROUP.cGroupMembers.Item(vStudentR(i)).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(vStudentR(i))).lPairID = 99
                             End If
                         Next
                     End If
@@ -264,15 +264,15 @@ Partial Friend Class frmTMethod
                     If Not IsDBNull(vStudentP) Then
                         For i = 0 To UBound(vStudentP) Step 2
                             lPairID = lPairID + 1
-                            GROUP.cGroupMembers.Item(vStudentP(i)).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(vStudentP(i))).lPairID = lPairID
                             If i < UBound(vStudentP) Then
                                 WriteShortName(.lblStudentName(vStudentP(i + 1)).Text, .lblStudentPair(vStudentP(i)))
                                 WriteShortName(.lblStudentName(vStudentP(i)).Text, .lblStudentPair(vStudentP(i + 1)))
-                                GROUP.cGroupMembers.Item(vStudentP(i + 1)).lPairID = lPairID
-                                GROUP.cGroupMembers.Item(vStudentP(i)).lPairPosition = GROUP.cGroupMembers.Item(vStudentP(i + 1)).lStudentID + 1
-                                GROUP.cGroupMembers.Item(vStudentP(i + 1)).lPairPosition = GROUP.cGroupMembers.Item(vStudentP(i)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(vStudentP(i + 1))).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(vStudentP(i))).lPairPosition = GROUP.cGroupMembers.Item(CStr(vStudentP(i + 1))).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(vStudentP(i + 1))).lPairPosition = GROUP.cGroupMembers.Item(CStr(vStudentP(i))).lStudentID + 1
                             Else
-                                GROUP.cGroupMembers.Item(vStudentP(i)).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(vStudentP(i))).lPairID = 99
                             End If
                         Next
                     End If
@@ -280,15 +280,15 @@ Partial Friend Class frmTMethod
                     If Not IsDBNull(v5) Then
                         For i = 0 To UBound(v5) Step 2
                             lPairID = lPairID + 1
-                            GROUP.cGroupMembers.Item(v5(i)).lPairID = lPairID
+                            GROUP.cGroupMembers.Item(CStr(v5(i))).lPairID = lPairID
                             If i < UBound(v5) Then
                                 WriteShortName(.lblStudentName(v5(i + 1)).Text, .lblStudentPair(v5(i)))
                                 WriteShortName(.lblStudentName(v5(i)).Text, .lblStudentPair(v5(i + 1)))
-                                GROUP.cGroupMembers.Item(v5(i + 1)).lPairID = lPairID
-                                GROUP.cGroupMembers.Item(v5(i)).lPairPosition = GROUP.cGroupMembers.Item(v5(i + 1)).lStudentID + 1
-                                GROUP.cGroupMembers.Item(v5(i + 1)).lPairPosition = GROUP.cGroupMembers.Item(v5(i)).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(v5(i + 1))).lPairID = lPairID
+                                GROUP.cGroupMembers.Item(CStr(v5(i))).lPairPosition = GROUP.cGroupMembers.Item(CStr(v5(i + 1))).lStudentID + 1
+                                GROUP.cGroupMembers.Item(CStr(v5(i + 1))).lPairPosition = GROUP.cGroupMembers.Item(CStr(v5(i))).lStudentID + 1
                             Else
-                                GROUP.cGroupMembers.Item(v5(i)).lPairID = 99
+                                GROUP.cGroupMembers.Item(CStr(v5(i))).lPairID = 99
                             End If
                         Next
                     End If
