@@ -10,7 +10,7 @@ Imports System.Windows.Forms
 Public Class MethodTests : Implements IDisposable
 
     Private Shared ReadOnly SysmanLog As String = CStr(GetType(MainWindowTests).GetField("SysmanLog", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing))
-    Private Shared ReadOnly Main As frmDigiLab = CType(GetType(MainWindowTests).GetMethod("Started", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), frmDigiLab)
+    Friend Shared ReadOnly Main As frmDigiLab = CType(GetType(MainWindowTests).GetMethod("Started", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), frmDigiLab)
 
     Shared Sub New()
         ' The window's Load loads the language table from PATH_APP, which Started sets to the
@@ -25,15 +25,15 @@ Public Class MethodTests : Implements IDisposable
         Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
     End Function
 
-    Private Shared Function Down() As MouseEventArgs
+    Friend Shared Function Down() As MouseEventArgs
         Return New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)
     End Function
 
-    Private Shared Function Sysman() As String
+    Friend Shared Function Sysman() As String
         Return If(IO.File.Exists(SysmanLog), IO.File.ReadAllText(SysmanLog), "")
     End Function
 
-    Private Shared Sub PickMenu(ByVal menu As frmMenu, ByVal key As String)
+    Friend Shared Sub PickMenu(ByVal menu As frmMenu, ByVal key As String)
         For i As Short = menu.lblMenuItem.LBound() To menu.lblMenuItem.UBound()
             If CStr(menu.lblMenuItem(i).Tag) = key Then Run(menu, "lblMenuItem_Click", menu.lblMenuItem(i), EventArgs.Empty) : Exit Sub
         Next
@@ -42,7 +42,7 @@ Public Class MethodTests : Implements IDisposable
 
     ' Runs the action while every modal message that it opens is answered with its first button;
     ' returns the messages' texts.
-    Private Shared Function Answering(ByVal action As Action) As String
+    Friend Shared Function Answering(ByVal action As Action) As String
         Dim seen As New Text.StringBuilder
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -76,27 +76,27 @@ Public Class MethodTests : Implements IDisposable
     End Function
 
     ' New Session (the main window's button), then All Students: the session window of the new session.
-    Private Shared Function NewSession() As frmTMethod
+    Friend Shared Function NewSession() As frmTMethod
         Run(Main, "picNewSession_Click", Main.picNewSession, EventArgs.Empty)
         Dim t As frmTMethod = UI.ActiveMethodForm
         Run(t, "ucBtnAllStudents_Click", t.ucBtnAllStudents, EventArgs.Empty)
         Return t
     End Function
 
-    Private Shared Sub ChooseActivity(ByVal t As frmTMethod, ByVal key As String)
+    Friend Shared Sub ChooseActivity(ByVal t As frmTMethod, ByVal key As String)
         Run(t, "txtActivityCombo_MouseDown", t.txtActivityCombo, Down())
         PickMenu(t.fActivityMenu, key)
     End Sub
 
     ' A key entry from a student's panel, as sysman.dll posts it to the main window.
-    Private Shared Sub KeyEntry(ByVal stud As clsStudent, ByVal entry As Integer)
+    Friend Shared Sub KeyEntry(ByVal stud As clsStudent, ByVal entry As Integer)
         Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32770, New IntPtr(stud.PortID + 256 * stud.DeviceID), New IntPtr(entry)))
     End Sub
 
     ' The sysman calls since the last look (the log stays whole for the other tests).
     Private Shared Seen As Integer
 
-    Private Shared Function Calls() As String
+    Friend Shared Function Calls() As String
         Dim s As String = Sysman()
         Dim news As String = s.Substring(Math.Min(Seen, s.Length))
         Seen = s.Length
@@ -118,7 +118,7 @@ Public Class MethodTests : Implements IDisposable
     ' The sysman log of whatever test ran before, restored afterwards.
     Private OtherLog As String = Environment.GetEnvironmentVariable("LAB100_SYSMAN_LOG")
 
-    Private Shared Function Method(ByVal key As String) As frmTMethod
+    Friend Shared Function Method(ByVal key As String) As frmTMethod
         Environment.SetEnvironmentVariable("LAB100_SYSMAN_LOG", SysmanLog)
         nMaxMSU = 1 : UI.lOperMode = 0
         If Session Is Nothing Then
