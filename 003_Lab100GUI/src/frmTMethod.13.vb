@@ -312,7 +312,7 @@ Partial Friend Class frmTMethod
                             Exit Select
                         End If
 
-                        Call set_MediaSource(m_ID, True)
+                        modMixer.MediaSource(m_ID) = True
 
                         ' Remembers the folder of the chosen file for the next dialog. For
                         ' example, "C:\Media\a.mp3" is stored as "C:\Media".
@@ -320,7 +320,7 @@ Partial Friend Class frmTMethod
 
                     Case 2
                         'Audio CD
-                        Call set_MediaSource(m_ID, True)
+                        modMixer.MediaSource(m_ID) = True
 
                         ' ShellExecute returns a value of 32 or less on failure. The second player
                         ' is tried only if the first fails, and the error window appears only if
@@ -346,7 +346,7 @@ Partial Friend Class frmTMethod
                 If Not node.Checked And IsNumeric(node.Tag) Then
                     Select Case node.Tag
                         Case 1, 2
-                            Call set_MediaSource(m_ID, False)
+                            modMixer.MediaSource(m_ID) = False
                     End Select
                 End If
             End If

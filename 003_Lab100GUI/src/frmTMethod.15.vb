@@ -79,7 +79,7 @@ Partial Friend Class frmTMethod
 
 
             ' SET MIXER
-            set_MediaSource(m_ID, False)
+            modMixer.MediaSource(m_ID) = False
         Else
 
             If m_bPlayMediaPlayer Then
@@ -93,7 +93,7 @@ Partial Friend Class frmTMethod
                 End If
 
                 ' SET MIXER
-                set_MediaSource(m_ID, True)
+                modMixer.MediaSource(m_ID) = True
 
 
                 ' 20050505
@@ -167,7 +167,7 @@ Partial Friend Class frmTMethod
                     m_lRetVal = smSetVideoForTeacher1(UI.cProgramSources.Item("ProgramSource_ELICE_MEDIA").lVideoSource)
                 End If
 
-                set_MediaSource(m_ID, False)
+                modMixer.MediaSource(m_ID) = False
 
                 ' READ RANGE SETTINGS (Old version: reading ini file, new version reading bookmarks from a file)
                 ' GET FILE NAME WITH EXTENSION CHANGED TO .BKM

@@ -494,7 +494,7 @@ Partial Friend Class frmTMethod
         Else
             'Disable STS
             frmDigiLab.b_STSActivity = False
-            Call set_MediaSource(m_ID, False)
+            modMixer.MediaSource(m_ID) = False
 
             ' These checks are separate, so 17 becomes 18 and not 20. The replay check below can
             ' still override the state with 11.

@@ -35,7 +35,7 @@ Partial Friend Class frmTMethod
 			frmDigiLab.m_bCDPlayerInUse = False
 			' The media source connection is dropped for all but CD and media file. The CD and
 			' teacher PC branches turn it back on.
-			If m_oSes.ProgSourceName <> "ProgramSource_CD_AUDIO" And m_oSes.ProgSourceName <> "ProgramSource_MEDIA_FILE" Then Call set_MediaSource(m_ID, False)
+			If m_oSes.ProgSourceName <> "ProgramSource_CD_AUDIO" And m_oSes.ProgSourceName <> "ProgramSource_MEDIA_FILE" Then modMixer.MediaSource(m_ID) = False
 
 			Select Case m_oSes.ProgSourceName
 				Case "ProgramSource_NONE"
@@ -111,7 +111,7 @@ Partial Friend Class frmTMethod
 						' audio is switched to the CD line.
 						fCDPlayer.StartCD()
 						Call ucBtnFileOptions_Click(ucBtnFileOptions, Nothing)
-						Call set_MediaSource(m_ID, True)
+						modMixer.MediaSource(m_ID) = True
 						If bConnect = True Then
 							sm_Set_SessionAudioSource(m_oSes.lSessionID, UI.cProgramSources("ProgramSource_CD_AUDIO").LineID)
 							If UI.bIsVDSystemConfigured = True Then m_lRetVal = smSetVideoForTeacher1(UI.cProgramSources("ProgramSource_CD_AUDIO").lVideoSource)
@@ -124,10 +124,10 @@ Partial Friend Class frmTMethod
 						End If
 					End If
 				Case "ProgramSource_TEACHER_PC"
-					Call set_MediaSource(m_ID, True)
+					modMixer.MediaSource(m_ID) = True
 					Call sm_Set_SessionAudioSource(m_oSes.lSessionID, UI.cProgramSources("ProgramSource_TEACHER_PC").LineID)
 					If UI.bIsVDSystemConfigured = True Then m_lRetVal = smSetVideoForTeacher1(UI.cProgramSources("ProgramSource_TEACHER_PC").lVideoSource)
-					Call set_MediaSource(m_ID, True)
+					modMixer.MediaSource(m_ID) = True
 					.lblFile.Text = UI.cProgramSources("ProgramSource_TEACHER_PC").sName
 				Case "ProgramSource_STUDENT"
 					' The audio stays on the NONE line until a student is picked through the

@@ -121,10 +121,6 @@ Partial Module modSystemManager
 	''' </summary>
 	Public Declare Function loadWav Lib "sysman.dll" Alias "?loadWav@@YGJJ@Z" (ByVal sFileName As String) As Integer
 	''' <summary>
-	''' Switches the teacher PC's sound card in or out as the session's program source.
-	''' </summary>
-	Public Declare Function set_MediaSource Lib "sysman.dll" Alias "?set_MediaSource@@YGJJJ@Z" (ByVal lSessionID As Integer, ByVal bOn As Boolean) As Integer
-	''' <summary>
 	''' Synchronises the MSU with device ID lDeviceID (1-3: MSU2-MSU4) with the master unit.
 	''' </summary>
 	Public Declare Function my_smSync Lib "sysman.dll" Alias "?smSync@@YGJJ@Z" (ByVal lDeviceID As Integer) As Integer
