@@ -56,8 +56,28 @@ Partial Class clsStudent
 
     Public VolLeft As Integer
     Public VolRight As Integer
-    Public VolLeftTemp As Integer
-    Public VolRightTemp As Integer
+
+    ''' <summary>
+    ''' The volumes as the recorder window steps them: the seat's own volumes under the names that
+    ''' window uses, so a step starts from the volume shown.
+    ''' </summary>
+    Public Property VolLeftTemp() As Integer
+        Get
+            Return VolLeft
+        End Get
+        Set(ByVal Value As Integer)
+            VolLeft = Value
+        End Set
+    End Property
+
+    Public Property VolRightTemp() As Integer
+        Get
+            Return VolRight
+        End Get
+        Set(ByVal Value As Integer)
+            VolRight = Value
+        End Set
+    End Property
 
     Public IsPCStudent As Boolean
     Public PCStudent As ClientEntry
@@ -136,22 +156,22 @@ Partial Class clsStudent
     End Sub
 
     ''' <summary>
-    ''' Takes the volumes chosen in the recorder window into use.
+    ''' The volumes chosen in the recorder window are the seat's own (VolLeftTemp); this logs them.
     ''' </summary>
     Public Sub SendVolume()
-        VolLeft = VolLeftTemp
-        VolRight = VolRightTemp
         APPLOG.WriteLine("Student " & lStudentID & " volume L=" & VolLeft & " R=" & VolRight)
     End Sub
 
     ''' <summary>
     ''' Sets the transport state from the key letter that the unit (or the console) reports:
-    ''' B rewind, R record, P play, F fast forward, S stop; any other letter clears it.
+    ''' R rewind, C record, E record-plus, P play, F fast forward, S stop (the letters of the
+    ''' recorder keys and of clsSession.MasterRecState); any other letter clears it.
     ''' </summary>
     Public Sub UpdateStudRecState(ByVal sKey As String, ByVal bFromConsole As Boolean)
         Select Case UCase(sKey)
-            Case "B" : StudRecState = 1
-            Case "R" : StudRecState = 2
+            Case "R" : StudRecState = 1
+            Case "C" : StudRecState = 2
+            Case "E" : StudRecState = 4
             Case "P" : StudRecState = 8
             Case "F" : StudRecState = 16
             Case "S" : StudRecState = 32

@@ -17,12 +17,12 @@ Partial Module modMain
     Public Const SHCNF_IDLIST As Integer = &H0
 
     ' Seat states of the intercom lists (clsStudent.lStudentState / lStudentStateOld), drawn as in
-    ' modGraphics: 0 normal, 1 active, 2 speaking, 8 intercom.
+    ' modGraphics.RefreshStudentIcons: 0 normal, 1 active, 2 speaking, 7 intercom.
     Public Const eSTUDENT_NOTHING As Integer = 0
     Public Const eSTUDENT_IDLE As Integer = 0
     Public Const eSTUDENT_AUTHORIZED As Integer = 1
     Public Const eSTUDENT_CONNECT As Integer = 2
-    Public Const eSTUDENT_BREAK As Integer = 8
+    Public Const eSTUDENT_BREAK As Integer = 7
     Public Const eERR_NO_ERROR As Integer = 0
 
     ' States of frmTMethod.UpdateActivityButton and the Tag of ucBtnFileOptions
