@@ -38,14 +38,17 @@ runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 # The session-window tests leave the program's globals (sessions, seats, menus) as a teacher
 # leaves them: that class runs in a runner of its own, the rest of its assembly in another.
 own=(Lab100GUI.Tests.MethodTests Lab100GUI.Tests.SourceRecorderTests Lab100GUI.Tests.StudentPanelTests)
-passed=0 failed=0 status=0
+passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]
   local dir=$1 name=$2 xml; shift 2
   xml=$(mktemp)
-  (cd "$dir" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml" "$@") || status=1
+  # The result is the runner's report: Mono may still end it with an error from a finalizer of a
+  # window that a test left open, after the report is written.
+  (cd "$dir" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml" "$@")
   if grep -q '<assembly ' "$xml"; then
     passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+    failed=$((failed + $(grep -o 'errors="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
   else
     echo "$name $*: the runner ended without a result" >&2; failed=$((failed + 1))
   fi
@@ -61,4 +64,4 @@ for p in "${projects[@]}"; do
   for c in "${own[@]}"; do [[ $c == $name.* ]] && run "$dir" "$name" -class "$c"; done
 done
 echo "$passed passed, $failed failed"
-[ "$failed" -eq 0 ] && exit $status || exit 1
+[ "$failed" -eq 0 ]
