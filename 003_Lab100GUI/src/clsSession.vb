@@ -14,10 +14,10 @@ Friend Class clsSession
         SESSION_STOPPED = 0
         SESSION_ARMED = 1
         SESSION_PAUSE_BLOCK_REC = 2
-        SESSION_RESUME_BLOCK_REC = 3
+        SESSION_ON = 3
         SESSION_BLOCK_REC = 4
         SESSION_RESUME = 5
-        SESSION_ON = 6
+        SESSION_RESUME_BLOCK_REC = 6
     End Enum
 
     '- Config

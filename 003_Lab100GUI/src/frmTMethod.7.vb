@@ -349,7 +349,8 @@ Partial Friend Class frmTMethod
 
 
     ''' <summary>
-    ''' Same flow as getGEPTBatchCode, but with the exam-code flag set and a different prompt.
+    ''' Same flow as getGEPTBatchCode, but with the exam-code flag set and a different prompt; the
+    ''' code is read back for the students' ID postfix (frmDigiLab.AddAPExamPostfix).
     ''' </summary>
     Private Sub getAPEXAMCode()
 
@@ -372,6 +373,8 @@ Partial Friend Class frmTMethod
             .Location = frmDigiLab.GetClassroomCenterLocationToForm(fInputbox)
 
             .ShowDialog(Me)
+
+            frmDigiLab.APExamCode = .StrValue
 
         End With
 
