@@ -36,8 +36,14 @@ for p in "${projects[@]}"; do
 done
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 # The session-window tests leave the program's globals (sessions, seats, menus) as a teacher
-# leaves them: that class runs in a runner of its own, the rest of its assembly in another.
-own=(Lab100GUI.Tests.MethodTests Lab100GUI.Tests.SourceRecorderTests Lab100GUI.Tests.StudentPanelTests Lab100GUI.Tests.ExamTests)
+# leaves them: each of these classes runs in a runner of its own, the rest of its assembly in another.
+own=(
+  Lab100GUI.Tests.MethodTests
+  Lab100GUI.Tests.SourceRecorderTests
+  Lab100GUI.Tests.StudentPanelTests
+  Lab100GUI.Tests.ExamTests
+  Lab100GUI.Tests.LibraryTests
+)
 passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]
   local dir=$1 name=$2 xml; shift 2

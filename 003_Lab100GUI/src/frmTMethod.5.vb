@@ -206,7 +206,7 @@ Partial Friend Class frmTMethod
                 APPLOG.WriteLine("-> smCreateFixed(0, " & m_oSes.lSessionID & ")")
                 m_lRetVal = smCreateFixed(0, m_oSes.lSessionID)
                 If m_lRetVal <> 0 Then frmDigiLab.ShowDLLErrorWindow(ERR_FUNC & "smCreateFixed(0," & m_oSes.lSessionID & ")" & ERR_CANNOT_CONTINUE, False, "")
-                If sActivityType Is sActivityNames(13) Then
+                If sActivitykey = CStr(11013) Then
                     m_oSes.ActivityType = 2016
                 Else
                     m_oSes.ActivityType = 2017

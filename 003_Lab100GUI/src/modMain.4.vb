@@ -177,7 +177,7 @@ Partial Module modMain
 		
 	End Function
 	
-	Public Function GetStudentByPortID(ByRef lPortID As Integer, ByRef lDeviceID As Integer) As clsStudent
+	Public Function GetStudentByPortID(ByVal lPortID As Integer, ByVal lDeviceID As Integer) As clsStudent
 		
 		Dim retVal As clsStudent
 		Dim oStudent As clsStudent

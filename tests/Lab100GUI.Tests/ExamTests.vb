@@ -255,11 +255,6 @@ Public Class ExamTests : Implements IDisposable
         CancelCollect()
     End Sub
 
-    Private Shared Sub AnswerFileDialog(ByVal dlg As Form, ByVal path As String)
-        dlg.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path
-        dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
-    End Sub
-
     ' Runs the action while Mono's file dialog gets the path.
     Private Shared Sub WithFile(ByVal path As String, ByVal action As Action)
         Using tm As New Timer With {.Interval = 100}

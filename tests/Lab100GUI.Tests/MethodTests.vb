@@ -104,7 +104,7 @@ Public Class MethodTests : Implements IDisposable
     End Function
 
     ' One session window for the tests: its students are all the main window's free seats.
-    Private Shared Session As frmTMethod
+    Friend Shared Session As frmTMethod
 
     ' Behind the licence: an LB100 licence with the media unit feature (Lab90 offers fewer activities).
     Public Sub Dispose() Implements IDisposable.Dispose

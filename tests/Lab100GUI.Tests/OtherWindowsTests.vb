@@ -249,12 +249,6 @@ Public Class OtherWindowsTests : Implements IDisposable
         End Try
     End Sub
 
-    ' Types a full path into the name box of Mono's file dialog and presses its Save/Open button.
-    Private Shared Sub AnswerFileDialog(ByVal dlg As Form, ByVal path As String)
-        dlg.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path
-        dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
-    End Sub
-
     <Fact>
     Public Sub J5SaveCopiesTheSessionsMasterTrackWhereTheTeacherSaysAndAddsWav()
         Dim ses As clsSession = RecordSession()

@@ -113,7 +113,7 @@ Public Class StudentPanelTests
     ' Exit Session; the session window of the next test is a new one.
     Private Shared Function ExitSession(ByVal t As frmTMethod, ByVal iButton As Integer, ByVal sFile As String) As String
         Dim seen As String = AnsweringGrading(iButton, sFile, Sub() Run(t, "ucBtnExitSession_Click", t.ucBtnExitSession, EventArgs.Empty))
-        If Not UI.cSessions.Contains(CStr(t.SessionID)) Then GetType(MethodTests).GetField("Session", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        If Not UI.cSessions.Contains(CStr(t.SessionID)) Then MethodTests.Session = Nothing
         Return seen
     End Function
 
