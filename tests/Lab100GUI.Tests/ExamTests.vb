@@ -55,6 +55,7 @@ Public Class ExamTests : Implements IDisposable
         Dim seen As New Text.StringBuilder, n As Integer
         Dim t As New Timer With {.Interval = 30}
         AddHandler t.Tick, Sub()
+                               If InALoad() Then Exit Sub
                                Dim w As frmTMethod = UI.ActiveMethodForm
                                If w IsNot Nothing AndAlso w.timerTEM4.Enabled AndAlso Field(w, "m_lTEM4Duration") < Field(w, "m_lTEM4TimerSec") - 1 Then
                                    seen.Append("wait" & Field(w, "m_lTEM4TimerSec") & "|")

@@ -36,7 +36,7 @@ Public Class LibraryTests : Implements IDisposable
         Dim seen As New List(Of Form)
         Using tm As New Timer With {.Interval = 50}
             AddHandler tm.Tick, Sub()
-                                    If New StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Exit Sub
+                                    If InALoad() Then Exit Sub
                                     For Each f As Form In Application.OpenForms
                                         If TypeOf f Is T AndAlso f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then seen.Add(f) : act(CType(f, T)) : Exit For
                                     Next f

@@ -46,6 +46,7 @@ Public Class MethodTests : Implements IDisposable
         Dim seen As New Text.StringBuilder
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
+                               If InALoad() Then Exit Sub
                                For Each f As Form In Application.OpenForms
                                    If TypeOf f Is frmCollect AndAlso f.Visible AndAlso CBool(f.GetType().GetField("m_bImJustAFake", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)) Then
                                        seen.Append("fake collect|")

@@ -66,7 +66,7 @@ Public Class OtherWindowsTests : Implements IDisposable
         Dim tm As New Timer With {.Interval = ms}
         Dim seen As New List(Of Form)
         AddHandler tm.Tick, Sub()
-                                If New StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Exit Sub
+                                If InALoad() Then Exit Sub
                                 For Each f As Form In Application.OpenForms
                                     If TypeOf f Is T AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                                         seen.Add(f)

@@ -27,7 +27,7 @@ Public Class SourceRecorderTests
     Private Shared Sub Answering(ByVal path As String, ByVal action As Action)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               If New StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Exit Sub
+                               If InALoad() Then Exit Sub
                                For Each f As Form In Application.OpenForms
                                    If f.GetType().Name = "DialogForm" AndAlso f.Visible Then
                                        f.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path

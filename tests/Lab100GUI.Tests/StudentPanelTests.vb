@@ -64,7 +64,7 @@ Public Class StudentPanelTests
         Dim done As New List(Of Form)
         Dim tm As New Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
-                                If New StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Exit Sub
+                                If InALoad() Then Exit Sub
                                 For Each f As Form In Application.OpenForms
                                     If Not f.Modal Or Not f.Visible Or done.Contains(f) Then Continue For
                                     done.Add(f)
