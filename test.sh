@@ -43,6 +43,7 @@ own=(
   Lab100GUI.Tests.StudentPanelTests
   Lab100GUI.Tests.ExamTests
   Lab100GUI.Tests.LibraryTests
+  Lab100GUI.Tests.ClassroomCallTests
 )
 passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]
