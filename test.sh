@@ -44,6 +44,7 @@ own=(
   Lab100GUI.Tests.ExamTests
   Lab100GUI.Tests.LibraryTests
   Lab100GUI.Tests.ClassroomCallTests
+  Lab100GUI.Tests.MainMenuTests
 )
 passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]
