@@ -45,6 +45,7 @@ own=(
   Lab100GUI.Tests.LibraryTests
   Lab100GUI.Tests.ClassroomCallTests
   Lab100GUI.Tests.MainMenuTests
+  Lab100GUI.Tests.StudentFilesTests
 )
 passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]

@@ -41,6 +41,7 @@ public class Treeview : TreeView
         /// <summary>Opens the tree down to the folder and selects it (or the deepest folder of it that exists).</summary>
         public void SelectNodeByPath(string path)
         {
+            path = Folders.Native(path);
             TreeNode found = null;
             foreach (TreeNode root in Nodes)
             {
