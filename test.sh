@@ -46,6 +46,7 @@ own=(
   Lab100GUI.Tests.ClassroomCallTests
   Lab100GUI.Tests.MainMenuTests
   Lab100GUI.Tests.StudentFilesTests
+  Lab100GUI.Tests.PcStudentTests
 )
 passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]

@@ -390,7 +390,7 @@ Friend Class frmScreenMenuSession
 
         If (pBtn.ButtonState = True) Then
             frmDigiLab.ScreenJobSession = Session
-            frmDigiLab.m_lMode = 8
+            frmDigiLab.m_lMode = IIf(Session = 99, 7, 8)
             frmDigiLab.BringToFront()
             picbtnScreenToStudents.Enabled = False
             picbtnThumbnails.Enabled = False
@@ -455,10 +455,10 @@ Friend Class frmScreenMenuSession
                     ' All three must stay identical or the delete misses the copy.
                     Copy(openFileDialog1.FileName, frmDigiLab.StudentMediaPath & "\\temp\\." & TempFile)
 
-                    ' Only PC students in this menu's session are sent the file. If none match,
-                    ' the file is copied and deleted with no launch.
+                    ' Only PC students in this menu's session (99: the classroom) are sent the file.
+                    ' If none match, the file is copied and deleted with no launch.
                     For Each student As clsStudent In GROUP.cGroupMembers
-                        If student.IsPCStudent And student.lSessionID = Session Then
+                        If student.IsPCStudent And (student.lSessionID = Session Or Session = 99) Then
 
                                 ' Students get the original file name for display and the temp
                                 ' path for the content.

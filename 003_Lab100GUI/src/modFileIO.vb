@@ -869,7 +869,7 @@ Module modFileIO
             End If
 
             sValue = IniFile.GetValue(CONF_SECTION_APP, CONF_KEY_CLASSROOMNAME)
-            If sValue <> ERRSTRING_VALUENOTFOUND Then
+            If sValue IsNot Nothing Then
                 CLASSROOMNAME = sValue
             End If
         End If

@@ -4,7 +4,7 @@
 // IServerControl when a student connects (HELLO), changes seat (ID), asks whom it may write to
 // (PARTNERS), writes a message (MSG) or goes away, each from the thread that serves that student; and
 // every call that the program makes on a student's IDataOutputCallback is sent to that student as one
-// line (Wire.cs).
+// line (Wire.cs); GetThumbnail waits for the student's answer, a picture of its screen (THUMBNAIL).
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -130,6 +130,10 @@ namespace CommunicationPlatform
                         {
                             ctl.SendMessageTo(conn.Id, f[1], f[2]);
                         }
+                        else if (f[0] == "THUMBNAIL")
+                        {
+                            conn.Answer(f.Length > 1 ? f[1] : "");
+                        }
                         else if (f[0] == "PARTNERS")
                         {
                             var reply = new List<string> { "PARTNERS" };
@@ -208,8 +212,33 @@ namespace CommunicationPlatform
             public string GetName() { return Name; }
             public long GetUniqueID() { return UniqueId; }
 
-            /// <summary>No screen is captured here: a blank image of the asked size.</summary>
-            public Bitmap GetThumbnail(int width, int height) { return new Bitmap(width, height); }
+            private readonly object thumbnailSync = new object();
+            private string thumbnail;
+
+            internal void Answer(string png)
+            {
+                lock (thumbnailSync)
+                {
+                    thumbnail = png;
+                    Monitor.PulseAll(thumbnailSync);
+                }
+            }
+
+            /// <summary>The student's screen of the asked size, as the student sends it (a PNG in
+            /// base64); a student that sends none within 5 seconds fails the call.</summary>
+            public Bitmap GetThumbnail(int width, int height)
+            {
+                lock (thumbnailSync)
+                {
+                    thumbnail = null;
+                    Send("GetThumbnail", width.ToString(), height.ToString());
+                    if (thumbnail == null) Monitor.Wait(thumbnailSync, 5000);
+                    if (string.IsNullOrEmpty(thumbnail)) throw new IOException("PC student " + Name + " sent no picture of its screen");
+                    using (var ms = new MemoryStream(Convert.FromBase64String(thumbnail)))
+                    using (Image image = Image.FromStream(ms))
+                        return new Bitmap(image);
+                }
+            }
 
             public void SetID(int id) { Id = id; Send("SetID", id.ToString()); }
             public void SetName(string name) { Name = name; Send("SetName", name); }

@@ -1,7 +1,8 @@
 // A stand-in PC student, in place of the student program of the lab's PCs that the real CommunicationPlatform
 // serves. It connects to the stand-in server (stubs/CommunicationPlatform) on 127.0.0.1, port
 // LAB100_PC_SERVER_PORT (default 47100), waiting until the teacher program has started it, and prints
-// every call that the teacher program makes on it. It only prints: it opens, plays and launches nothing.
+// every call that the teacher program makes on it. It only prints: it opens, plays and launches nothing;
+// asked for a thumbnail, it sends a picture of the screen (X display) it runs on.
 //
 //   mono PcStudent.exe [id [name [unique-id]]]
 //     id         seat number as the teacher program counts it (first seat = 1; default 1)
@@ -13,11 +14,14 @@
 //     partners          ask whom this student may write to
 //     quit              leave
 using System;
+using System.Drawing;
+using System.Drawing.Imaging;
 using System.IO;
 using System.Net;
 using System.Net.Sockets;
 using System.Text;
 using System.Threading;
+using System.Windows.Forms;
 using CommunicationPlatform;
 
 namespace PcStudent
@@ -60,6 +64,7 @@ namespace PcStudent
                     else
                     {
                         Console.WriteLine("<- " + f[0] + "(" + string.Join(", ", f, 1, f.Length - 1) + ")");
+                        if (f[0] == "GetThumbnail") Send("THUMBNAIL", Thumbnail(int.Parse(f[1]), int.Parse(f[2])));
                     }
                 }
             }
@@ -104,6 +109,28 @@ namespace PcStudent
                 else if (line == "partners") Send("PARTNERS");
                 else if (line == "quit") Environment.Exit(0);
                 else if (line.Length > 0) Console.WriteLine("Commands: id N | msg KEY: TEXT | partners | quit");
+            }
+        }
+
+        /// <summary>This computer's screen scaled to width x height, a PNG in base64; "" when there is
+        /// no screen to take.</summary>
+        private static string Thumbnail(int width, int height)
+        {
+            try
+            {
+                Rectangle bounds = Screen.PrimaryScreen.Bounds;
+                using (var screen = new Bitmap(bounds.Width, bounds.Height))
+                using (var ms = new MemoryStream())
+                {
+                    using (Graphics g = Graphics.FromImage(screen)) g.CopyFromScreen(bounds.Location, Point.Empty, bounds.Size);
+                    using (var small = new Bitmap(screen, width, height)) small.Save(ms, ImageFormat.Png);
+                    return Convert.ToBase64String(ms.ToArray());
+                }
+            }
+            catch (Exception ex)
+            {
+                Console.WriteLine("No picture of the screen: " + ex.Message);
+                return "";
             }
         }
 
