@@ -31,21 +31,6 @@ Public Class LibraryTests : Implements IDisposable
         IO.File.WriteAllText(IO.Path.Combine(root, "Intro.wav"), "")
     End Sub
 
-    ' Runs the action while act answers each modal window of type T that it opens, once its Load is over.
-    Private Shared Sub Answer(Of T As Form)(ByVal act As Action(Of T), ByVal action As Action)
-        Dim seen As New List(Of Form)
-        Using tm As New Timer With {.Interval = 50}
-            AddHandler tm.Tick, Sub()
-                                    If InALoad() Then Exit Sub
-                                    For Each f As Form In Application.OpenForms
-                                        If TypeOf f Is T AndAlso f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then seen.Add(f) : act(CType(f, T)) : Exit For
-                                    Next f
-                                End Sub
-            tm.Start()
-            action()
-        End Using
-    End Sub
-
     ' Each test's session ends as MethodTests ends its own: Exit Session (no window is left to
     ' the runner's end, where the finalizers of open windows fail). Tracks that a failed test left
     ' uncollected open the collect form, which the teacher cancels.

@@ -14,11 +14,6 @@ Public Class MainMenuTests
         Return MethodTests.Run(o, name, args)
     End Function
 
-    ' A left click released on a picture button, as Lab100PicButton takes it.
-    Private Shared Sub Press(ByVal btn As Lab100PicButton)
-        Run(btn, "imgButton_MouseUp", btn.imgButton, MethodTests.Down())
-    End Sub
-
     ' Runs the action while act answers the first window of type T that opens, once its Load is over.
     Private Shared Sub Opening(Of T As Form)(ByVal act As Action(Of T), ByVal action As Action)
         Dim done As Boolean

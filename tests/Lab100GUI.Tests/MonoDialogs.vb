@@ -1,5 +1,7 @@
+Imports System.Reflection
 Imports System.Windows.Forms
 
+' What the tests do as a teacher does on the program's windows under Mono.
 Friend Module MonoDialogs
 
     ' True inside a window's Load: a Load's DoEvents lets a test's timer in before the window is
@@ -12,6 +14,26 @@ Friend Module MonoDialogs
     Friend Sub AnswerFileDialog(ByVal dlg As Form, ByVal path As String)
         dlg.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path
         dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
+    End Sub
+
+    ' A left click released on a picture button, as Lab100PicButton takes it.
+    Friend Sub Press(ByVal btn As Lab100PicButton)
+        GetType(Lab100PicButton).GetMethod("imgButton_MouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(btn, {btn.imgButton, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+    End Sub
+
+    ' Runs the action while act answers each modal window of type T that it opens, once its Load is over.
+    Friend Sub Answer(Of T As Form)(ByVal act As Action(Of T), ByVal action As Action)
+        Dim seen As New List(Of Form)
+        Using tm As New Timer With {.Interval = 50}
+            AddHandler tm.Tick, Sub()
+                                    If InALoad() Then Exit Sub
+                                    For Each f As Form In Application.OpenForms
+                                        If TypeOf f Is T AndAlso f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then seen.Add(f) : act(CType(f, T)) : Exit For
+                                    Next f
+                                End Sub
+            tm.Start()
+            action()
+        End Using
     End Sub
 
 End Module

@@ -55,11 +55,6 @@ Public Class OtherWindowsTests : Implements IDisposable
         o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
     End Sub
 
-    ' A left click released on a picture button, as Lab100PicButton takes it.
-    Private Shared Sub Press(ByVal btn As Lab100PicButton)
-        Run(btn, "imgButton_MouseUp", btn.imgButton, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
-    End Sub
-
     ' Runs act on each modal window of type T that opens (until the returned timer is disposed),
     ' once its Load is over: a Load's DoEvents lets the timer in before the window is filled.
     Private Shared Function OnOpen(Of T As Form)(ByVal act As Action(Of T), Optional ByVal ms As Integer = 50) As Timer

@@ -137,11 +137,6 @@ Public Class PcStudentTests : Implements IDisposable
         Return Application.OpenForms.OfType(Of frmScreenMenu)().Last()
     End Function
 
-    ' A left click released on a picture button, as Lab100PicButton takes it.
-    Private Shared Sub Press(ByVal btn As Lab100PicButton)
-        MethodTests.Run(btn, "imgButton_MouseUp", btn.imgButton, MethodTests.Down())
-    End Sub
-
     Private Shared Sub ClickSeat(ByVal index As Short)
         MethodTests.Run(Main, "picStudent_MouseDown", Main.picStudent(index), MethodTests.Down())
     End Sub

@@ -31,11 +31,6 @@ Public Class SettingsTests
         o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
     End Sub
 
-    ' A left click released on a picture button, as Lab100PicButton takes it.
-    Private Shared Sub Press(ByVal btn As Lab100PicButton)
-        Run(btn, "imgButton_MouseUp", btn.imgButton, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
-    End Sub
-
     <Fact>
     Public Sub MySettingsOkStoresWhatTheProgramReadsBack()
         Dim f As New frmSettings

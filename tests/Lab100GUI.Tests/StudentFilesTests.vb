@@ -14,26 +14,6 @@ Public Class StudentFilesTests
         Return MethodTests.Run(o, name, args)
     End Function
 
-    ' A left click released on a picture button, as Lab100PicButton takes it.
-    Private Shared Sub Press(ByVal btn As Lab100PicButton)
-        Run(btn, "imgButton_MouseUp", btn.imgButton, MethodTests.Down())
-    End Sub
-
-    ' Runs the action while each modal window of type T that opens is handed to act once.
-    Private Shared Sub Answer(Of T As Form)(ByVal act As Action(Of T), ByVal action As Action)
-        Dim seen As New List(Of Form)
-        Using tm As New Timer With {.Interval = 50}
-            AddHandler tm.Tick, Sub()
-                                    If InALoad() Then Exit Sub
-                                    For Each f As Form In Application.OpenForms
-                                        If TypeOf f Is T AndAlso f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then seen.Add(f) : act(CType(f, T)) : Exit For
-                                    Next f
-                                End Sub
-            tm.Start()
-            action()
-        End Using
-    End Sub
-
     ' The teacher opens the main menu and picks the item of the text key.
     Private Shared Sub MainMenu(ByVal key As Integer)
         nMaxMSU = 1
