@@ -26,12 +26,10 @@ Public Class ClassroomCallTests : Implements IDisposable
         Return Global.Lab100_GUI.My.MyProject.Forms.frmTab
     End Function
 
-    Private Shared ReadOnly SysmanLog As String = CStr(GetType(MainWindowTests).GetField("SysmanLog", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing))
-
     ' A free classroom on an LB100 licence with a media unit, every seat connected; the sysman log
     ' that MethodTests.Calls reads.
     Public Sub New()
-        Environment.SetEnvironmentVariable("LAB100_SYSMAN_LOG", SysmanLog)
+        Environment.SetEnvironmentVariable("LAB100_SYSMAN_LOG", MethodTests.SysmanLog)
         nMaxMSU = 1 : UI.lOperMode = 0
         Dispose()
         Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32822, IntPtr.Zero, IntPtr.Zero))

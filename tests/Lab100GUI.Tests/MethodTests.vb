@@ -9,7 +9,7 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class MethodTests : Implements IDisposable
 
-    Private Shared ReadOnly SysmanLog As String = CStr(GetType(MainWindowTests).GetField("SysmanLog", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing))
+    Friend Shared ReadOnly SysmanLog As String = CStr(GetType(MainWindowTests).GetField("SysmanLog", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing))
     Friend Shared ReadOnly Main As frmDigiLab = CType(GetType(MainWindowTests).GetMethod("Started", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), frmDigiLab)
 
     Shared Sub New()

@@ -10,6 +10,16 @@ Friend Module MonoDialogs
         Return New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad")
     End Function
 
+    ' Lets the program's windows and timers run until done holds or ms have passed; whether it holds.
+    Friend Function WaitFor(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 10000) As Boolean
+        Dim sw As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Do Until done() OrElse sw.ElapsedMilliseconds > ms
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return done()
+    End Function
+
     ' Types a full path into the name box of Mono's file dialog and presses its Save/Open button.
     Friend Sub AnswerFileDialog(ByVal dlg As Form, ByVal path As String)
         dlg.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = path

@@ -157,11 +157,7 @@ Public Class OtherWindowsTests : Implements IDisposable
                                                           Press(m.ucPicBtnOK)
                                                       End Sub)
             Global.Lab100_GUI.My.MyProject.Forms.frmDigiLab.StartBackgroundConverting(1)
-            Dim until As Date = Now.AddSeconds(60)
-            Do While shown Is Nothing And Now < until
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
+            WaitFor(Function() shown IsNot Nothing, 60000)
         End Using
         Assert.Equal(ses.sStudentTrackFolder & "\WMA\", shown)
         Assert.Equal({"Student3.WMA", "Student4.WMA"}, IO.Directory.GetFiles(wma).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n).ToArray())
@@ -203,11 +199,7 @@ Public Class OtherWindowsTests : Implements IDisposable
             AddHandler f.SavingFinished, Sub(ByRef id As Integer) finished = True
             f.CopyBG = bg
             f.Show()
-            Dim until As Date = Now.AddSeconds(30)
-            Do Until finished Or Now > until
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
+            WaitFor(Function() finished, 30000)
             f.Close()
             Assert.True(finished, "the copier did not finish")
             Assert.Equal(ses.sStudentTrackFolder & "\", bg.FolderCopyTo)
@@ -390,11 +382,7 @@ Public Class OtherWindowsTests : Implements IDisposable
         Try
             Assert.True(seen("Joined classroom Lab"))
             Dim seat As clsStudent = CType(GROUP.cGroupMembers(1), clsStudent)
-            Dim until As Date = Now.AddSeconds(10)
-            Do Until seat.IsPCStudent Or Now > until
-                Application.DoEvents()
-            Loop
-            Assert.True(seat.IsPCStudent)
+            Assert.True(WaitFor(Function() seat.IsPCStudent))
             ' the student writes to the teacher; the chat window shows it and echoes it back
             pc.StandardInput.WriteLine("msg Teacher: hello")
             Assert.True(seen(" >> hello"))

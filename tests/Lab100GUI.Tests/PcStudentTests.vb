@@ -41,7 +41,7 @@ Public Class PcStudentTests : Implements IDisposable
         For Each pc As PcStudent In Students
             pc.Quit()
         Next
-        Wait(Function() Not Main.IsTherePCStudents() And Main.UnassignedPCStudents.Count = 0)
+        WaitFor(Function() Not Main.IsTherePCStudents() And Main.UnassignedPCStudents.Count = 0, 20000)
         CommunicationPlatform.Server.Stop()
         ' a session ends as the teacher ends it
         If MethodTests.Session IsNot Nothing Then MethodTests.Answering(Sub() MethodTests.Run(MethodTests.Session, "ucBtnExitSession_Click", MethodTests.Session.ucBtnExitSession, EventArgs.Empty))
@@ -49,15 +49,6 @@ Public Class PcStudentTests : Implements IDisposable
         nMaxMSU = 0
         bHybridMode = Licence(0) : nMaxClientsHybrid = Licence(1)
     End Sub
-
-    Private Shared Function Wait(ByVal done As Func(Of Boolean)) As Boolean
-        Dim until As Date = Now.AddSeconds(20)
-        Do Until done() OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return done()
-    End Function
 
     ''' <summary>The stand-in PC student: its printout and its input.</summary>
     Private Class PcStudent
@@ -78,11 +69,11 @@ Public Class PcStudentTests : Implements IDisposable
         End Sub
 
         Function Seen(ByVal s As String) As Boolean
-            Return Wait(Function()
-                            SyncLock Out
-                                Return Out.ToString().Contains(s)
-                            End SyncLock
-                        End Function)
+            Return WaitFor(Function()
+                               SyncLock Out
+                                   Return Out.ToString().Contains(s)
+                               End SyncLock
+                           End Function, 20000)
         End Function
 
         Overrides Function ToString() As String
@@ -107,7 +98,7 @@ Public Class PcStudentTests : Implements IDisposable
         Dim pc As New PcStudent(id & " " & name)
         Students.Add(pc)
         Dim seat As clsStudent = GROUP.cGroupMembers(CStr(id - 1))
-        Assert.True(Wait(Function() seat.IsPCStudent AndAlso seat.sStudentName = name), name & " not seated")
+        Assert.True(WaitFor(Function() seat.IsPCStudent AndAlso seat.sStudentName = name, 20000), name & " not seated")
         Return pc
     End Function
 
@@ -122,11 +113,11 @@ Public Class PcStudentTests : Implements IDisposable
         ' the student moves to seat 3; seat 2 gets its number back
         pc.Send("id 3")
         Dim two As clsStudent = GROUP.cGroupMembers("1"), three As clsStudent = GROUP.cGroupMembers("2")
-        Assert.True(Wait(Function() three.IsPCStudent And Not two.IsPCStudent))
+        Assert.True(WaitFor(Function() three.IsPCStudent And Not two.IsPCStudent, 20000))
         Assert.Equal({"2", "Pia"}, {two.sStudentName, three.sStudentName})
         ' it leaves: the seat and the toolbar are as before
         pc.Quit()
-        Assert.True(Wait(Function() Not three.IsPCStudent))
+        Assert.True(WaitFor(Function() Not three.IsPCStudent, 20000))
         Assert.Equal("3", three.sStudentName)
         Assert.False(Main.picScreenMenu.Visible Or Main.ucbtnMessaging.Visible)
     End Sub

@@ -55,15 +55,6 @@ Public Class SourceRecorderTests
                         End Sub)
     End Sub
 
-    Private Shared Function WaitFor(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 10000) As Boolean
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        Do Until done() OrElse sw.ElapsedMilliseconds > ms
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
-
     ' A media unit file of the lesson, with its bookmark file as the recorder saves it: ten
     ' entries, 99999 where none is set.
     Private Shared Function Lesson(ByVal ParamArray counts() As Integer) As String
