@@ -426,7 +426,7 @@ Partial Friend Class frmDigiLab
 
 #Region "QTTS Sync"
     Sub MSU_Sync_modal()
-        If UI.lOperMode = 8 Then
+        If UI.lOperMode = 8 And (MSU2.Exists Or MSU3.Exists Or MSU4.Exists) Then
 
             Dim sStudentList As String
             sStudentList = ""
@@ -474,7 +474,7 @@ Partial Friend Class frmDigiLab
     Sub MSU_Sync_NoMessageWindow()
 
         'Synced devices and persons will be set on hold
-        If UI.lOperMode = 8 Then
+        If UI.lOperMode = 8 And (MSU2.Exists Or MSU3.Exists Or MSU4.Exists) Then
             Dim sec As Short
             Dim sStudentList As String
             sStudentList = ""
@@ -505,7 +505,7 @@ Partial Friend Class frmDigiLab
 #End Region
 
     Sub MSU_Sync()
-        If UI.lOperMode = 8 Then
+        If UI.lOperMode = 8 And (MSU2.Exists Or MSU3.Exists Or MSU4.Exists) Then
             Dim sec As Short
             Dim sStudentList As String
             sStudentList = ""

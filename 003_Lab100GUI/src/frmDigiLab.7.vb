@@ -284,6 +284,10 @@ Partial Friend Class frmDigiLab
         lblAllCall.Text = TRANSLATION.text(10515, "")
         lblRecStatuses.Text = TRANSLATION.text(10640, "") ' Recording statuses
         lblHelp.Text = TRANSLATION.text(10584, "") 'Help
+        ucbtnMessaging.Caption = TRANSLATION.text(TEXT_MESSAGING, "")
+        SetButtonProperties(ucbtnMessaging, 1250)
+        ucbtnFileArea.Caption = TRANSLATION.text(TEXT_FILEAREA, "")
+        SetButtonProperties(ucbtnFileArea, 1250)
         ToolTip1.SetToolTip(picMinimize, TRANSLATION.text(10610, "")) 'Minimize
         ToolTip1.SetToolTip(picClose, TRANSLATION.text(10542, "")) 'Close program
         ToolTip1.SetToolTip(imgMainMenuPic, TRANSLATION.text(10608, "")) 'main menu open

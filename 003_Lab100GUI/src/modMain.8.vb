@@ -73,23 +73,11 @@ Partial Module modMain
     Public lStudentsLCD As String
 
     ''' <summary>
-    ''' Writes a diagnostic line to the log; 0 when written.
+    ''' Shows a diagnostic line in the classroom window's event viewer (Shift+F12); 0 when shown.
     ''' </summary>
     Public Function display_string(ByVal sText As String) As Integer
-        If APPLOG Is Nothing Then Return 1
-        APPLOG.WriteLine(sText)
+        frmDigiLab.txtEventViewer.AppendText(sText & vbCrLf)
         Return 0
     End Function
-
-    ''' <summary>
-    ''' Brings the status bar of the active session to the front and refreshes its texts.
-    ''' </summary>
-    Public Sub UpdateStatusBar(ByVal sActiveTab As String)
-        Dim oBar As frmStatusBar
-        For Each oBar In UI.cStatusBars
-            oBar.StayOnTop = (CStr(oBar.m_ID) = sActiveTab)
-        Next oBar
-        SetStatusTexts()
-    End Sub
 
 End Module

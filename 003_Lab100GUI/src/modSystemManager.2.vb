@@ -123,7 +123,24 @@ Partial Module modSystemManager
 	''' <summary>
 	''' Synchronises the MSU with device ID lDeviceID (1-3: MSU2-MSU4) with the master unit.
 	''' </summary>
-	Public Declare Function my_smSync Lib "sysman.dll" Alias "?smSync@@YGJJ@Z" (ByVal lDeviceID As Integer) As Integer
+	Public Declare Function smSync Lib "sysman.dll" Alias "?smSync@@YGJJ@Z" (ByVal lDeviceID As Integer) As Integer
+
+	''' <summary>
+	''' smSync, with the unit's sync marked in progress until the unit reports it done (32846).
+	''' </summary>
+	Public Function my_smSync(ByVal lDeviceID As Integer) As Integer
+		Select Case lDeviceID
+			Case 0
+				MSU_1_sync_progress = True
+			Case 1
+				MSU_2_sync_progress = True
+			Case 2
+				MSU_3_sync_progress = True
+			Case 3
+				MSU_4_sync_progress = True
+		End Select
+		Return smSync(lDeviceID)
+	End Function
 
 	''' <summary>
 	''' Creates the self-access seats in the library, as smCreateStudents does for the others.

@@ -80,6 +80,18 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub J13EachSessionsStatusBarStandsUnderTheSessionWindowClearOfTheToolbar()
+        Dim a As frmTMethod = SessionOf(0), b As frmTMethod = SessionOf(1)
+        Dim bars() As frmStatusBar = {UI.cStatusBars(CStr(a.SessionID)), UI.cStatusBars(CStr(b.SessionID))}
+        For Each sb As frmStatusBar In bars
+            Assert.True(sb.Visible)
+            Assert.False(sb.Bounds.IntersectsWith(Main.RectangleToScreen(Main.picNewSession.Bounds)))
+            Assert.False(sb.Bounds.IntersectsWith(b.Bounds))
+        Next
+        Assert.False(bars(0).Bounds.IntersectsWith(bars(1).Bounds))
+    End Sub
+
+    <Fact>
     Public Sub J8TheRightButtonOnAFreeSeatCallsTheStudentUntilItIsLetGo()
         Dim st As clsStudent = GROUP.cGroupMembers("1")
         Run(Main, "picStudent_MouseDown", Main.picStudent(1), Button(MouseButtons.Right))

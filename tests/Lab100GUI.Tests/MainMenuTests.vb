@@ -141,7 +141,7 @@ Public Class MainMenuTests
         tick()
         Assert.Contains("smGetUAPList()", MethodTests.Calls())
         Dim log As String = IO.Path.Combine(APPLOG.FilePath, clsDayLog.GenerateLogFileName(APPLOG.NameBody))
-        Dim Misses = Function(f As String) Text.RegularExpressions.Regex.Matches(IO.File.ReadAllText(f), "CU PING ERROR").Count
+        Dim Misses = Function(f As String) Text.RegularExpressions.Regex.Matches(IO.File.ReadAllText(f), "CU response time >").Count
         Dim before As Integer = Misses(log)
         tick()
         Assert.Equal(before, Misses(log))
@@ -203,6 +203,11 @@ Public Class MainMenuTests
         Assert.True(st.bTeacherCall)
         Run(Main, "frmDigiLab_KeyDown", Main, New KeyEventArgs(Keys.F12 Or Keys.Shift))
         Assert.True(Main.txtEventViewer.Visible)
+        ' the units' answer to the watchdog's ping, and its next ping
+        Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32822, IntPtr.Zero, IntPtr.Zero))
+        Run(Main, "timerPortCheck_Tick", Main.timerPortCheck, EventArgs.Empty)
+        Assert.Contains("CU PING OK: ", Main.txtEventViewer.Text)
+        Assert.Contains("CU PING STARTED: ", Main.txtEventViewer.Text)
         Run(Main, "frmDigiLab_KeyDown", Main, New KeyEventArgs(Keys.F12 Or Keys.Shift))
         Assert.False(Main.txtEventViewer.Visible)
         st.bTeacherCall = False

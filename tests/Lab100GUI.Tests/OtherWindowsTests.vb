@@ -390,7 +390,7 @@ Public Class OtherWindowsTests : Implements IDisposable
             pc.StandardInput.WriteLine("partners")
             Assert.True(seen("Default Session:"))
             ' the teacher answers all from the chat window
-            Run(main, "ucbtnMessaging_Click", main.ucbtnMessaging, EventArgs.Empty)
+            Press(main.ucbtnMessaging)
             chat = Application.OpenForms.OfType(Of frmMessages)().Single()
             Assert.Contains(" >> hello", chat.txtMessages.Text)
             chat.txtMyMessage.Text = "welcome"

@@ -157,6 +157,28 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
+    Public Sub J13TheSyncWaitStaysUntilEveryUnitHasReportedAndTheMasterAloneHasNone()
+        UI.lOperMode = 8 : MSU2.Exists = True : MSU3.Exists = True
+        Try
+            Main.MSU_Sync()
+            Dim wait As frmSyncWait = Application.OpenForms.OfType(Of frmSyncWait)().Single(Function(f) f.Visible)
+            Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32846, New IntPtr(1), IntPtr.Zero))
+            Assert.True(wait.Visible)
+            Assert.False(Main.Enabled)
+            Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32846, New IntPtr(2), IntPtr.Zero))
+            Assert.False(wait.Visible)
+            Assert.True(Main.Enabled)
+            ' With the master unit alone there is no unit to wait for.
+            MSU2.Exists = False : MSU3.Exists = False
+            Main.MSU_Sync()
+            Assert.True(Main.Enabled)
+            Assert.DoesNotContain(Application.OpenForms.OfType(Of frmSyncWait)(), Function(f) f.Visible)
+        Finally
+            UI.lOperMode = 0 : MSU2.Exists = False : MSU3.Exists = False : Main.Enabled = True
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J13FileAreaButtonOpensTheStudentsMediaFolderOfTheEcf()
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "StudentFiles_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
@@ -169,7 +191,7 @@ Public Class StudentFilesTests
             Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
             ' As the window's Shown reads it in hybrid mode.
             Main.StudentMediaPath = GetStudentPath(IO.Path.Combine(dir, "Lab100.ECF"))
-            Run(Main, "ucbtnFileArea_Click", Main.ucbtnFileArea, EventArgs.Empty)
+            Press(Main.ucbtnFileArea)
             Dim opened As String = IO.Path.Combine(dir, "opened")
             Dim until As Date = Now.AddSeconds(10)
             While Not IO.File.Exists(opened) AndAlso Now < until
