@@ -44,6 +44,7 @@ Partial Friend Class frmDigiLab
             Else
                 .AddMenuItem(TRANSLATION.text(11364, ""), TRANSLATION.text(11364, ""), Not MSU.Exists, False, False)
             End If
+            .AddMenuItem(TRANSLATION.text(10739, ""), TRANSLATION.text(10739, ""), Not MSU.Exists, False, False)
             ' Properties is offered only to an admin, or when login is disabled.
             If (Teacher.Role = TEACHER_ROLE.ADMIN) Or (Not UI.bLoginEnabled) Then
                 If Not fProperties Is Nothing Then
@@ -84,6 +85,7 @@ Partial Friend Class frmDigiLab
                 .AddMenuItem(TRANSLATION.text(11356, ""), TRANSLATION.text(11356, ""), False, False, False)
             End If
 
+            .AddMenuItem(TRANSLATION.text(11121, ""), TRANSLATION.text(11121, ""), False, False, False)
             .AddMenuItem(TRANSLATION.text(10503, ""), TRANSLATION.text(10503, ""), False, False, False)
 
             .DisplayMenuItems(imgMainMenuPic, 0, 0, 0, 0)

@@ -61,8 +61,23 @@ Public Class MainMenuTests
     Public Sub J18ResetWindowPositionsFromTheMenuZeroesTheStoredPlaces()
         SetValueToIniFile("Lab\Lab100\Settings", "MonitorWindowX", 77, True)
         SetValueToIniFile("Lab\Lab100\Settings", "QuizGraphWindowY", 88, True)
-        MenuItem(11121)
+        StudentFilesTests.MainMenu(11121)
         Assert.Equal({0, 0}, {Setting("MonitorWindowX"), Setting("QuizGraphWindowY")})
+    End Sub
+
+    <Fact>
+    Public Sub J18SystemUsageFromTheMenuShowsTheUnitsHoursThenReadsTheTimers()
+        MSU.lPowerOnTime = 12 : MSU.lEliceConnectedTime = 3
+        Dim hours As String = Nothing, whileOpen As String = Nothing
+        MethodTests.Calls()
+        Opening(Of frmSystemUsage)(Sub(f)
+                                       hours = f.lblMSUPowerOnValue.Text & "/" & f.lblEliceConnectedValue.Text
+                                       whileOpen = MethodTests.Calls()
+                                       Press(f.ucPicBtnOK)
+                                   End Sub, Sub() StudentFilesTests.MainMenu(10739))
+        Assert.Equal("12/3", hours)
+        Assert.DoesNotContain("smMSUTimers", whileOpen)
+        Assert.Contains("smMSUTimers()", MethodTests.Calls())
     End Sub
 
     <Fact>

@@ -15,7 +15,7 @@ Public Class StudentFilesTests
     End Function
 
     ' The teacher opens the main menu and picks the item of the text key.
-    Private Shared Sub MainMenu(ByVal key As Integer)
+    Friend Shared Sub MainMenu(ByVal key As Integer)
         nMaxMSU = 1
         Run(Main, "imgMainMenuPic_MouseDown", Main.imgMainMenuPic, MethodTests.Down())
         MethodTests.PickMenu(Main.fMenu, TRANSLATION.text(key, ""))
