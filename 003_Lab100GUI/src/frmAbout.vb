@@ -259,9 +259,7 @@ Friend Class frmAbout
 	End Sub
 	
 	Private Sub ucPicBtnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnOK.Click
-		' The form is hidden, not closed, so the instance survives. Load does not run again, and
-		' the values shown stay as first loaded.
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	Private Sub ucPicBtnOK_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnOK.MouseMove

@@ -123,7 +123,7 @@ Friend Class frmCopyBG
             End If
             UI.ActiveSession.sStudentTrackFolder = m_sFolderCopyTo
         End If
-        ftestFileFolder.Hide()
+        ftestFileFolder.Close()
     End Sub
 
     Private Sub fFileExistsMessage_ButtonPressed(ByRef iButtonID As Short) Handles fFileExistsMessage.ButtonPressed

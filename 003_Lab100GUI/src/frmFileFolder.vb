@@ -4,7 +4,7 @@ Option Explicit On
 ''' <summary>
 ''' Asks for one value (the fixed file length in minutes). LoadWindow(title, prompt, default,
 ''' type, top, left) fills it and, when a top or left is given, centres it on that screen point;
-''' OK raises ButtonPressed with the typed text and the type it was opened with, then hides.
+''' OK closes it and raises ButtonPressed with the typed text and the type it was opened with.
 ''' </summary>
 Friend Class frmFileFolder
 	Inherits System.Windows.Forms.Form
@@ -67,7 +67,7 @@ Friend Class frmFileFolder
 			Beep()
 			Exit Sub
 		End If
-		Me.Hide()
+		Me.Close()
 		RaiseEvent ButtonPressed(sTargetName, m_lTargetType)
 	End Sub
 

@@ -5,7 +5,7 @@ Option Explicit On
 ''' Lets the teacher pick a folder. The caller sets Title and FolderName (the folder to start
 ''' from), calls LoadWindow and ShowDialog; OK raises FolderSelected with the picked folder, which
 ''' FolderName then also holds, and Cancel raises CancelPressed and sets CancelButtonPressed. The
-''' window hides itself before raising either event, so a handler may close or dispose it.
+''' window closes itself before raising either event, so a handler may close or dispose it.
 ''' </summary>
 Friend Class frmFolderSelection
 	Inherits System.Windows.Forms.Form
@@ -66,13 +66,13 @@ Friend Class frmFolderSelection
 		End If
 		FolderName = trvFolders.Path
 		m_bCancelButtonPressed = False
-		Me.Hide()
+		Me.Close()
 		RaiseEvent FolderSelected(FolderName)
 	End Sub
 
 	Private Sub ucPicBtnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnCancel.Click
 		m_bCancelButtonPressed = True
-		Me.Hide()
+		Me.Close()
 		RaiseEvent CancelPressed()
 	End Sub
 

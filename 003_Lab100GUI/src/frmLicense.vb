@@ -53,7 +53,7 @@ Friend Class frmLicense
 	End Sub
 
 	Private Sub ucPicBtnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnOK.Click
-		Me.Hide()
+		Me.Close()
 	End Sub
 
 	Private Sub lblTitle_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseDown

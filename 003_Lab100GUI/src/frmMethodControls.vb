@@ -7,7 +7,7 @@ Option Explicit On
 ''' caller fills the my_ fields and copies them back in its ButtonPressed handler; from a method
 ''' window the options are those of the active session, and OK writes them to the session and
 ''' the system manager. lLeft, lTop and lWidth place the window (a width of 0 keeps its own).
-''' OK raises ButtonPressed(0) and Cancel ButtonPressed(1), after the window has hidden itself;
+''' OK raises ButtonPressed(0) and Cancel ButtonPressed(1), after the window has closed itself;
 ''' Cancel leaves the my_ fields as they were.
 ''' </summary>
 Friend Class frmMethodControls
@@ -146,12 +146,12 @@ Friend Class frmMethodControls
 			End If
 		End If
 
-		Me.Hide()
+		Me.Close()
 		RaiseEvent ButtonPressed(0)
 	End Sub
 
 	Private Sub ucPicBtnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnCancel.Click
-		Me.Hide()
+		Me.Close()
 		RaiseEvent ButtonPressed(1)
 	End Sub
 

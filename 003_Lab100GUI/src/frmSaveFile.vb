@@ -93,7 +93,7 @@ Friend Class frmSaveFile
         End Set
     End Property
     ''' <summary>
-    ''' Saves each tagged file in UI.cFiles in turn, then hides the window. Results come back
+    ''' Saves each tagged file in UI.cFiles in turn, then closes the window. Results come back
     ''' through UI.TestFileSavingState.
     ''' </summary>
     Public Sub StartSaving()
@@ -440,13 +440,13 @@ Friend Class frmSaveFile
         If m_bInterrupted Then m_bContinueDummyLoop = False
         ' Keeps the window up until the last copy or conversion reports back; copyWav, CNV_FINISH,
         ' Cancel and the demo timer clear the flag. After an interruption the loop is skipped and
-        ' the window hides at once.
+        ' the window closes at once.
         Do While m_bContinueDummyLoop
             Application.DoEvents()
             Sleep(50)
         Loop
         timerDemo.Enabled = False
-        Me.Hide()
+        Me.Close()
         oFile = Nothing
     End Sub
     Private Sub Convert_OnMessage(msg As Integer, param As Integer)

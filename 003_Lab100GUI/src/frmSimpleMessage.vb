@@ -273,7 +273,7 @@ Friend Class frmSimpleMessage
 	End Sub
 	
     Private Sub ucPicBtnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnCancel.Click
-        Me.Hide()
+        If Modal Then Close() Else Hide()
         m_ClickedButtonIndex = 1
         RaiseEvent ButtonPressed(1)
     End Sub
@@ -283,9 +283,9 @@ Friend Class frmSimpleMessage
 	End Sub
 	
     Private Sub ucPicBtnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucPicBtnOK.Click
-        ' The form is hidden and the index is set before the event is raised, so handlers see
-        ' both.
-        Me.Hide()
+        ' The form is closed (hidden when shown modelessly) and the index is set before the event
+        ' is raised, so handlers see both.
+        If Modal Then Close() Else Hide()
         m_ClickedButtonIndex = 0
         RaiseEvent ButtonPressed(0)
     End Sub

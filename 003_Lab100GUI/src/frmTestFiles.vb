@@ -139,7 +139,7 @@ Friend Class frmTestFiles
 
     ''' <summary>
     ''' YES takes the name as is when collecting to USB, or under the student tracks folder
-    ''' otherwise. CANCEL sets Nothing, which SaveFiles treats as cancelled. Hide ends ShowDialog,
+    ''' otherwise. CANCEL sets Nothing, which SaveFiles treats as cancelled. Close ends ShowDialog,
     ''' and the caller then closes and disposes the form.
     ''' </summary>
     Private Sub ftestFileFolder_ButtonPressed(ByRef iButtonID As Short, ByRef sFolderName As String) Handles ftestFileFolder.ButtonPressed
@@ -156,7 +156,7 @@ Friend Class frmTestFiles
             Case MESSAGE_IDENTIFIERS.MSG_ID_NEW
                 m_sFolder = sFolderName
         End Select
-        ftestFileFolder.Hide()
+        ftestFileFolder.Close()
     End Sub
 	
 	''' <summary>

@@ -457,6 +457,7 @@ Public Class OtherWindowsTests : Implements IDisposable
                                                End Sub)
             Run(main, "ShowAboutWindow")
         End Using
+        Assert.True(main.Enabled) ' OK gives the classroom its clicks back
         Assert.Contains("smGetVDVersion()", IO.File.ReadAllText(SysmanLog))
         Assert.Contains("Media Storage Unit", text)
         ' the folder's disk in hours of 64,000-byte seconds
