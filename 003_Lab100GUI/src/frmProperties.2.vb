@@ -39,6 +39,9 @@ Partial Friend Class frmProperties
             .Height = frmSheet(0).Height
             .Width = frmSheet(0).Width
         End With
+        ' OK and Cancel stay under the sheets, where the designer puts them (Mono's font scaling would
+        ' move them up under the sheets).
+        ucBtnOK.Top = 520 : ucBtnCancel.Top = 520
 
         Me.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(167, 174, 179))
 
