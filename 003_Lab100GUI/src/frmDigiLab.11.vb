@@ -639,6 +639,13 @@ Partial Friend Class frmDigiLab
             .ShowDialog(Me)
         End With
         fShutDownMessage = Nothing
+        ' Switch user: log in again, then reload registry entries and the default session, in that order.
+        If m_bSwitchUser Then
+            m_bSwitchUser = False
+            ShowLoginWindow()
+            GetRegistryEntries()
+            LoadDefaultSessionForAnUser()
+        End If
 
     End Sub
 

@@ -254,7 +254,7 @@ Partial Friend Class frmDigiLab
     Private Sub txtStudentName_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtStudentName.TextChanged
         ' Tab moves to the next student rather than entering text, so any tab character that
         ' reaches the box is removed from the name.
-        txtStudentName.Text = Replace(txtStudentName.Text, vbTab, vbNullString)
+        If InStr(txtStudentName.Text, vbTab) Then txtStudentName.Text = Replace(txtStudentName.Text, vbTab, vbNullString)
     End Sub
 
     Private Sub txtStudentName_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtStudentName.Leave

@@ -362,16 +362,12 @@ Partial Friend Class frmDigiLab
         fShutDownMessage.Dispose()
         fShutDownMessage = Nothing
         ' The dialog is released before its choice is acted on. Button 0 ends the program with
-        ' True. Button 2 logs in again, then reloads registry entries and the default session, in
-        ' that order. Any other button only closes.
+        ' True. Button 2 logs in again once the dialog's ShowDialog has returned
+        ' (ShowShutDownMessage). Any other button only closes.
         If iButtonID = 0 Then
             EndProgram(0, True)
         End If
-        If iButtonID = 2 Then
-            ShowLoginWindow()
-            GetRegistryEntries()
-            LoadDefaultSessionForAnUser()
-        End If
+        m_bSwitchUser = (iButtonID = 2)
     End Sub
 
     Private Sub fMSUDoesntExist_ButtonPressed(ByRef iButtonID As Short) Handles fMSUDoesntExist.ButtonPressed

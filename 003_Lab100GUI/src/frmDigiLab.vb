@@ -119,6 +119,7 @@ Partial Friend Class frmDigiLab
     Friend WithEvents fSeatingPlanMenu As frmMenu
     Private m_bMenuDown As Boolean
     Private m_bSPDown As Boolean
+    Private m_bSwitchUser As Boolean ' the shut-down dialog's Switch user was chosen
     ''' <summary>
     ''' The panel is held through the interface, so Handles clauses can bind only to events that the
     ''' interface declares.

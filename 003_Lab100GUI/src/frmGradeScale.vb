@@ -91,7 +91,7 @@ Friend Class frmGradeScale
         '----------------------------------------------------
         'Add/Remove the scale
         Dim sValue As String
-        sValue = txtGradeLabels.Text
+        sValue = Join(txtGradeLabels.Lines, vbCrLf)
         'delete empty lines
         Do While InStr(sValue, vbCrLf & vbCrLf) <> 0
             sValue = Replace(sValue, vbCrLf & vbCrLf, vbCrLf)

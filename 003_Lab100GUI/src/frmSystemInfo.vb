@@ -11,15 +11,15 @@ Public Class frmSystemInfo
     End Sub
 
     Private Sub lnkOpenLog_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkOpenLog.LinkClicked
-        System.Diagnostics.Process.Start("Notepad.Exe", APPLOG.FileName)
+        System.Diagnostics.Process.Start("Notepad.Exe", """" & APPLOG.FileName & """")
     End Sub
 
     Private Sub lnkOpenCoffile_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkOpenCoffile.LinkClicked
-        System.Diagnostics.Process.Start("Notepad.Exe", CONFIG_FILE_FULL_PATHNAME)
+        System.Diagnostics.Process.Start("Notepad.Exe", """" & CONFIG_FILE_FULL_PATHNAME & """")
     End Sub
 
     Private Sub lnkOpenConfFolder_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkOpenConfFolder.LinkClicked
         ' The folder path comes from getCOMMON_DOC_DIR.
-        System.Diagnostics.Process.Start("Explorer.Exe", getCOMMON_DOC_DIR())
+        System.Diagnostics.Process.Start("Explorer.Exe", """" & getCOMMON_DOC_DIR() & """")
     End Sub
 End Class

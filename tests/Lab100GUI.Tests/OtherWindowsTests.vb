@@ -303,6 +303,21 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub J8ANameEmptiedInTheNameBoxAndTypedAnewIsKept()
+        Dim main As frmDigiLab = MainWindow()
+        UI.lLastClickedStudent = 0 ' the seat clicked in name mode
+        Dim st As clsStudent = UI.LastClickedStudent
+        Dim name As String = st.sStudentName
+        main.txtStudentName.Text = name
+        main.txtStudentName.Text = "" ' the teacher deletes the name
+        main.txtStudentName.Text = "Ann"
+        Run(main, "txtStudentName_KeyUp", main.txtStudentName, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Ann", st.sStudentName)
+        main.txtStudentName.Text = name
+        Run(main, "txtStudentName_KeyUp", main.txtStudentName, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    <Fact>
     Public Sub J9SaveSeatingPlanWritesTheSeatsNamesAndPresence()
         Dim main As frmDigiLab = MainWindow()
         UI.sSeatingPlanFolderRoot = IO.Path.Combine(Folder, "plans9")
@@ -332,7 +347,7 @@ Public Class OtherWindowsTests : Implements IDisposable
         Dim before As Integer = grade.TypeCaptions.Count
         Using t As Timer = OnOpen(Of frmGradeScale)(Sub(d)
                                                         d.txtGradeMenuLabel.Text = "Stars"
-                                                        d.txtGradeLabels.Text = "*" & vbCrLf & vbCrLf & "**" & vbCrLf
+                                                        d.txtGradeLabels.Text = "*" & vbLf & vbLf & "**" & vbLf ' typed lines, as Mono's box gives them
                                                         Press(d.ucBtnOk)
                                                     End Sub)
             Press(f.ucBtnAddGrade)
