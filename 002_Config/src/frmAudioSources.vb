@@ -8,7 +8,8 @@ Friend Class frmAudioSources
 	Inherits System.Windows.Forms.Form
 
 	''' <summary>
-	''' Raised only from FormClosed. OK and Cancel just hide the form, which does not raise it.
+	''' Raised from FormClosed, also when OK or Cancel closes the form: Close only hides a modal form
+	''' and ends ShowDialog, and under Mono only Close, not Hide, gives the owner its input back.
 	''' </summary>
 	Public Event WindowHide()
 
@@ -212,7 +213,7 @@ Friend Class frmAudioSources
 	End Sub
 	
 	Private Sub cmbCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCancel.Click
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	
@@ -534,7 +535,7 @@ Friend Class frmAudioSources
 			
 			UI.bProgramSourcesChanged = True
 			
-			Me.Hide()
+			Me.Close()
 		End If
 		
 		tempProgSource = Nothing
@@ -845,6 +846,12 @@ Friend Class frmAudioSources
 				FillVideoSources(cboFixed(i), UI.cNewProgramSources(sFixed(i)).lVideoSource)
 			End If
 		Next i
+		' The designer's placeholder captions, set as the other dialogs set theirs.
+		lblTitle.Text = "Audio Sources" : lblTitle.Width = Me.Width - 2
+		lblStudent.Text = "Student" : lblTeacher.Text = "Teacher" : lblNone.Text = "None"
+		lblMSUPath.Text = "MSU Media File" : lblStuPath.Text = "Student Media Path"
+		gboxTitles.Text = "" : frmTitles.Text = "" : frmSources.Text = ""
+		cmbOK.Text = "OK" : cmbCancel.Text = "Cancel"
 		m_bFormLoaded = True
 	End Sub
 

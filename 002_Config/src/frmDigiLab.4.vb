@@ -444,9 +444,10 @@ Partial Friend Class frmDigiLab
     End Sub
 
     Private Sub fProp_PropertiesHide(ByVal bCanceled As Boolean, ByVal bRestart As Boolean) Handles fProp.PropertiesHide
-        ' The properties window is disposed and dropped on every hide, cancelled or not.
+        ' The properties window is dropped on every hide, cancelled or not; ucBtnSettings disposes
+        ' it once its ShowDialog has returned. Under Mono a modal loop whose form is disposed runs
+        ' on until a quit, so the restart below would end only that loop, not this instance.
         fProp.Close()
-        fProp.Dispose()
         fProp = Nothing
         m_bPropWindowVisible = False
         If bCanceled = True Then

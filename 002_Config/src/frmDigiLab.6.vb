@@ -514,9 +514,8 @@ Partial Friend Class frmDigiLab
       m_iSizeOffset_Y = e.Y
       m_iStretchHeight = imgStretchC.Height
       m_bAppResizing = True
-      pnlSizeChange.Visible = False
-      pnlSizeChangeHeight.Visible = False
-      pnlSizeChangeWidth.Visible = False
+      ' The grips stay shown: under Mono a hidden grip gets no MouseMove or MouseUp, and the
+      ' drag would never end.
       ' A half-transparent frmSizing previews the new size; the form itself is resized only on
       ' release. The preview height includes STATUSWINDOW_HEIGHT, which is taken off again before
       ' formObjects.

@@ -600,6 +600,9 @@ Partial Friend Class frmDigiLab
                 AddStudDemo()
             End If
             ' or remove them if the user was just trying it out
+            ' The port-delay timer ends the demo search as it ends the real one (PopUpButton), also
+            ' when no demo workstation was posted to start it.
+            timerPortDelay.Enabled = True
         Else
             ' trying to find workstations ...
 

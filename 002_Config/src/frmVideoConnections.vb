@@ -33,14 +33,14 @@ Friend Class frmVideoConnections
 	End Sub
 	
 	Private Sub cmbCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCancel.Click
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	Private Sub cmbOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbOK.Click
 		' A failed check returns before any member is written, so nothing is saved in part.
 		If SaveVideoConnections = False Then Exit Sub
 		modMain.UI.bUAPPortsSaved = False
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	Private Sub frmVideoConnections_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -13,7 +13,7 @@ Friend Class frmVideoSources
     Public Event WindowHide()
 
     Private Sub cmbCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmbOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbOK.Click
@@ -68,7 +68,7 @@ Friend Class frmVideoSources
         ' Set on every OK, even when nothing was edited.
         UI.bVideoSourcesChanged = True
 
-        Me.Hide()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Compares every pair of boxes and ignores empty boxes. On a match, lIndex is set to the later
@@ -173,6 +173,8 @@ Friend Class frmVideoSources
 
         With cmbCancel
             .Text = "Cancel"
+            ' Below the last COM port button, which Mono's smaller scaled layout puts over it.
+            .Top = System.Math.Max(.Top, optCom.Item(optCom.UBound).Bottom)
         End With
 
         With cmbOK

@@ -1279,7 +1279,7 @@ Module modFileIO
                 Try
                     ' Force True also deletes read-only files. Only FileNotFoundException is
                     ' caught; any other failure goes to the caller and stops the remaining writes.
-                    fsoFileSystem.DeleteFile(MSU.Drive & "\temp\*.*", True)
+                    If MSU.Drive <> "" Then fsoFileSystem.DeleteFile(MSU.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
 
                 End Try

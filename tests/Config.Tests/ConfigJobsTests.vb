@@ -188,6 +188,14 @@ Public Class ConfigJobsTests
     End Sub
 
     <Fact>
+    Public Sub SaveWithTheFirstUnitsAddressButNoPathWritesTheFile()
+        FindWorkstations(1, 2)
+        MSUNew.IpAddress = "127.0.0.1"
+        Assert.True(Run(Main, "SaveConfigFileItems"))
+        Assert.Contains("Tcpip=127.0.0.1", IO.File.ReadAllText(CONFIG_FILE_FULL_PATHNAME))
+    End Sub
+
+    <Fact>
     Public Sub ExitWithUnsavedChangesAsksAndCancelKeepsTheProgramOpen()
         FindWorkstations(1, 2)
         ' Moving the window by its frame is an unsaved change.
