@@ -3,7 +3,8 @@ Option Explicit On
 ''' <summary>
 ''' "Set Default Settings": operating mode, COM port, the media units' addresses and ports, maximum
 ''' record time, screen and icon size, language and classroom name. OK puts the values into UI,
-''' MSUNew to MSUNew4, TRANSLATION and CLASSROOMNAME, which Save writes to the config file. Until
+''' MSUNew to MSUNew4 (the first unit's port and the record time also into MSU), TRANSLATION and
+''' CLASSROOMNAME, which Save writes to the config file. Until
 ''' the System Manager runs, Find Workstations starts it with the new values; once it runs, a new
 ''' mode, COM port or unit address asks frmDigiLab to restart (PropertiesHide with bRestart), whose
 ''' save builds the first unit's path from its address, so only when that unit has one.
@@ -107,7 +108,11 @@ Friend Class frmProperties
 
 		UI.lOperModeInConfigFile = lMode
 		UI.lComNumber = lCom
-		MSUNew.MaxRecordTime = Val(txtMaxRecordTime.Text)
+		' SaveMSUPath writes the first unit's port and the record time from MSU (the restart's save
+		' takes only the drive and address from MSUNew); the next load reads them into both.
+		MSU.IpPort = MSUNew.IpPort
+		MSU.MaxRecordTime = Val(txtMaxRecordTime.Text)
+		MSUNew.MaxRecordTime = MSU.MaxRecordTime
 		UI.iPrevScreenSize = UI.iScreenSize
 		UI.iScreenSize = cboScreenSize.SelectedIndex
 		UI.iIconSize = cboIconSize.SelectedIndex

@@ -163,6 +163,22 @@ Public Class ConfigJobsTests
     End Sub
 
     <Fact>
+    Public Sub DefaultSettingsPutTheMediaUnitsPortAndRecordTimeWhereTheRestartSavesThem()
+        Dim f As New frmProperties
+        Run(f, "frmProperties_Load", f, EventArgs.Empty)
+        f.txtCom.Text = "5"
+        f.txtMsuIp(0).Text = "127.0.0.1"
+        f.txtMsuPort(0).Text = "3334"
+        f.txtMaxRecordTime.Text = "45"
+        Run(f, "cmbOK_Click", f, EventArgs.Empty)
+        ' The restart's save of the media units (fProp_PropertiesHide).
+        SaveMSUPath(CONFIG_FILE_FULL_PATHNAME, True)
+        Dim sEcf As String = IO.File.ReadAllText(CONFIG_FILE_FULL_PATHNAME)
+        Assert.Contains("Port=3334", sEcf)
+        Assert.Contains("MaximumRecordTime=45", sEcf)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesTheConfigurationThatTheNextStartReads()
         FindWorkstations(1, 2)
         GROUP.cGroupMembers("1").bSelfAccess = True
