@@ -437,6 +437,7 @@ namespace Watch2
                 // reachable.
                 if (pingSender.Send(MSUIP, timeout, buffer, options).Status != IPStatus.Success)
                 {
+                    OnUiThread(delegate {
                     trayIcon.Text = STR.STRINGS[STR.NOT_CONNECTED];
 
                     if (tila != 0)
@@ -447,6 +448,7 @@ namespace Watch2
                         trayIcon.BalloonTipIcon = ToolTipIcon.Info;
                         trayIcon.ShowBalloonTip(5000);
                     }
+                    });
 
                     tila = 0;
 
@@ -455,6 +457,7 @@ namespace Watch2
 
                 // The audio share must be reachable too, since updates are copied through it.
                 if(!Directory.Exists(@"\\" + MSUIP + @"\u02\audio")) {
+                    OnUiThread(delegate {
                     trayIcon.Text = STR.STRINGS[STR.NOT_CONNECTED];
 
                     if (tila != 0) {
@@ -464,11 +467,13 @@ namespace Watch2
 				        trayIcon.BalloonTipIcon = ToolTipIcon.Info;
                         trayIcon.ShowBalloonTip(5000);
 			        }
+                    });
 			  
                     tila = 0;
                     continue;
                }
 
+                OnUiThread(delegate {
                 trayIcon.Text = STR.STRINGS[STR.CONNECTED];
 
                 // The balloon is shown only on the change from not connected.
@@ -479,6 +484,7 @@ namespace Watch2
 			        trayIcon.BalloonTipIcon = ToolTipIcon.Info;
                     trayIcon.ShowBalloonTip(5000);
 		        }
+                });
 
                 tila = 1;
 
@@ -491,6 +497,15 @@ namespace Watch2
 
                 refresh = false;
             }
+        }
+
+        /// <summary>
+        /// Mono's tray window does not survive changes made from the worker's thread: they run on
+        /// the thread that made the form, or at once while the form has no window yet.
+        /// </summary>
+        private void OnUiThread(MethodInvoker change)
+        {
+            if (InvokeRequired) Invoke(change); else change();
         }
 
         /// <summary>
