@@ -668,6 +668,9 @@ Partial Module modMain
                             sAnswer = Trim(frmDigiLab.lblStudentPair(.lStudentID).Text)
                         Else
                             sAnswer = Trim(frmDigiLab.lblStudentPair(.lStudentID).Text)
+                            ' A long entry shows cut to the seat's width (WriteShortName), which
+                            ' keeps it whole in Tag.
+                            If sAnswer <> "" AndAlso CStr(frmDigiLab.lblStudentPair(.lStudentID).Tag).StartsWith(sAnswer) Then sAnswer = Trim(frmDigiLab.lblStudentPair(.lStudentID).Tag)
                         End If
                         If Len(sAnswer) = 0 Then
                             IsAllStudentsAnswered = False

@@ -50,7 +50,8 @@ Public Class ExamTests : Implements IDisposable
     ' Runs the action while each input box that it opens gets the next of the lines (two to a box
     ' with two lines) and OK, each folder selection the next line; the other modal messages are
     ' answered as MethodTests.Answering does. The session window's TEM4/TEM8 waits are run to their
-    ' last second. Returns the messages' texts and the waits' lengths.
+    ' last second. Returns the messages' texts (unwrapped, as Answering gives them) and the waits'
+    ' lengths.
     Private Shared Function Typing(ByVal lines() As String, ByVal action As Action) As String
         Dim seen As New Text.StringBuilder, n As Integer
         Dim t As New Timer With {.Interval = 30}
@@ -77,7 +78,7 @@ Public Class ExamTests : Implements IDisposable
                                        seen.Append("folder|")
                                    ElseIf TypeOf f Is frmSimpleMessage Then
                                        Dim m As frmSimpleMessage = f
-                                       seen.Append(m.lblMessageText.Text & "|")
+                                       seen.Append(m.lblMessageText.Text.Replace(vbCrLf, "") & "|")
                                    Else
                                        seen.Append(f.Name & "|")
                                    End If
@@ -115,10 +116,10 @@ Public Class ExamTests : Implements IDisposable
         Assert.Equal(8, UI.ActiveSession.ActivityState)
         ' Off needs an ID from every student, and no two alike.
         MethodTests.KeyEntry(a, 20231234)
-        Dim squash = Function(x As String) Text.RegularExpressions.Regex.Replace(x, "\s", "")
-        Assert.Contains(squash(TRANSLATION.text(10812, "")), squash(Typing({}, Sub() Click(t, "picAPOnOff"))))
+        Assert.Contains(TRANSLATION.text(10812, ""), Typing({}, Sub() Click(t, "picAPOnOff")))
         MethodTests.KeyEntry(b, 20231234)
-        Assert.Contains("20231234", Typing({}, Sub() Click(t, "picAPOnOff")))
+        ' The list's row of each: the ID as the seat shows it (cut to its label's width), the name.
+        Assert.Contains(Main.lblStudentPair(b.lStudentID).Text & Space(10) & b.sStudentName, Typing({}, Sub() Click(t, "picAPOnOff")))
         Assert.Equal(8, UI.ActiveSession.ActivityState)
         MethodTests.KeyEntry(b, 20235678)
         Assert.Equal("", Typing({}, Sub() Click(t, "picAPOnOff")))

@@ -41,7 +41,8 @@ Public Class MethodTests : Implements IDisposable
     End Sub
 
     ' Runs the action while every modal message that it opens is answered with its first button;
-    ' returns the messages' texts.
+    ' returns the messages' texts without the line breaks that their word wrap adds (it measures
+    ' with whatever font serves Arial here).
     Friend Shared Function Answering(ByVal action As Action) As String
         Dim seen As New Text.StringBuilder
         Dim t As New Timer With {.Interval = 50}
@@ -56,7 +57,7 @@ Public Class MethodTests : Implements IDisposable
                                    If Not f.Modal Then Continue For
                                    If TypeOf f Is frmSimpleMessage Then
                                        Dim m As frmSimpleMessage = f
-                                       seen.Append(m.lblTitle.Text & ":" & m.lblMessageText.Text & "|")
+                                       seen.Append(m.lblTitle.Text & ":" & m.lblMessageText.Text.Replace(vbCrLf, "") & "|")
                                    Else
                                        seen.Append(f.Name & "|")
                                    End If
