@@ -266,7 +266,7 @@ Partial Friend Class frmDigiLab
         Dim AudioType As String = ""
         ' The saved method is the translated display name, so it is mapped back to its text ID
         ' here. A name saved under another language matches no case, and loading stops after the
-        ' students are placed. "Q&A" leaves AudioType empty.
+        ' students are placed.
         Select Case (aMethod(1))
             Case TRANSLATION.text(11000, "") 'Q/A
                 AudioType = 11000
@@ -307,6 +307,7 @@ Partial Friend Class frmDigiLab
             Case TRANSLATION.text(11014, "") 'Discussion
                 AudioType = 11014
             Case "Q&A"
+                AudioType = 11015
             Case Else
                 Exit Sub
         End Select

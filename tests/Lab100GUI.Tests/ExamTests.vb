@@ -300,6 +300,28 @@ Public Class ExamTests : Implements IDisposable
         CancelCollect()
     End Sub
 
+    <Fact>
+    Public Sub J10QandAAsTheDefaultSessionComesBackAsQandA()
+        ' The default session is kept in the teacher's own settings, here in a folder of this test.
+        Dim home As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder("home"))
+        Try
+            Dim t As frmTMethod = MethodTests.Method("11015")
+            Dim members = Function() String.Join(",", GROUP.cGroupMembers.Cast(Of clsStudent)().Where(Function(s) s.lSessionID = UI.ActiveSession.lSessionID).Select(Function(s) s.lStudentID))
+            Dim saved As String = members()
+            Main.SaveDefaultSession()
+            MethodTests.Answering(Sub() Run(t, "ucBtnExitSession_Click", t.ucBtnExitSession, EventArgs.Empty))
+            ' Once the units have answered, the program opens it again with its students.
+            MethodTests.Session = Nothing
+            MethodTests.Answering(Sub() Run(Main, "timerCUAnswerDelay_Tick", Main, EventArgs.Empty))
+            MethodTests.Session = UI.ActiveMethodForm
+            Assert.Equal(2018, UI.ActiveSession.ActivityType)
+            Assert.Equal(saved, members())
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", home)
+        End Try
+    End Sub
+
     Private Shared ReadOnly Property Main As frmDigiLab
         Get
             Return MethodTests.Main
