@@ -128,17 +128,18 @@ Partial Class clsStudent
 
     ''' <summary>
     ''' Names of the seat's master and student track files on the MSU (the _M / _S pair that
-    ''' frmSaveFile joins into one stereo file).
+    ''' frmSaveFile joins into one stereo file), from the unit's root: the callers put them straight
+    ''' after the unit's folder, which has no separator at its end.
     ''' </summary>
     Public ReadOnly Property MasterTrackName() As String
         Get
-            Return lStudentID.ToString("00") & "_M.WAV"
+            Return "\" & lStudentID.ToString("00") & "_M.WAV"
         End Get
     End Property
 
     Public ReadOnly Property StudentTrackName() As String
         Get
-            Return lStudentID.ToString("00") & "_S.WAV"
+            Return "\" & lStudentID.ToString("00") & "_S.WAV"
         End Get
     End Property
 

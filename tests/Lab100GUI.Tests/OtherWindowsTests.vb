@@ -10,7 +10,8 @@ Imports System.Windows.Forms
 Public Class OtherWindowsTests : Implements IDisposable
 
     Private Shared ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "Lab100OtherTests_" & Guid.NewGuid().ToString("N"))
-    Private Shared ReadOnly MsuDrive As String = IO.Path.Combine(Folder, "msu") & "\"
+    ' the unit's folder as the ECF's Path gives it, with no separator at the end
+    Private Shared ReadOnly MsuDrive As String = IO.Path.Combine(Folder, "msu")
     Private Shared ReadOnly SysmanLog As String = IO.Path.Combine(Folder, "sysman.log")
 
     Shared Sub New()
@@ -115,8 +116,8 @@ Public Class OtherWindowsTests : Implements IDisposable
     <Fact>
     Public Sub J1CollectSavesEachStudentTrackToATimeStampedFolder()
         Dim ses As clsSession = RecordSession()
-        MakeWav(MsuDrive & "03_S.WAV")
-        MakeWav(MsuDrive & "04_S.WAV")
+        MakeWav(MsuDrive & "\03_S.WAV")
+        MakeWav(MsuDrive & "\04_S.WAV")
         UI.sStudentTracksFolder = IO.Path.Combine(Folder, "tracks")
         IO.Directory.CreateDirectory(UI.sStudentTracksFolder)
         UI.bEnableAutomaticFolderCreation = True
@@ -130,8 +131,8 @@ Public Class OtherWindowsTests : Implements IDisposable
         f.Close()
 
         Dim log As String = IO.File.ReadAllText(SysmanLog)
-        Assert.Contains("smSaveWavFile(3, 1, ""03_S.WAV"", 0, 0)", log)
-        Assert.Contains("smSaveWavFile(4, 1, ""04_S.WAV"", 0, 0)", log)
+        Assert.Contains("smSaveWavFile(3, 1, ""\03_S.WAV"", 0, 0)", log)
+        Assert.Contains("smSaveWavFile(4, 1, ""\04_S.WAV"", 0, 0)", log)
         Dim saved() As String = IO.Directory.GetDirectories(UI.sStudentTracksFolder)
         Assert.Single(saved)
         Assert.Equal({"Student3.WAV", "Student4.WAV"}, IO.Directory.GetFiles(saved(0)).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n).ToArray())
@@ -242,7 +243,7 @@ Public Class OtherWindowsTests : Implements IDisposable
         ses.bRecordMasterTrack = True
         UI.iDefaultSaveFormat = clsFile.FILE_TYPE.WAV
         UI.iTempSaveFormat = UI.iDefaultSaveFormat
-        MakeWav(MsuDrive & "03_M.WAV", 3)
+        MakeWav(MsuDrive & "\03_M.WAV", 3)
         IO.File.Delete(SysmanLog)
         Dim target As String = IO.Path.Combine(Folder, "master_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(target)
@@ -256,7 +257,7 @@ Public Class OtherWindowsTests : Implements IDisposable
         ' the dialog adds its filter's ".wav", so the track goes through the converter: same length
         Dim saved As String = IO.Directory.GetFiles(target).Single()
         Assert.Equal("lesson.wav", IO.Path.GetFileName(saved))
-        Assert.InRange(New IO.FileInfo(saved).Length - New IO.FileInfo(MsuDrive & "03_M.WAV").Length, 0, 100)
+        Assert.InRange(New IO.FileInfo(saved).Length - New IO.FileInfo(MsuDrive & "\03_M.WAV").Length, 0, 100)
         Assert.True(ses.bMasterTrackSaved)
     End Sub
 
