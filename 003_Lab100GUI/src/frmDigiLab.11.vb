@@ -820,8 +820,8 @@ Partial Friend Class frmDigiLab
                 GetMediaFileName = Nothing
                 bCanceled = True
             Else
-                'OK button was pressed
-                GetMediaFileName = sFileName
+                'OK button was pressed (Mono's dialogs give "/": the callers take the name apart at "\")
+                GetMediaFileName = Replace(sFileName, "/", "\")
             End If
 
 

@@ -251,7 +251,7 @@ AddSeatingPlansMenuExit:
         iReturnValue = sSaveDialog.ShowDialog(frmDigiLab)
 
         If iReturnValue = System.Windows.Forms.DialogResult.OK Then
-            sFileName = sSaveDialog.FileName
+            sFileName = Replace(sSaveDialog.FileName, "/", "\")
 
             If SaveNewSeatingPlanFile(sFileName) Then
 
@@ -303,7 +303,7 @@ AddSeatingPlansMenuExit:
         iReturnValue = sSaveDialog.ShowDialog(frmDigiLab)
 
         If iReturnValue = System.Windows.Forms.DialogResult.OK Then
-            sFileName = sSaveDialog.FileName
+            sFileName = Replace(sSaveDialog.FileName, "/", "\")
 
             GetStudentNames(sFileName)
 

@@ -244,7 +244,7 @@ Friend Class frmReplicate
 		If bAbortPressed = True Then Exit Function
 
 		' The temp folder on the drive is never replicated.
-		If folderMSU.FullName = MSU.Drive & MSU.TempPath Then Exit Function
+		If Replace(folderMSU.FullName, "/", "\") = MSU.Drive & MSU.TempPath Then Exit Function
 
 		lFiles = removeUnwantedFilesDotNet(folderMSU.GetFiles)
 		lSubFolders = removeUnwantedFoldersDotNet(folderMSU.GetDirectories)
@@ -260,7 +260,7 @@ Friend Class frmReplicate
 		'Compare folders
 		While bAbortPressed = False And (lSubFolders.Count > 0 Or rSubFolders.Count > 0)
 			If lSubFolders.Count > 0 Then
-				If lSubFolders(0).FullName = MSU.Drive & MSU.TempPath Then
+				If Replace(lSubFolders(0).FullName, "/", "\") = MSU.Drive & MSU.TempPath Then
 					lSubFolders.RemoveAt(0)
 				End If
 			End If

@@ -61,8 +61,8 @@ Friend Class frmSelfAccess
 		oFolder.Nodes.Clear()
 		Try
 			For Each sDir As String In System.IO.Directory.GetDirectories(sPath)
-				' The MSU's temp folder is not offered, as in the method window's tree.
-				If sDir <> MSU.Drive & MSU.TempPath Then
+				' The MSU's temp folder is not offered, as in the method window's tree (Mono gives "/").
+				If Replace(System.IO.Path.GetFullPath(sDir), "/", "\") <> MSU.Drive & MSU.TempPath Then
 					oNode = oFolder.Nodes.Add(System.IO.Path.GetFileName(sDir))
 					oNode.Tag = sDir
 					oNode.Nodes.Add(NODE_DUMMY)

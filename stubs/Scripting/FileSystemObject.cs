@@ -6,6 +6,7 @@ using System;
 using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
+using System.Text.RegularExpressions;
 
 namespace Scripting
 {
@@ -71,7 +72,9 @@ namespace Scripting
                 string dir = System.IO.Path.GetDirectoryName(native);
                 if (string.IsNullOrEmpty(dir)) dir = ".";
                 if (!Directory.Exists(dir)) throw new DirectoryNotFoundException("Path not found: " + FileSpec);
-                files = Directory.GetFiles(dir, name);
+                // matched without case, as the scripting runtime matches ("*.*" takes names without a dot too)
+                var like = new Regex("^" + Regex.Escape(name == "*.*" ? "*" : name).Replace(@"\*", ".*").Replace(@"\?", ".") + "$", RegexOptions.IgnoreCase);
+                files = Directory.GetFiles(dir).Where(f => like.IsMatch(System.IO.Path.GetFileName(f))).ToArray();
             }
             else
             {

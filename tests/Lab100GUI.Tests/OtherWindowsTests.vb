@@ -317,7 +317,7 @@ Public Class OtherWindowsTests : Implements IDisposable
         Finally
             CType(GROUP.cGroupMembers(2), clsStudent).Absent = False
         End Try
-        Assert.EndsWith("Monday", UI.sTeacherName) ' (here the dialog gives "/" where Windows gives "\")
+        Assert.Equal("Monday", UI.sTeacherName)
         Dim text As String = IO.File.ReadAllText(plan)
         Assert.Contains("[SEATING_PLAN]", text)
         Assert.Contains("Student2=2,0", text)

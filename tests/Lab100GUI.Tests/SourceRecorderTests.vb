@@ -55,10 +55,10 @@ Public Class SourceRecorderTests
                         End Sub)
     End Sub
 
-    ' A media unit file of the lesson, with its bookmark file as the recorder saves it: ten
-    ' entries, 99999 where none is set.
+    ' A media unit file of the lesson (a Windows path, as the unit's own), with its bookmark file as
+    ' the recorder saves it: ten entries, 99999 where none is set.
     Private Shared Function Lesson(ByVal ParamArray counts() As Integer) As String
-        Dim wav As String = IO.Path.Combine(MSU.Drive, "lesson_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".wav")
+        Dim wav As String = MSU.Drive & "\lesson_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".wav"
         IO.File.WriteAllBytes(wav, New Byte(43) {})
         IO.File.WriteAllLines(wav.Substring(0, wav.Length - 4) & ".BKM", {"[bookmarks]"}.Concat(Enumerable.Range(0, 10).Select(Function(i) "BID" & i & "=" & If(i < counts.Length, counts(i), 99999))))
         Return wav
@@ -78,7 +78,8 @@ Public Class SourceRecorderTests
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim s As Integer = t.SessionID
         Dim wav As String = Lesson(5, 99999, 99999, 99999, 12)
-        ChooseSource(t, "Media unit", wav)
+        ' picked in Mono's dialog, which gives the file with "/"
+        ChooseSource(t, "Media unit", wav.Replace("\", "/"))
         Assert.Equal(wav, UI.ActiveSession.ProgSourceFileName)
         Dim c As String = MethodTests.Calls()
         Assert.Contains("sm_Set_SessionAudioSource(" & s & ", 2)", c)
