@@ -1239,8 +1239,9 @@ Module modFileIO
 
     End Function
     ''' <summary>
-    ''' Writes the MSU to MSU4 sections and MaximumRecordTime. Runs only when the first MSU exists,
-    ''' has an IP address or bSpecialSave is set; otherwise the file is not touched.
+    ''' Writes the MSU to MSU4 sections and MaximumRecordTime, and for the restart (bSpecialSave) the
+    ''' classroom name. Runs only when the first MSU exists, has an IP address or bSpecialSave is
+    ''' set; otherwise the file is not touched.
     ''' </summary>
     Public Sub SaveMSUPath(ByVal sFileName As String, Optional ByVal bSpecialSave As Boolean = False)
 
@@ -1266,6 +1267,8 @@ Module modFileIO
                     MSUNew.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew.IpAddress)
                     MSU.Drive = MSUNew.Drive
                     MSU.IpAddress = MSUNew.IpAddress
+                    ' The restart saves no Application section otherwise (Save's SaveAppInfo does).
+                    .WriteStringValue(CONF_SECTION_APP, CONF_KEY_CLASSROOMNAME, CLASSROOMNAME)
                 End If
 
                 .WriteStringValue(CONF_SECTION_MSU, CONF_KEY_PATH, MSU.Drive)

@@ -435,6 +435,8 @@ KeyExistsExit:
         ' A modal menu blocks here until it closes.
         If Not m_bModal Then
             Me.Show(frm)
+            ' A click sent the menu to the back before hiding it; under Mono, Show maps it there again.
+            Me.BringToFront()
         Else
             Me.ShowDialog(frm)
         End If

@@ -163,10 +163,11 @@ Public Class ConfigJobsTests
     End Sub
 
     <Fact>
-    Public Sub DefaultSettingsPutTheMediaUnitsPortAndRecordTimeWhereTheRestartSavesThem()
+    Public Sub DefaultSettingsPutTheMediaUnitsPortRecordTimeAndClassroomWhereTheRestartSavesThem()
         Dim f As New frmProperties
         Run(f, "frmProperties_Load", f, EventArgs.Empty)
         f.txtCom.Text = "5"
+        f.txtClassroomName.Text = "Room R"
         f.txtMsuIp(0).Text = "127.0.0.1"
         f.txtMsuPort(0).Text = "3334"
         f.txtMaxRecordTime.Text = "45"
@@ -176,6 +177,7 @@ Public Class ConfigJobsTests
         Dim sEcf As String = IO.File.ReadAllText(CONFIG_FILE_FULL_PATHNAME)
         Assert.Contains("Port=3334", sEcf)
         Assert.Contains("MaximumRecordTime=45", sEcf)
+        Assert.Contains("ClassroomName=Room R", sEcf)
     End Sub
 
     <Fact>
