@@ -138,7 +138,9 @@ Public Class LibraryTests : Implements IDisposable
         Assert.Contains("smCreateLibrary(""\Unit1\Lesson.WAV"", 0)", c)
         Assert.Contains("smCreateDemand(9, 1, 1800)", c)
         Assert.Equal({"Lesson", "Radio"}, {Main.lblStudentPair(0).Text, Main.lblStudentPair(1).Text})
-        ' The program's end leaves the media unit's files to the students' keypads.
+        ' The program's end (EndProgram) sets the seats present, then leaves the media unit's files
+        ' to the students' keypads.
+        Main.SetAllAttendanceForHybrid(True)
         t.exitSession(True)
         c = MethodTests.Calls()
         Assert.Contains("smAODAssociateC(1, ""\Unit1\Lesson.WAV"")", c)
