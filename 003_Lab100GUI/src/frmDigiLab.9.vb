@@ -422,7 +422,7 @@ Partial Friend Class frmDigiLab
 							.lStudentState = 0
 							.Present = True
 							.lSessionID = UI.ActiveSession.lSessionID
-							oSession = UI.cSessions.Item(CStr(lGroupIndex))
+							oSession = UI.cSessions.Item(CStr(.lSessionID))
 							If oSession.ActivityType = 2009 Then
 								PairUnpairedStudents(.lSessionID, .DeviceID)
 								Call smGroupSessionMembers(.lSessionID)

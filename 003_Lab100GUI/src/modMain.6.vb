@@ -97,6 +97,8 @@ Partial Module modMain
         Dim Form As frmTMethod
         Dim sForm As frmStatusBar
         Dim lResult As Integer
+        ' Counted before exitSession removes the method forms below.
+        Dim bSessionsOpen As Boolean = UI.cMethodForms.Count > 0
         '
         frmDigiLab.Hide()
         ' STOP HANDLING REQUESTS FROM STUDENTS AND TEACHERS
@@ -161,9 +163,7 @@ Partial Module modMain
         CloseMixer()
         ' unRegister CD Drive events
         UnRegisterCDEvents(frmDigiLab.Handle)
-        ' This check reads UI.cMethodForms, so it must stay ahead of the point where UI is
-        ' cleared.
-        If (lEndType = eAppEnd.NORMAL_APP_END) And (UI.cMethodForms.Count > 0) Then
+        If (lEndType = eAppEnd.NORMAL_APP_END) And bSessionsOpen Then
             '       Call Sys Manager and let them know that we are going down
             APPLOG.WriteLine("-> smAODRun()")
             If smAODRun() <> 0 Then
