@@ -4,7 +4,7 @@
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-export PATH="$PWD/stubs/Lame:$PWD/stubs/Notepad:$PWD/stubs/Explorer:$PATH"
+export PATH="$PWD/stubs/Lame:$PWD/stubs/Notepad:$PWD/stubs/Explorer:$PWD/stubs/InternetExplorer:$PATH"
 projects=(
   004_LicenseParser/src/LicenseParser.csproj
   tests/LicenseParser.Tests/LicenseParser.Tests.csproj

@@ -146,14 +146,14 @@ Partial Friend Class frmDigiLab
     End If
   End Sub
   ''' <summary>
-  ''' The clicked menu key is passed to Process.Start, so it must be a file path or URL the shell
-  ''' can open. Only Win32Exception is caught, which Process.Start raises when the shell cannot open
+  ''' The clicked menu key is passed to URLLink.Open, so it must be a file path or URL the shell
+  ''' can open. Only Win32Exception is caught, which URLLink.Open raises when the shell cannot open
   ''' the target; other exceptions pass on.
   ''' </summary>
   Private Sub fHelpMenu_MenuClick(ByRef lIndex As Integer, ByRef sMenukey As String, ByRef sMenuText As String) Handles fHelpMenu.MenuClick
     Try
       APPLOG.WriteLine("Opening file/item: " & sMenukey)
-      System.Diagnostics.Process.Start(sMenukey)
+      URLLink.Open(sMenukey)
       APPLOG.WriteLine("File opened.  File: " & sMenukey)
     Catch ex As System.ComponentModel.Win32Exception
       Call WriteExceptionToLog(ex)

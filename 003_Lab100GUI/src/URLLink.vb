@@ -46,6 +46,21 @@ Public Class URLLink
 
     Protected Overrides Sub OnLinkClicked(ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         MyBase.OnLinkClicked(e)
-        If URL <> "" Then Process.Start(URL)
+        If URL <> "" Then Open(URL)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a document, folder or URL with the shell; off Windows with xdg-open, which Mono's
+    ''' Process.Start never starts. A file that isn't there throws Win32Exception, as the shell does.
+    ''' </summary>
+    Public Shared Sub Open(ByVal target As String)
+        Dim p As String = target.Replace("\"c, "/"c)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then
+            Process.Start(target)
+        ElseIf p.Contains("://") OrElse IO.File.Exists(p) OrElse IO.Directory.Exists(p) Then
+            Process.Start(New ProcessStartInfo("xdg-open", """" & p & """") With {.UseShellExecute = False})
+        Else
+            Throw New ComponentModel.Win32Exception(2)
+        End If
     End Sub
 End Class

@@ -339,7 +339,7 @@ Partial Module modMain
 		<MarshalAs(UnmanagedType.ByValArray, SizeConst:=128)> Public dbcc_name As Char()
 	End Class
 	''' <summary>
-	''' Returns True when Process.Start did not throw. An item not listed below also logs success
+	''' Returns True when opening did not throw. An item not listed below also logs success
 	''' and returns True.
 	''' </summary>
 	Public Function StartNewProcess(ByVal item As ProcessItem) As Boolean
@@ -355,15 +355,15 @@ Partial Module modMain
 						errorMsg = TRANSLATION(INIFILEKEY_THISAPPLICATION).Trim
 					End If
 					APPLOG.WriteLine("Opening file: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.ManualSTS
 					errorMsg = TRANSLATION("Lab100STS").Trim
 					APPLOG.WriteLine("Opening file: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.ManualMultiMSU
 					errorMsg = TRANSLATION("Lab100MultiMSU").Trim
 					APPLOG.WriteLine("Opening file: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.WebHelp
 					errorMsg = UI.sHelpPath.Trim
 					If errorMsg = "" Then
@@ -373,7 +373,7 @@ Partial Module modMain
 						APPLOG.WriteLine("Web Help URL is empty -> Default value has been set")
 					End If
 					APPLOG.WriteLine("Opening URL: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.KnowledgeBase
 					errorMsg = UI.sKnowledgeBasePath
 					If errorMsg = "" Then
@@ -383,15 +383,15 @@ Partial Module modMain
 						APPLOG.WriteLine("Knowledge base site URL is empty -> Default value has been set")
 					End If
 					APPLOG.WriteLine("Opening URL: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.LanguagePoint
 					errorMsg = URL_LANGUAGE_POINT
 					APPLOG.WriteLine("Opening URL: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.PridelioWeb
 					errorMsg = URL_PRIDELIO_WEBSITE
 					APPLOG.WriteLine("Opening URL: " + errorMsg)
-					Process.Start(errorMsg)
+					URLLink.Open(errorMsg)
 				Case ProcessItem.MediaPlayer
 					errorMsg = UI.sMediaPlayer
 					APPLOG.WriteLine("Opening application: " + errorMsg)

@@ -229,4 +229,22 @@ Public Class MainMenuTests
         UI.bStudentLogin = login
     End Sub
 
+    <Fact>
+    Public Sub J24WebHelpFromTheHelpMenuGoesToTheDesktopsOpener()
+        Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "Opener_" & Guid.NewGuid().ToString("N"))).FullName
+        ' an xdg-open that writes down what it is asked to open
+        IO.File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & dir & "/opened""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & dir & "/xdg-open").WaitForExit()
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        UI.sHelpPath = "http://help.example/lab-100/"
+        Try
+            Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+            Assert.Equal("", MethodTests.Answering(Sub() Run(Main, "fHelpMenu_MenuClick", 1, TRANSLATION.text(11245, ""), "")))
+            Assert.True(WaitFor(Function() IO.File.Exists(dir & "/opened") AndAlso IO.File.ReadAllText(dir & "/opened") = UI.sHelpPath))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+
 End Class
