@@ -9,6 +9,13 @@ Public Class URLLink
     Private m_sFontName As String = "Arial"
     Private m_iCharset As Integer
 
+    ''' <summary>
+    ''' The link is as wide as its text: the message window takes its width from the link's.
+    ''' </summary>
+    Public Sub New()
+        Me.AutoSize = True
+    End Sub
+
     Public Shadows WriteOnly Property BackColor() As Integer
         Set(ByVal value As Integer)
             MyBase.BackColor = ColorTranslator.FromOle(value)

@@ -153,14 +153,17 @@ Public Class OtherWindowsTests : Implements IDisposable
         UI.lMP3EncodeQuality = 6
 
         Dim shown As String = Nothing
+        Dim okShown As Boolean = False
         Using t As Timer = OnOpen(Of frmSimpleMessage)(Sub(m)
                                                           shown = m.URLLink.Text
+                                                          okShown = m.ucPicBtnOK.Right <= m.Width
                                                           Press(m.ucPicBtnOK)
                                                       End Sub)
             Global.Lab100_GUI.My.MyProject.Forms.frmDigiLab.StartBackgroundConverting(1)
             WaitFor(Function() shown IsNot Nothing, 60000)
         End Using
         Assert.Equal(ses.sStudentTrackFolder & "\WMA\", shown)
+        Assert.True(okShown, "the message's OK lies outside it")
         Assert.Equal({"Student3.WMA", "Student4.WMA"}, IO.Directory.GetFiles(wma).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n).ToArray())
         Assert.True(New IO.FileInfo(IO.Path.Combine(wma, "Student3.WMA")).Length > 1000)
     End Sub
