@@ -108,6 +108,7 @@ namespace AudioConvert
                         read = stm.Read(buffer, 0, 1 * 8000);
                     }
                 }
+                wfw.Dispose();
             }
             wavIn.Close();
             ms.Close();
