@@ -21,6 +21,7 @@ namespace AudioConvert
         private bool Fast = false;
         public string returns = "";
         private bool MP3Encoding = false;
+        private readonly object encodeLock = new object();
 
         private EnCodingAdvanced_delegate finished;
         private EnCodingAdvanced_delegate advanced;
@@ -33,12 +34,13 @@ namespace AudioConvert
 
         public void Encode(string from, string to, int bitrate, bool vbr, bool fast)
         {
-            From = from;
-            To = to;
-            Bitrate = bitrate;
-            Vbr = vbr;
-            Fast = fast;
-            Thread t1 = new Thread(encode);
+            Thread t1 = new Thread(() =>
+            {
+                lock (encodeLock)
+                {
+                    EncodeInCurrentThread(from, to, bitrate, vbr, fast);
+                }
+            });
             t1.Start();
         }
 
