@@ -52,7 +52,8 @@ namespace Watch2
                     "Exit",
                     "Restart MSU",
                     "Reboot MSU",
-                    "Shutdown MSU"
+                    "Shutdown MSU",
+                    "Update"
         };
         
 		private static string[] fi = new string[] {
@@ -64,7 +65,8 @@ namespace Watch2
 			"Sulje",
 			"Uudelleen käynnistä MSU ohjelmisto",
 			"Uudelleen käynnistä MSU",
-			"Sammuta MSU"
+			"Sammuta MSU",
+			"Update"
 		};
 		
 		private static string[] fr = new string[] {
@@ -76,7 +78,8 @@ namespace Watch2
 			"Sortie",
 			"Repartir MSU",
 			"Redémarrage MSU",
-			"Shutdown MSU"
+			"Shutdown MSU",
+			"Update"
 		};
 		
 		private static string[] de = new string[] {
@@ -88,7 +91,8 @@ namespace Watch2
 			"Beenden",
 			"MSU Neustart",
 			"MSU Neustart",
-			"Shutdown MSU"
+			"Shutdown MSU",
+			"Update"
 		};
 		
 		private static string[] zn = new string[] {
@@ -100,7 +104,8 @@ namespace Watch2
 			"退出",
 			"重新启动MSU",
 			"重新启动MSU",
-			"Shutdown MSU"
+			"Shutdown MSU",
+			"Update"
 		};
 		
 		private static string[] ar = new string[] {
@@ -112,7 +117,8 @@ namespace Watch2
 			"خروج",
 			"اعادة تشغيل وحدة تخزين الوسائط",
 			"اعادة اقلاع وحدة تخزين الوسائط",
-			"Shutdown MSU"
+			"Shutdown MSU",
+			"Update"
 		};
 
         /// <summary>
