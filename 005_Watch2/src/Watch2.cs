@@ -435,7 +435,17 @@ namespace Watch2
 
                 // A reply to ping alone does not count as connected; the share must also be
                 // reachable.
-                if (pingSender.Send(MSUIP, timeout, buffer, options).Status != IPStatus.Success)
+                IPStatus pingStatus;
+                try
+                {
+                    pingStatus = pingSender.Send(MSUIP, timeout, buffer, options).Status;
+                }
+                catch (Exception)
+                {
+                    pingStatus = IPStatus.Unknown;
+                }
+
+                if (pingStatus != IPStatus.Success)
                 {
                     OnUiThread(delegate {
                     trayIcon.Text = STR.STRINGS[STR.NOT_CONNECTED];

@@ -22,10 +22,10 @@ namespace Watch2.Tests
         static NotifyIcon Tray(W w) => (NotifyIcon)Get(w, "trayIcon");
 
         // Points the program at the stand-in unit before it starts, so it never polls its built-in address.
-        static W Start(int lang)
+        static W Start(int lang, string unit = "127.0.0.1")
         {
             Directory.CreateDirectory(Dir);
-            File.WriteAllText(Dir + "Lab100.ecf", "[MSU]\r\nTcpip=127.0.0.1\r\n", Encoding.Unicode);
+            File.WriteAllText(Dir + "Lab100.ecf", "[MSU]\r\nTcpip=" + unit + "\r\n", Encoding.Unicode);
             File.WriteAllText(Dir + "Properties.ecf", "[Lab\\Lab100\\Settings]\r\nDefaultLanguage=" + lang + "\r\n", Encoding.Unicode);
             return new W();
         }
@@ -93,6 +93,16 @@ namespace Watch2.Tests
             ShareOn(true);
             Assert.True(Until(() => (int)Get(w, "tila") == 1, 3000));
             Assert.Equal("MSU Connection Ok.", Tray(w).Text);
+        }
+
+        [Fact]
+        public void PollGoesOnAfterTheUnitsNameFailedToResolve()
+        {
+            w = Start(1, "no-such-unit.invalid");
+            Thread.Sleep(3000);
+            Assert.Equal(0, Get(w, "tila"));
+            typeof(W).GetField("MSUIP", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, "127.0.0.1");
+            Assert.True(Until(() => (int)Get(w, "tila") == 1, 3000));
         }
 
         [Fact]
