@@ -212,7 +212,7 @@ namespace AudioConvert
             }
             catch (EndOfStreamException ex)
             {
-                MessageBox.Show("Couldn't read end of the file "+fileFrom.ToString());
+                MessageBox.Show("Couldn't read end of the file "+fileFrom);
                 return;
             }
 
