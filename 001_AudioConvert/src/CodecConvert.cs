@@ -76,12 +76,10 @@ namespace AudioConvert
         /// </summary>
         public string PcmToWavConvert(string filefrom, string fileto)
         {
-            string filetotemp2 = fileto;
-
             Stream ms = new FileStream(filefrom, FileMode.Open, FileAccess.Read);
 
             Stream wavIn = null;
-            wavIn = new FileStream(filetotemp2, FileMode.Create, FileAccess.Write);
+            wavIn = new FileStream(fileto, FileMode.Create, FileAccess.Write);
 
             using (WaveStream stm = WaveFormatConversionStream.CreatePcmStream(new RawSourceWaveStream(ms, new WaveFormat(32000, 16, 1))))
             {
@@ -122,12 +120,10 @@ namespace AudioConvert
         public string PcmToWavConvert2(string filefrom, string fileto)
         {
 
-            string wavefirst = fileto;
-
             Stream ms = new FileStream(filefrom, FileMode.Open, FileAccess.Read);
             using (WaveStream stm = WaveFormatConversionStream.CreatePcmStream(new RawSourceWaveStream(ms, new WaveFormat(32000, 16, 1))))
             {
-                CreateWaveFile(wavefirst, stm);
+                CreateWaveFile(fileto, stm);
             }
             ms.Close();
 
@@ -141,14 +137,12 @@ namespace AudioConvert
         public string PcmToWavConvert3(string filefrom, string fileto)
         {
 
-            string wavefirst = fileto;
-
             Stream ms = new FileStream(filefrom, FileMode.Open, FileAccess.Read);
             using (WaveStream stm = WaveFormatConversionStream.CreatePcmStream(new RawSourceWaveStream(ms, new WaveFormat(32000, 16, 1))))
             {
                 using (WaveFormatConversionStream wc = new WaveFormatConversionStream(new WaveFormat(44100, 16, 1), stm))
                 {
-                    CreateWaveFile(wavefirst, wc);
+                    CreateWaveFile(fileto, wc);
                 }
             }
             ms.Close();
@@ -159,7 +153,6 @@ namespace AudioConvert
         public string PcmToWavConvert4(string filefrom, string fileto)
         {
 
-            string wavefirst = fileto;
             PCM2Wave_32bit.convert(filefrom, fileto, true);
 
             return fileto;
@@ -171,14 +164,12 @@ namespace AudioConvert
         public string WavToWavConvert(string filefrom, string fileto)
         {
 
-            string wavefirst = fileto;
-
             WaveFormat resampleFormat = new WaveFormat(44100, 16, 1);
             using (WaveFileReader rdr = new WaveFileReader(filefrom))
             {
                 using (MediaFoundationResampler resampler = new MediaFoundationResampler(rdr, resampleFormat))
                 {
-                    WaveFileWriter.CreateWaveFile(wavefirst, resampler);
+                    WaveFileWriter.CreateWaveFile(fileto, resampler);
                 }
             }
 
@@ -192,15 +183,13 @@ namespace AudioConvert
         /// </summary>
         public void PcmToWmaConvert(string filefrom, string fileto)
         {
-            string wmafile = fileto;
-
             Stream ms = new FileStream(filefrom, FileMode.Open, FileAccess.Read);
             using (WaveStream stm2 = WaveFormatConversionStream.CreatePcmStream(new RawSourceWaveStream(ms, new WaveFormat(32000, 16, 1))))
             {
                 NAudio.WindowsMediaFormat.IWMProfile profile = null;
                 Guid profile64 = new Guid("{407B9450-8BDC-4ee5-88B8-6F527BD941F2}");
                 NAudio.WindowsMediaFormat.WM.ProfileManager.LoadProfileByID(ref profile64, out profile);
-                NAudio.WindowsMediaFormat.WmaWriter WMAwriter = new NAudio.WindowsMediaFormat.WmaWriter(new FileStream(wmafile, FileMode.Create), new WaveFormat(32000, 16, 1), profile);
+                NAudio.WindowsMediaFormat.WmaWriter WMAwriter = new NAudio.WindowsMediaFormat.WmaWriter(new FileStream(fileto, FileMode.Create), new WaveFormat(32000, 16, 1), profile);
 
                 using (WMAwriter)
                 {
@@ -325,12 +314,11 @@ namespace AudioConvert
         /// </summary>
         public void Mp4ToWavConvert(string filefrom, string fileto)
         {
-            string wavefirst = fileto;
             using (MediaFoundationReader mediaFoundationReader = new MediaFoundationReader(filefrom))
             {
                 using (var resampler = new MediaFoundationResampler(mediaFoundationReader, new WaveFormat(32000, 16, 1)))
                 {
-                    WaveFileWriter.CreateWaveFile(wavefirst, resampler);
+                    WaveFileWriter.CreateWaveFile(fileto, resampler);
                 }
             }
         }
@@ -351,12 +339,10 @@ namespace AudioConvert
         /// </summary>
         public void WavToMp4Convert(string filefrom, string fileto)
         {
-            string wavefirst = fileto;
-
             using (MediaFoundationReader mediaFoundationReader = new MediaFoundationReader(filefrom))
             {
                 int[] bitrates = MediaFoundationEncoder.GetEncodeBitrates(AudioSubtypes.MFAudioFormat_AAC, 44100, 1);
-                MediaFoundationEncoder.EncodeToAac(mediaFoundationReader, wavefirst, bitrates[0]);
+                MediaFoundationEncoder.EncodeToAac(mediaFoundationReader, fileto, bitrates[0]);
             }
         }
 
