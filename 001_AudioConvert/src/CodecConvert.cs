@@ -78,13 +78,13 @@ namespace AudioConvert
         {
             Stream ms = new FileStream(filefrom, FileMode.Open, FileAccess.Read);
 
-            Stream wavIn = null;
-            wavIn = new FileStream(fileto, FileMode.Create, FileAccess.Write);
+            Stream wavOut = null;
+            wavOut = new FileStream(fileto, FileMode.Create, FileAccess.Write);
 
             using (WaveStream stm = WaveFormatConversionStream.CreatePcmStream(new RawSourceWaveStream(ms, new WaveFormat(32000, 16, 1))))
             {
                 byte[] buffer = new byte[1 * 8000];
-                WaveFileWriter wfw = new WaveFileWriter(wavIn, new WaveFormat(32000, 16, 1));
+                WaveFileWriter wfw = new WaveFileWriter(wavOut, new WaveFormat(32000, 16, 1));
                 int read = stm.Read(buffer, 0, 1 * 8000);
                 while (true)
                 {
@@ -108,7 +108,7 @@ namespace AudioConvert
                 }
                 wfw.Dispose();
             }
-            wavIn.Close();
+            wavOut.Close();
             ms.Close();
             return fileto;
         }
