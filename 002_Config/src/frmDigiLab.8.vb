@@ -434,16 +434,16 @@ Partial Friend Class frmDigiLab
 		' remove hilight from any hilited button
 		
 		
-		If CBool(picHelp.Enabled) Then
+		If picHelp.Enabled Then
 			' Image index 0 is the normal state and index 1 the hilited state.
 			picHelp.BackgroundImage = imgHLP(CShort(0)).Image
 		End If
 		
-		If CBool(picMinimize.Enabled) Then
+		If picMinimize.Enabled Then
 			picMinimize.Image = imgMin(CShort(0)).Image
 		End If
 		
-		If CBool(picMaximize.Enabled) Then
+		If picMaximize.Enabled Then
             If (UI.bAppMaximized) Then
                 picMaximize.Image = CType(resources.GetObject("imgRestore"), Image)
             SetStatusBarText("Restore")
@@ -453,11 +453,11 @@ Partial Friend Class frmDigiLab
         End If
 		End If
 		
-		If CBool(picClose.Enabled) Then
+		If picClose.Enabled Then
 			picClose.Image = imgClose(CShort(0)).Image
 		End If
 
-        If CBool(imgMainMenuPic.Enabled) Then
+        If imgMainMenuPic.Enabled Then
             imgMainMenuPic.Image = imgMainMenu(CShort(0)).Image
         End If
         SetStatusBarText(Nothing)

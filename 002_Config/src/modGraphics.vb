@@ -262,7 +262,7 @@ Module modGraphics
                         .lblStudentPair(objStudent.sRefKey).Enabled = True
 
                         'writes short name into labels
-                        WriteShortName(CStr(objStudent.sStudentName), .lblStudentName(objStudent.sRefKey))
+                        WriteShortName(objStudent.sStudentName, .lblStudentName(objStudent.sRefKey))
 
                         'writes pair into labels
                         Dim sTemp As String
