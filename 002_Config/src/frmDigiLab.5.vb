@@ -38,7 +38,7 @@ Partial Friend Class frmDigiLab
 
 
 			Select Case eventArgs.Msg
-				Case 32770
+				Case WM_SM_NUMERIC_ENTRY
 					APPLOG.WriteLine("<- WM_SM_NUMERIC_ENTRY   eventArgs.WParam: " & eventArgs.WParam.ToString & "  eventArgs.LParam: " & eventArgs.LParam.ToString)
 
 					If eventArgs.LParam.ToInt32 > 0 Then
@@ -56,7 +56,7 @@ Partial Friend Class frmDigiLab
 						RefreshStudentIcons()
 					End If
 
-				Case 32772
+				Case WM_SM_PANEL_TYPE
 					If eventArgs.WParam = -1 Then
 						EnableConfigButtons(True)
 					Else
@@ -109,7 +109,7 @@ Partial Friend Class frmDigiLab
 						End If
 					End If
 
-				Case 32773
+				Case WM_SM_PANEL_VERSION
 					If eventArgs.WParam = -1 Then
 						EnableConfigButtons(True)
 					Else
@@ -147,7 +147,7 @@ Partial Friend Class frmDigiLab
 						End If
 					End If
 
-				Case 32769
+				Case WM_SM_CALL_TEACHER
 					APPLOG.WriteLine("<- WM_SM_CALL_TEACHER   eventArgs.WParam: " & eventArgs.WParam.ToString & "  eventArgs.LParam: " & eventArgs.LParam.ToString)
 
 
@@ -166,39 +166,39 @@ Partial Friend Class frmDigiLab
 
 					RefreshStudentIcons()
 
-				Case 32780
+				Case WM_SM_CALLBACK
 					m_lRetVal = smCallFront(eventArgs.WParam.ToInt32, eventArgs.LParam.ToInt32)
 					' Any nonzero return goes to the error handler, named by its call.
 					If m_lRetVal <> 0 Then
 						smErrorHandler(m_lRetVal, "smCallFront()")
 					End If
 
-				Case 32822 To 32829
+				Case WM_SM_UAP_LIST0 To WM_SM_UAP_LIST7
 					' Only bits newly set since the last message reach enablePorts (new And Not
 					' old), so ports already enabled are not enabled again. With a stored 0101 and
 					' a WParam of 0111, only 0010 is passed. The message offset gives a value from
 					' 0 to 7; 32825 passes 3.
-					enablePorts(eventArgs.WParam.ToInt32 And Not (m_lUAPList0_15), 0, eventArgs.Msg - 32822)
+					enablePorts(eventArgs.WParam.ToInt32 And Not (m_lUAPList0_15), 0, eventArgs.Msg - WM_SM_UAP_LIST0)
 					' The mask is stored only after the difference is taken; storing it first
 					' would make every later difference zero.
 					m_lUAPList0_15 = eventArgs.WParam.ToInt32
-					enablePorts(eventArgs.LParam.ToInt32 And Not m_lUAPList16_31, 16, eventArgs.Msg - 32822)
+					enablePorts(eventArgs.LParam.ToInt32 And Not m_lUAPList16_31, 16, eventArgs.Msg - WM_SM_UAP_LIST0)
 					m_lUAPList16_31 = eventArgs.LParam.ToInt32
 
 				' This range shares the 0-15 and 16-31 masks with the range above, so a message
 				' from either range changes what the other treats as new.
-				Case 32830 To 32837
-					enablePorts(eventArgs.WParam.ToInt32 And Not (m_lUAPList0_15), 0, eventArgs.Msg - 32830)
+				Case WM_SM_UAP_LIST_LOW0 To WM_SM_UAP_LIST_LOW7
+					enablePorts(eventArgs.WParam.ToInt32 And Not (m_lUAPList0_15), 0, eventArgs.Msg - WM_SM_UAP_LIST_LOW0)
 					m_lUAPList0_15 = eventArgs.WParam.ToInt32
-					enablePorts(eventArgs.LParam.ToInt32 And Not m_lUAPList16_31, 16, eventArgs.Msg - 32830)
+					enablePorts(eventArgs.LParam.ToInt32 And Not m_lUAPList16_31, 16, eventArgs.Msg - WM_SM_UAP_LIST_LOW0)
 					m_lUAPList16_31 = eventArgs.LParam.ToInt32
 
 				' The same difference-then-store rule applies, with bases 32 and 48 for the upper
 				' two masks.
-				Case 32838 To 32845
-					enablePorts(eventArgs.WParam.ToInt32 And Not (m_lUAPList32_47), 32, eventArgs.Msg - 32838)
+				Case WM_SM_UAP_LIST_HIGH0 To WM_SM_UAP_LIST_HIGH7
+					enablePorts(eventArgs.WParam.ToInt32 And Not (m_lUAPList32_47), 32, eventArgs.Msg - WM_SM_UAP_LIST_HIGH0)
 					m_lUAPList32_47 = eventArgs.WParam.ToInt32
-					enablePorts(eventArgs.LParam.ToInt32 And Not m_lUAPList48_63, 48, eventArgs.Msg - 32838)
+					enablePorts(eventArgs.LParam.ToInt32 And Not m_lUAPList48_63, 48, eventArgs.Msg - WM_SM_UAP_LIST_HIGH0)
 					m_lUAPList48_63 = eventArgs.LParam.ToInt32
 
 			End Select

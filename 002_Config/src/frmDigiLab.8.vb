@@ -680,14 +680,14 @@ Partial Friend Class frmDigiLab
                 ' send the lParam to the main window procedure inside the DLL
                 ' wParamHigh contains the Workstation ID
                 ' realtive from 1
-                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, 32772, StudentCounter, 0)
+                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, WM_SM_PANEL_TYPE, StudentCounter, 0)
                 ' send package about serial number Workstation ID
                 ' realtive from 1
-                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, 32773, StudentCounter, 825242466)
+                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, WM_SM_PANEL_VERSION, StudentCounter, 825242466)
 
                 ' finishing adding Workstation
-                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, 32772, 0, 0)
-                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, 32773, 0, 825242466)
+                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, WM_SM_PANEL_TYPE, 0, 0)
+                m_lRetVal = PostMessage(hWND_EVENT_RECEIVER, WM_SM_PANEL_VERSION, 0, 825242466)
 
                 ' Pausing and pumping messages lets the posted messages be handled before the next
                 ' workstation is posted.

@@ -56,7 +56,7 @@ Public Class ConfigJobsTests
 
     Private Sub FindWorkstations(ByVal ParamArray ports() As Integer)
         For Each p As Integer In ports
-            Post(32772, p, 0)
+            Post(WM_SM_PANEL_TYPE, p, 0)
         Next p
     End Sub
 
@@ -105,7 +105,7 @@ Public Class ConfigJobsTests
         FindWorkstations(1, 2)
         Assert.False(Run(Main, "IsDuplicatePortNumbers"))
         ' Panel 1 asks to become the second position (lParam = student ID + 1).
-        Post(32770, 1, 2)
+        Post(WM_SM_NUMERIC_ENTRY, 1, 2)
         Assert.Equal(1, GROUP.cGroupMembers("1").PortID)
         Assert.True(Run(Main, "IsDuplicatePortNumbers"))
     End Sub
