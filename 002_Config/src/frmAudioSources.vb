@@ -733,7 +733,7 @@ Friend Class frmAudioSources
 			.Items.Clear()
 			.Items.Add("M")
 			
-			If UI.lOperModeInConfigFile = 0 Then
+			If UI.lOperModeInConfigFile = OPERMODE_DEMO Then
 				.Items.Add(CStr(31))
 				.Items.Add(CStr(32))
 			Else

@@ -506,7 +506,7 @@ Partial Friend Class frmDigiLab
 		Dim oStud As New clsStudent
 
 		' In mode 1 no student is created, but video connection IDs are still copied below.
-		If Not (UI.lOperMode = 1) Then
+		If Not (UI.lOperMode = OPERMODE_AALAB) Then
 
 			' Collection items are indexed from 1 up to Count.
 			For i = 1 To GROUP.cGroupMembers.Count

@@ -26,12 +26,12 @@ Partial Friend Class frmDigiLab
         Select Case UI.lOperMode
             ' Mode 1 uses only the COM number. Modes 2 and 8 use TCP/IP. Mode 0 and any other
             ' value skip this setup, but smSetComm still runs with that mode below.
-            Case 1
+            Case OPERMODE_AALAB
                 APPLOG.WriteLine("-> smSet(" & UI.lComNumber.ToString() & ")")
                 m_lRetVal = smSet(UI.lComNumber)
                 If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSet(" & UI.lComNumber & ")")
 
-            Case 2, 8
+            Case OPERMODE_MSU, OPERMODE_MULTI_MSU
                 ' An endpoint is configured only when both its address and its port are set. Val
                 ' keeps only the leading number of the port text, so "8080x" gives 8080 and text
                 ' with no leading digits gives 0.
@@ -42,7 +42,7 @@ Partial Friend Class frmDigiLab
                 End If
 
                 'If @Multicomm setup second port
-                If UI.lOperMode = 8 Then
+                If UI.lOperMode = OPERMODE_MULTI_MSU Then
                     ' Mode 8 configures up to three more endpoints after the first one, each
                     ' checked on its own, so a missing one does not stop the others.
                     If MSUNew2.IpAddress <> Nothing And MSUNew2.IpPort <> Nothing Then
@@ -65,7 +65,7 @@ Partial Friend Class frmDigiLab
 
                 End If
 
-            Case 0
+            Case OPERMODE_DEMO
                 Exit Select
         End Select
 
@@ -592,7 +592,7 @@ Partial Friend Class frmDigiLab
         System.Windows.Forms.Application.DoEvents()
 
         ' if there is no Operational Mode in Config file, exit
-        If UI.lOperModeInConfigFile = 0 Then
+        If UI.lOperModeInConfigFile = OPERMODE_DEMO Then
             ' Operational mode 0 in the config file uses demo workstations and never starts the
             ' system manager.
             If bAddStuds Then

@@ -49,7 +49,7 @@ Partial Friend Class frmDigiLab
                 b4 = False
             Else
 
-                If UI.lOperModeInConfigFile = 2 Then 'MSU
+                If UI.lOperModeInConfigFile = OPERMODE_MSU Then 'MSU
                     If MSUNew.Drive = Nothing Then
                         'No drive name - can't have MSU without drive name'
                         ShowNoMSUNameWindow()

@@ -836,7 +836,7 @@ Module modFileIO
                 APPLOG.WriteLine("Student added to students collection  studID: " & .sRefKey)
 
 
-                If UI.lOperMode = 1 Then
+                If UI.lOperMode = OPERMODE_AALAB Then
 
                     APPLOG.WriteLine("-> smCreateStudent(" & .lStudentID & "," & .DeviceID & "," & .LineID & ")")
                     lCMD = smCreateStudent(.lStudentID, .DeviceID, .LineID, 1)
@@ -1160,17 +1160,17 @@ Module modFileIO
             .FileName = sFileName
             ' Only modes 0, 1, 2 and 8 are written; any other value leaves the stored Mode
             ' unchanged.
-            If UI.lOperModeInConfigFile = 0 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 0)
+            If UI.lOperModeInConfigFile = OPERMODE_DEMO Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_DEMO)
             End If
-            If UI.lOperModeInConfigFile = 2 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 2)
+            If UI.lOperModeInConfigFile = OPERMODE_MSU Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_MSU)
             End If
-            If UI.lOperModeInConfigFile = 8 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 8)
+            If UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_MULTI_MSU)
             End If
-            If UI.lOperModeInConfigFile = 1 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 1)
+            If UI.lOperModeInConfigFile = OPERMODE_AALAB Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_AALAB)
             End If
         End With
 
@@ -1201,37 +1201,37 @@ Module modFileIO
                 ' mapped to 0.
                 Select Case Val(sString)
 
-                    Case 0
-                        UI.lOperModeInConfigFile = 0
+                    Case OPERMODE_DEMO
+                        UI.lOperModeInConfigFile = OPERMODE_DEMO
 
-                    Case 1
-                        UI.lOperModeInConfigFile = 1
-                    Case 2
+                    Case OPERMODE_AALAB
+                        UI.lOperModeInConfigFile = OPERMODE_AALAB
+                    Case OPERMODE_MSU
                         If MaxMSUCount = 0 Then
-                            UI.lOperModeInConfigFile = 0
+                            UI.lOperModeInConfigFile = OPERMODE_DEMO
                         Else
-                            UI.lOperModeInConfigFile = 2
+                            UI.lOperModeInConfigFile = OPERMODE_MSU
                         End If
-                    Case 8
+                    Case OPERMODE_MULTI_MSU
 
                         If MaxMSUCount = 0 Then
-                            UI.lOperModeInConfigFile = 0
+                            UI.lOperModeInConfigFile = OPERMODE_DEMO
                         Else
-                            UI.lOperModeInConfigFile = 8
+                            UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU
                         End If
                     Case Else
-                        UI.lOperModeInConfigFile = 0
+                        UI.lOperModeInConfigFile = OPERMODE_DEMO
                 End Select
 
                 SetOperatingMode = True
             Else
                 UI.bOperModeSet = False
-                UI.lOperModeInConfigFile = 0
+                UI.lOperModeInConfigFile = OPERMODE_DEMO
                 SetOperatingMode = False
             End If
         Else
             UI.bOperModeSet = False
-            UI.lOperModeInConfigFile = 0
+            UI.lOperModeInConfigFile = OPERMODE_DEMO
             SetOperatingMode = False
         End If
         cProfile = Nothing
@@ -1288,7 +1288,7 @@ Module modFileIO
                 End Try
 
                 'modify IP_Address fields for MSU2 only when mode is 8 (EGC-233)
-                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = 8 AndAlso MSU2.Exists AndAlso MSUNew2.IpAddress.Length > 0 Then
+                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU AndAlso MSU2.Exists AndAlso MSUNew2.IpAddress.Length > 0 Then
                     MSU2.IpAddress = (MSUNew2.IpAddress)
                     MSU2.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew2.IpAddress)
                     ' SMediaPath is set to the same share path as Drive.
@@ -1319,7 +1319,7 @@ Module modFileIO
                 End Try
 
                 'Updating MSU3 only when mode is 8 (EGC-233)
-                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = 8 AndAlso MSU3.Exists AndAlso MSUNew3.IpAddress.Length > 0 Then
+                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU AndAlso MSU3.Exists AndAlso MSUNew3.IpAddress.Length > 0 Then
                     MSU3.IpAddress = (MSUNew3.IpAddress)
                     MSU3.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew3.IpAddress)
                     MSU3.SMediaPath = (MSU3.Drive)
@@ -1347,7 +1347,7 @@ Module modFileIO
                 End Try
 
                 'Updating MSU4 only when mode is 8 (EGC-233)
-                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = 8 AndAlso MSU4.Exists AndAlso MSUNew4.IpAddress.Length > 0 Then
+                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU AndAlso MSU4.Exists AndAlso MSUNew4.IpAddress.Length > 0 Then
                     MSU4.IpAddress = (MSUNew4.IpAddress)
                     MSU4.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew4.IpAddress)
                     MSU4.SMediaPath = (MSU4.Drive)

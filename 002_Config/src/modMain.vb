@@ -441,7 +441,7 @@ Module modMain
                     ChangePanelLineID = True
                     ' An lOperMode of 0, the value of OPERMODE_DEMO, changes only the in-memory
                     ' student. Any other mode also re-creates the student in the system manager.
-                    If UI.lOperMode <> 0 Then
+                    If UI.lOperMode <> OPERMODE_DEMO Then
                         APPLOG.WriteLine("-> smCreateStudent(" & CStr(lToPos - 1) & "," & .DeviceID & "," & CStr(.LineID) & ",1)")
                         lRes = smCreateStudent(lToPos - 1, .DeviceID, .LineID, 1)
                         If lRes <> 0 Then smErrorHandler(lRes, "smCreateStudent(" & CStr(lToPos - 1) & "," & CStr(.LineID) & ",1)")
@@ -473,7 +473,7 @@ Module modMain
                             .bConnected = True
                             .lVersion = lVersion
                             UpdatePanelVersion = True
-                            If UI.lOperMode <> 0 Then
+                            If UI.lOperMode <> OPERMODE_DEMO Then
                                 ' Counts the smCreateStudent calls made from here.
                                 m_tmpCounter = m_tmpCounter + 1
                                 APPLOG.WriteLine("UpdatePanelVersion : -> smCreateStudent(" & CStr(.lStudentID) & "," & .DeviceID & "," & CStr(.LineID) & ",1)")
