@@ -150,7 +150,7 @@ Partial Friend Class frmDigiLab
             .BringToFront()
             .Name = "picMaximize"
             ' The maximize button only shows for screen size setting 2.
-            .Visible = UI.iScreenSize = 2
+            .Visible = UI.iScreenSize = SCREEN_SIZE_SIZABLE
         End With
 
         Call GetScreenSize(CONFIG_FILE_FULL_PATHNAME)
@@ -163,14 +163,14 @@ Partial Friend Class frmDigiLab
         BIG_ICONS = False
 
         Select Case UI.iScreenSize
-            Case 2
+            Case SCREEN_SIZE_SIZABLE
                 ' -10000 marks a size or position that was never saved; the fallback is 1024 x
                 ' 768.
                 If UI.iAppHeight = -10000 Or UI.iAppWidth = -10000 Then
                     UI.iAppHeight = 768
                     UI.iAppWidth = 1024
                 End If
-            Case 0
+            Case SCREEN_SIZE_1024_768
                 UI.iAppHeight = 768
                 UI.iAppWidth = 1024
                 If UI.iAppLeft = -10000 Or UI.iAppTop = -10000 Then
@@ -182,13 +182,13 @@ Partial Friend Class frmDigiLab
                     UI.iAppLeft = Me.Left
                     UI.iAppTop = Me.Top
                 End If
-            Case 1
+            Case SCREEN_SIZE_1600_1200
                 UI.iAppHeight = 1200
                 UI.iAppWidth = 1600
                 Select Case UI.iIconSize
-                    Case 2
+                    Case ICON_SIZE_LARGE
                         BIG_ICONS = True
-                    Case 0
+                    Case ICON_SIZE_AUTO
                         ' Automatic icon size: more than 112 group members give small icons, 112
                         ' or fewer give big ones.
                         If GROUP.cGroupMembers.Count > 112 Then
@@ -196,7 +196,7 @@ Partial Friend Class frmDigiLab
                         Else
                             BIG_ICONS = True
                         End If
-                    Case 1
+                    Case ICON_SIZE_SMALL
                         BIG_ICONS = False
                 End Select
                 If BIG_ICONS = True Then

@@ -508,7 +508,7 @@ Partial Friend Class frmDigiLab
   End Sub
   Private Sub pnlSizeChange_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlSizeChange.MouseDown, pnlSizeChangeWidth.MouseDown, pnlSizeChangeHeight.MouseDown
     ' Resizing works only when UI.iScreenSize is 2.
-    If 2 <> UI.iScreenSize Then Exit Sub
+    If SCREEN_SIZE_SIZABLE <> UI.iScreenSize Then Exit Sub
     If e.Button = Windows.Forms.MouseButtons.Left Then
       m_iSizeOffset_X = e.X
       m_iSizeOffset_Y = e.Y

@@ -910,7 +910,7 @@ Module modFileIO
 
         ' Screen size 1 puts 14 big or 18 small icons in a row, and sizes 0 and 2 put 10. Any
         ' other size returns Top 0, Left 0.
-        If UI.iScreenSize = 1 Then
+        If UI.iScreenSize = SCREEN_SIZE_1600_1200 Then
             If BIG_ICONS Then
                 Select Case VCount + 1
                     Case 0 To 14
@@ -1015,7 +1015,7 @@ Module modFileIO
             End If
         End If
 
-        If UI.iScreenSize = 0 Or UI.iScreenSize = 2 Then
+        If UI.iScreenSize = SCREEN_SIZE_1024_768 Or UI.iScreenSize = SCREEN_SIZE_SIZABLE Then
             Select Case VCount + 1
 
 
@@ -1083,7 +1083,7 @@ Module modFileIO
         If Not sStr.Equals("") Then
             UI.iScreenSize = CShort(sStr)
         Else
-            UI.iScreenSize = 0
+            UI.iScreenSize = SCREEN_SIZE_1024_768
         End If
 
 
@@ -1126,16 +1126,16 @@ Module modFileIO
         With cProfile
             .FileName = sFileName
             ' Only sizes 0, 1 and 2 are written; any other value leaves the stored key unchanged.
-            If UI.iScreenSize = 0 Then
-                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(0))
+            If UI.iScreenSize = SCREEN_SIZE_1024_768 Then
+                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(SCREEN_SIZE_1024_768))
 
             End If
-            If UI.iScreenSize = 1 Then
-                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(1))
+            If UI.iScreenSize = SCREEN_SIZE_1600_1200 Then
+                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(SCREEN_SIZE_1600_1200))
 
             End If
-            If UI.iScreenSize = 2 Then
-                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(2))
+            If UI.iScreenSize = SCREEN_SIZE_SIZABLE Then
+                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(SCREEN_SIZE_SIZABLE))
 
             End If
         End With
