@@ -264,8 +264,8 @@ Module modFileIO
 
 
         For Each cProgramSource In cTempProgSources
-            If cProgramSource.lType = 7 Or _
-               cProgramSource.lType = 8 Or cProgramSource.lType = 9 Or cProgramSource.lType = 10 Then
+            If cProgramSource.lType = SOURCE_TYPE_EXTERNAL Or _
+               cProgramSource.lType = SOURCE_TYPE_DUAL_CHANNEL_PSI Or cProgramSource.lType = SOURCE_TYPE_STS_INTERPRETER Or cProgramSource.lType = SOURCE_TYPE_STS_DELEGATES Then
                 cProgSourcesSorted.Add(cProgramSource, cProgramSource.sConfigName)
                 cTempProgSources.Remove(cProgramSource.sConfigName)
             End If
@@ -316,11 +316,11 @@ Module modFileIO
                             CONF_SEPARATOR & "&H" & Hex(cProgramSource.lVideoSource)
 
                 ' Type 9 writes only its first port; type 10 writes all of them.
-                If cProgramSource.lType = 9 And cProgramSource.cPorts.Count > 0 Then
+                If cProgramSource.lType = SOURCE_TYPE_STS_INTERPRETER And cProgramSource.cPorts.Count > 0 Then
                     'STS interpreters have only one port_list entry:
                     sString = sString & CONF_SEPARATOR & (2 * cProgramSource.cPorts.Item(1)) + 1
                 End If
-                If cProgramSource.lType = 10 Then
+                If cProgramSource.lType = SOURCE_TYPE_STS_DELEGATES Then
                     'STS delegates have many port_list entries:
                     For lPortCount = 1 To cProgramSource.cPorts.Count
                         sString = sString & CONF_SEPARATOR & (2 * cProgramSource.cPorts.Item(lPortCount)) + 1
@@ -423,29 +423,29 @@ Module modFileIO
                         .sAliasName = .sName
                         .bAddToConfigFile = True
                         Select Case .lType
-                            Case 2 : .sConfigName = "CD_AUDIO"
-                            Case 12 : .sConfigName = "TEACHER PC"
-                            Case 0 : .sConfigName = "ELICE_MEDIA"
-                            Case 3 : .sConfigName = "LINE_IN"
-                            Case 11
+                            Case SOURCE_TYPE_CD_AUDIO : .sConfigName = "CD_AUDIO"
+                            Case SOURCE_TYPE_TEACHER_PC : .sConfigName = "TEACHER PC"
+                            Case SOURCE_TYPE_ELICE_MEDIA_FILE : .sConfigName = "ELICE_MEDIA"
+                            Case SOURCE_TYPE_LINE_IN : .sConfigName = "LINE_IN"
+                            Case SOURCE_TYPE_FORWARDED_PORT
                                 .sConfigName = "FORWARDED_"
                                 ' LineID holds the encoded form; LineID 11 gives forwarded port 5.
                                 m_lForwardedPort = .LineID \ 2
 
-                            Case 13 : .sConfigName = "STUDENT_MEDIA_FILE"
-                            Case 1 : .sConfigName = "MEDIA_FILE"
-                            Case 6 : .sConfigName = "NONE" 'check
-                            Case 4 : .sConfigName = "STUDENT" 'check 
-                            Case 5 : .sConfigName = "TEACHER" 'check
-                            Case 7
+                            Case SOURCE_TYPE_STUDENT_MEDIA_FILE : .sConfigName = "STUDENT_MEDIA_FILE"
+                            Case SOURCE_TYPE_MEDIA_FILE : .sConfigName = "MEDIA_FILE"
+                            Case SOURCE_TYPE_NONE : .sConfigName = "NONE" 'check
+                            Case SOURCE_TYPE_STUDENT : .sConfigName = "STUDENT" 'check 
+                            Case SOURCE_TYPE_TEACHER : .sConfigName = "TEACHER" 'check
+                            Case SOURCE_TYPE_EXTERNAL
                                 ' Types 7 and 8 share one counter, so a type 7 followed by a type
                                 ' 8 become EXTERNAL_1 and DUAL_EXTERNAL_2.
                                 lExtProgSrcNr = lExtProgSrcNr + 1
                                 .sConfigName = "EXTERNAL_" & lExtProgSrcNr
-                            Case 8
+                            Case SOURCE_TYPE_DUAL_CHANNEL_PSI
                                 lExtProgSrcNr = lExtProgSrcNr + 1
                                 .sConfigName = "DUAL_EXTERNAL_" & lExtProgSrcNr
-                            Case 9
+                            Case SOURCE_TYPE_STS_INTERPRETER
                                 If STSLicensed Then
                                     lStSInterpreterProgSrcNr = lStSInterpreterProgSrcNr + 1
                                     .sConfigName = "ProgramSource_STS_INTERPRETER_" & lStSInterpreterProgSrcNr
@@ -456,7 +456,7 @@ Module modFileIO
                                         .cPorts.Add(lPort)  'careful! firmware uses "2*port + 1", but I use actual port in GUI!
                                     End If
                                 End If
-                            Case 10
+                            Case SOURCE_TYPE_STS_DELEGATES
                                 If STSLicensed Then
                                     lStSDelegateProgSrcNr = lStSDelegateProgSrcNr + 1
                                     .sConfigName = "ProgramSource_STS_DELEGATE_" & lStSDelegateProgSrcNr
