@@ -591,7 +591,6 @@ Friend Class frmAudioSources
     Private Sub txtStudent_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtStudent.MouseClick
 		
 		' Lab 100 FrmAudioSources change (modSelectByClick for textboxes)
-		' Feature #17343
 		Const bNot As Boolean = True
 		
 		If istxtStudentSelect = Not (bNot) Then
