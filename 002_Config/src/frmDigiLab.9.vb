@@ -31,14 +31,14 @@ Partial Friend Class frmDigiLab
     ''' </summary>
     Private Function SaveConfigFileItems() As Boolean
 
-        Dim b4 As Boolean = False
+        Dim bOK As Boolean = False
         Dim ps As New clsProgramSource
 
         If IsDuplicatePortNumbers() = True Then
 
             ShowDuplicateWindow()
 
-            b4 = False
+            bOK = False
         Else
             ' Deleted members are still in cGroupMembers, so subtracting the deleted count makes a
             ' group whose members are all deleted count as empty.
@@ -46,7 +46,7 @@ Partial Friend Class frmDigiLab
 
 
                 ShowNoStudsWindow()
-                b4 = False
+                bOK = False
             Else
 
                 If UI.lOperModeInConfigFile = OPERMODE_MSU Then 'MSU
@@ -128,13 +128,13 @@ Partial Friend Class frmDigiLab
                     End If
 
                 End If
-                b4 = True
+                bOK = True
                 ps = Nothing
             End If
         End If
 
 
-        Return b4
+        Return bOK
 
 
     End Function
@@ -175,18 +175,18 @@ Partial Friend Class frmDigiLab
     ''' that is not deleted.
     ''' </summary>
     Private Function IsDuplicatePortNumbers() As Boolean
-        Dim b1 As Boolean = False 'marks if any of the port numbers (bases) are duplicate or not'
+        Dim bDuplicates As Boolean = False 'marks if any of the port numbers (bases) are duplicate or not'
 
-        Dim s4 As New clsStudent
-        For Each s4 In GROUP.cGroupMembers
-            If Not (s4.bDeleted) Then 'skip deleted studs'
-                If MarkDuplicatePositions(s4.PortID, s4.DeviceID) Then b1 = True
+        Dim cStudent As New clsStudent
+        For Each cStudent In GROUP.cGroupMembers
+            If Not (cStudent.bDeleted) Then 'skip deleted studs'
+                If MarkDuplicatePositions(cStudent.PortID, cStudent.DeviceID) Then bDuplicates = True
             End If
 
-        Next s4
-        s4 = Nothing
+        Next cStudent
+        cStudent = Nothing
 
-        Return b1
+        Return bDuplicates
     End Function
 
     ''' <summary>
