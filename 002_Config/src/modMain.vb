@@ -810,15 +810,15 @@ Module modMain
         Dim value1 As Short
         Dim value2 As Short
         Dim i As Short
-        Dim second_try As Short
+        Dim iSwapCount As Short
         Dim Done As Boolean
         Dim lTmp As Integer
 
         Done = False
-        second_try = 0
+        iSwapCount = 0
         'Loop until no more directions
         While Not Done
-            second_try = 0
+            iSwapCount = 0
             For i = 1 To GROUP.cGroupMembers.Count - 1
                 ' Collection indexes start at 1, so the loop compares pairs (1,2) through
                 ' (Count-1, Count).
@@ -847,11 +847,11 @@ Module modMain
                     lTmp = stud1.lVersion
                     stud1.lVersion = stud2.lVersion
                     stud2.lVersion = lTmp
-                    second_try += 1
+                    iSwapCount += 1
                 End If
             Next
             ' Passes repeat until one pass makes no swap, so n members take at most n passes.
-            If second_try = 0 Then Done = True
+            If iSwapCount = 0 Then Done = True
         End While
     End Sub
     Public Function getCOMMON_DOC_DIR() As String
