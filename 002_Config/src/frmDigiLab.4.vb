@@ -12,7 +12,7 @@ Partial Friend Class frmDigiLab
         ' are loaded.
         Dim processes As Process() = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
         If processes.Length > 1 Then
-            m_lRetVal = ShowWindow(processes(1).MainWindowHandle, 1)
+            m_lRetVal = ShowWindow(processes(1).MainWindowHandle, SW_SHOWNORMAL)
             m_lRetVal = SetForegroundWindow(processes(1).MainWindowHandle)
             End
         End If
