@@ -29,8 +29,7 @@ Public Class clsRegistryHandler
 
         ' Returns value names only, not their data. Returns Nothing when the branch is missing or
         ' cannot be read.
-        Dim langIDs() As String = GetBranchContents(RegistryBranch.LocalMachine, RegistryItem.Value, languagesBranch)
-        Return langIDs
+        Return GetBranchContents(RegistryBranch.LocalMachine, RegistryItem.Value, languagesBranch)
 
     End Function
 

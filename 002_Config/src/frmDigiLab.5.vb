@@ -123,9 +123,7 @@ Partial Friend Class frmDigiLab
 									' teacher label instead of on a panel.
 									If eventArgs.WParam = 0 Then
 
-										Dim sVerToConvert As String = ConvertVersionNr(eventArgs.LParam.ToInt32)
-
-										WriteShortName(sVerToConvert, lblTeacherPair)
+										WriteShortName(ConvertVersionNr(eventArgs.LParam.ToInt32), lblTeacherPair)
 									Else
 										APPLOG.WriteLine("<- Student ws info:  port: " & lPanelID & "  deviceid: " & lDeviceID & "  version:  " & eventArgs.LParam.ToInt32.ToString)
 										If UpdatePanelVersion(lPanelID, eventArgs.LParam, lDeviceID) Then

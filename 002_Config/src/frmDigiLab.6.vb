@@ -60,8 +60,7 @@ Partial Friend Class frmDigiLab
         End If
       Next i
       If iStudentCount > 0 Then
-        Dim iMaxIndex As Integer = iStudentCount
-        For i = 1 To iMaxIndex
+        For i = 1 To iStudentCount
           aStudent = GROUP.cGroupMembers.Item(CStr(bSelected(i)))
           ' The current colour is kept in lSessionColorOrg before the moving colour is painted, so
           ' releasing the group can restore it.

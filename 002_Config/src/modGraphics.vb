@@ -460,9 +460,7 @@ Module modGraphics
                 'Convert to Bitmap in order to have a handle that can be converted to a Cursor
                 Dim pbmp As Bitmap = New System.Drawing.Bitmap(img)
                 Dim graph As Graphics = Graphics.FromImage(pbmp)
-                Dim tempCur As IntPtr = pbmp.GetHicon
-                Dim cur As Cursor = New Cursor(tempCur)
-                GetCursorFromImage = cur
+                GetCursorFromImage = New Cursor(pbmp.GetHicon)
             Catch ex As Exception
                 GetCursorFromImage = Cursors.Default
             End Try
