@@ -76,7 +76,7 @@ Partial Friend Class frmDigiLab
 							' Panel 0 is the teacher position and only changes the teacher icon;
 							' no student is added for it.
 							If lPanelID = 0 Then
-								picTeacher.Image = imgStud(1).Image
+								picTeacher.Image = imgStud(STUD_PIC_NORMAL).Image
 							Else
 								If PortExists(lPanelID, lDeviceID) Then
 

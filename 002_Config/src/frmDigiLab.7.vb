@@ -631,7 +631,7 @@ Partial Friend Class frmDigiLab
 
         'set teacher station
         With picTeacher
-            .Image = imgStud(0).Image
+            .Image = imgStud(STUD_PIC_FAILURE).Image
             .Left = ucBtnPorts.Left - 4
             .Top = 431
             .Visible = True
