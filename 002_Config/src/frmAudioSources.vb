@@ -591,7 +591,6 @@ Friend Class frmAudioSources
     Private Sub txtStudent_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtStudent.MouseClick
 		
 		' Lab 100 FrmAudioSources change (modSelectByClick for textboxes)
-		' Feature #17343
 		Const bNot As Boolean = True
 		
 		If istxtStudentSelect = Not (bNot) Then
@@ -733,7 +732,7 @@ Friend Class frmAudioSources
 			.Items.Clear()
 			.Items.Add("M")
 			
-			If UI.lOperModeInConfigFile = 0 Then
+			If UI.lOperModeInConfigFile = OPERMODE_DEMO Then
 				.Items.Add(CStr(31))
 				.Items.Add(CStr(32))
 			Else

@@ -60,8 +60,7 @@ Partial Friend Class frmDigiLab
         End If
       Next i
       If iStudentCount > 0 Then
-        Dim iMaxIndex As Integer = iStudentCount
-        For i = 1 To iMaxIndex
+        For i = 1 To iStudentCount
           aStudent = GROUP.cGroupMembers.Item(CStr(bSelected(i)))
           ' The current colour is kept in lSessionColorOrg before the moving colour is painted, so
           ' releasing the group can restore it.
@@ -508,7 +507,7 @@ Partial Friend Class frmDigiLab
   End Sub
   Private Sub pnlSizeChange_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlSizeChange.MouseDown, pnlSizeChangeWidth.MouseDown, pnlSizeChangeHeight.MouseDown
     ' Resizing works only when UI.iScreenSize is 2.
-    If 2 <> UI.iScreenSize Then Exit Sub
+    If SCREEN_SIZE_SIZABLE <> UI.iScreenSize Then Exit Sub
     If e.Button = Windows.Forms.MouseButtons.Left Then
       m_iSizeOffset_X = e.X
       m_iSizeOffset_Y = e.Y

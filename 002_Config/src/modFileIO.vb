@@ -264,8 +264,8 @@ Module modFileIO
 
 
         For Each cProgramSource In cTempProgSources
-            If cProgramSource.lType = 7 Or _
-               cProgramSource.lType = 8 Or cProgramSource.lType = 9 Or cProgramSource.lType = 10 Then
+            If cProgramSource.lType = SOURCE_TYPE_EXTERNAL Or _
+               cProgramSource.lType = SOURCE_TYPE_DUAL_CHANNEL_PSI Or cProgramSource.lType = SOURCE_TYPE_STS_INTERPRETER Or cProgramSource.lType = SOURCE_TYPE_STS_DELEGATES Then
                 cProgSourcesSorted.Add(cProgramSource, cProgramSource.sConfigName)
                 cTempProgSources.Remove(cProgramSource.sConfigName)
             End If
@@ -316,11 +316,11 @@ Module modFileIO
                             CONF_SEPARATOR & "&H" & Hex(cProgramSource.lVideoSource)
 
                 ' Type 9 writes only its first port; type 10 writes all of them.
-                If cProgramSource.lType = 9 And cProgramSource.cPorts.Count > 0 Then
+                If cProgramSource.lType = SOURCE_TYPE_STS_INTERPRETER And cProgramSource.cPorts.Count > 0 Then
                     'STS interpreters have only one port_list entry:
                     sString = sString & CONF_SEPARATOR & (2 * cProgramSource.cPorts.Item(1)) + 1
                 End If
-                If cProgramSource.lType = 10 Then
+                If cProgramSource.lType = SOURCE_TYPE_STS_DELEGATES Then
                     'STS delegates have many port_list entries:
                     For lPortCount = 1 To cProgramSource.cPorts.Count
                         sString = sString & CONF_SEPARATOR & (2 * cProgramSource.cPorts.Item(lPortCount)) + 1
@@ -423,29 +423,29 @@ Module modFileIO
                         .sAliasName = .sName
                         .bAddToConfigFile = True
                         Select Case .lType
-                            Case 2 : .sConfigName = "CD_AUDIO"
-                            Case 12 : .sConfigName = "TEACHER PC"
-                            Case 0 : .sConfigName = "ELICE_MEDIA"
-                            Case 3 : .sConfigName = "LINE_IN"
-                            Case 11
+                            Case SOURCE_TYPE_CD_AUDIO : .sConfigName = "CD_AUDIO"
+                            Case SOURCE_TYPE_TEACHER_PC : .sConfigName = "TEACHER PC"
+                            Case SOURCE_TYPE_ELICE_MEDIA_FILE : .sConfigName = "ELICE_MEDIA"
+                            Case SOURCE_TYPE_LINE_IN : .sConfigName = "LINE_IN"
+                            Case SOURCE_TYPE_FORWARDED_PORT
                                 .sConfigName = "FORWARDED_"
                                 ' LineID holds the encoded form; LineID 11 gives forwarded port 5.
                                 m_lForwardedPort = .LineID \ 2
 
-                            Case 13 : .sConfigName = "STUDENT_MEDIA_FILE"
-                            Case 1 : .sConfigName = "MEDIA_FILE"
-                            Case 6 : .sConfigName = "NONE" 'check
-                            Case 4 : .sConfigName = "STUDENT" 'check 
-                            Case 5 : .sConfigName = "TEACHER" 'check
-                            Case 7
+                            Case SOURCE_TYPE_STUDENT_MEDIA_FILE : .sConfigName = "STUDENT_MEDIA_FILE"
+                            Case SOURCE_TYPE_MEDIA_FILE : .sConfigName = "MEDIA_FILE"
+                            Case SOURCE_TYPE_NONE : .sConfigName = "NONE" 'check
+                            Case SOURCE_TYPE_STUDENT : .sConfigName = "STUDENT" 'check 
+                            Case SOURCE_TYPE_TEACHER : .sConfigName = "TEACHER" 'check
+                            Case SOURCE_TYPE_EXTERNAL
                                 ' Types 7 and 8 share one counter, so a type 7 followed by a type
                                 ' 8 become EXTERNAL_1 and DUAL_EXTERNAL_2.
                                 lExtProgSrcNr = lExtProgSrcNr + 1
                                 .sConfigName = "EXTERNAL_" & lExtProgSrcNr
-                            Case 8
+                            Case SOURCE_TYPE_DUAL_CHANNEL_PSI
                                 lExtProgSrcNr = lExtProgSrcNr + 1
                                 .sConfigName = "DUAL_EXTERNAL_" & lExtProgSrcNr
-                            Case 9
+                            Case SOURCE_TYPE_STS_INTERPRETER
                                 If STSLicensed Then
                                     lStSInterpreterProgSrcNr = lStSInterpreterProgSrcNr + 1
                                     .sConfigName = "ProgramSource_STS_INTERPRETER_" & lStSInterpreterProgSrcNr
@@ -456,7 +456,7 @@ Module modFileIO
                                         .cPorts.Add(lPort)  'careful! firmware uses "2*port + 1", but I use actual port in GUI!
                                     End If
                                 End If
-                            Case 10
+                            Case SOURCE_TYPE_STS_DELEGATES
                                 If STSLicensed Then
                                     lStSDelegateProgSrcNr = lStSDelegateProgSrcNr + 1
                                     .sConfigName = "ProgramSource_STS_DELEGATE_" & lStSDelegateProgSrcNr
@@ -836,7 +836,7 @@ Module modFileIO
                 APPLOG.WriteLine("Student added to students collection  studID: " & .sRefKey)
 
 
-                If UI.lOperMode = 1 Then
+                If UI.lOperMode = OPERMODE_AALAB Then
 
                     APPLOG.WriteLine("-> smCreateStudent(" & .lStudentID & "," & .DeviceID & "," & .LineID & ")")
                     lCMD = smCreateStudent(.lStudentID, .DeviceID, .LineID, 1)
@@ -910,7 +910,7 @@ Module modFileIO
 
         ' Screen size 1 puts 14 big or 18 small icons in a row, and sizes 0 and 2 put 10. Any
         ' other size returns Top 0, Left 0.
-        If UI.iScreenSize = 1 Then
+        If UI.iScreenSize = SCREEN_SIZE_1600_1200 Then
             If BIG_ICONS Then
                 Select Case VCount + 1
                     Case 0 To 14
@@ -1015,7 +1015,7 @@ Module modFileIO
             End If
         End If
 
-        If UI.iScreenSize = 0 Or UI.iScreenSize = 2 Then
+        If UI.iScreenSize = SCREEN_SIZE_1024_768 Or UI.iScreenSize = SCREEN_SIZE_SIZABLE Then
             Select Case VCount + 1
 
 
@@ -1083,7 +1083,7 @@ Module modFileIO
         If Not sStr.Equals("") Then
             UI.iScreenSize = CShort(sStr)
         Else
-            UI.iScreenSize = 0
+            UI.iScreenSize = SCREEN_SIZE_1024_768
         End If
 
 
@@ -1126,16 +1126,16 @@ Module modFileIO
         With cProfile
             .FileName = sFileName
             ' Only sizes 0, 1 and 2 are written; any other value leaves the stored key unchanged.
-            If UI.iScreenSize = 0 Then
-                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(0))
+            If UI.iScreenSize = SCREEN_SIZE_1024_768 Then
+                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(SCREEN_SIZE_1024_768))
 
             End If
-            If UI.iScreenSize = 1 Then
-                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(1))
+            If UI.iScreenSize = SCREEN_SIZE_1600_1200 Then
+                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(SCREEN_SIZE_1600_1200))
 
             End If
-            If UI.iScreenSize = 2 Then
-                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(2))
+            If UI.iScreenSize = SCREEN_SIZE_SIZABLE Then
+                .WriteStringValue(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, CStr(SCREEN_SIZE_SIZABLE))
 
             End If
         End With
@@ -1160,17 +1160,17 @@ Module modFileIO
             .FileName = sFileName
             ' Only modes 0, 1, 2 and 8 are written; any other value leaves the stored Mode
             ' unchanged.
-            If UI.lOperModeInConfigFile = 0 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 0)
+            If UI.lOperModeInConfigFile = OPERMODE_DEMO Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_DEMO)
             End If
-            If UI.lOperModeInConfigFile = 2 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 2)
+            If UI.lOperModeInConfigFile = OPERMODE_MSU Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_MSU)
             End If
-            If UI.lOperModeInConfigFile = 8 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 8)
+            If UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_MULTI_MSU)
             End If
-            If UI.lOperModeInConfigFile = 1 Then
-                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, 1)
+            If UI.lOperModeInConfigFile = OPERMODE_AALAB Then
+                .WriteStringValue(CONF_SECTION_MODE, CONF_KEY_MODE, OPERMODE_AALAB)
             End If
         End With
 
@@ -1201,37 +1201,37 @@ Module modFileIO
                 ' mapped to 0.
                 Select Case Val(sString)
 
-                    Case 0
-                        UI.lOperModeInConfigFile = 0
+                    Case OPERMODE_DEMO
+                        UI.lOperModeInConfigFile = OPERMODE_DEMO
 
-                    Case 1
-                        UI.lOperModeInConfigFile = 1
-                    Case 2
+                    Case OPERMODE_AALAB
+                        UI.lOperModeInConfigFile = OPERMODE_AALAB
+                    Case OPERMODE_MSU
                         If MaxMSUCount = 0 Then
-                            UI.lOperModeInConfigFile = 0
+                            UI.lOperModeInConfigFile = OPERMODE_DEMO
                         Else
-                            UI.lOperModeInConfigFile = 2
+                            UI.lOperModeInConfigFile = OPERMODE_MSU
                         End If
-                    Case 8
+                    Case OPERMODE_MULTI_MSU
 
                         If MaxMSUCount = 0 Then
-                            UI.lOperModeInConfigFile = 0
+                            UI.lOperModeInConfigFile = OPERMODE_DEMO
                         Else
-                            UI.lOperModeInConfigFile = 8
+                            UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU
                         End If
                     Case Else
-                        UI.lOperModeInConfigFile = 0
+                        UI.lOperModeInConfigFile = OPERMODE_DEMO
                 End Select
 
                 SetOperatingMode = True
             Else
                 UI.bOperModeSet = False
-                UI.lOperModeInConfigFile = 0
+                UI.lOperModeInConfigFile = OPERMODE_DEMO
                 SetOperatingMode = False
             End If
         Else
             UI.bOperModeSet = False
-            UI.lOperModeInConfigFile = 0
+            UI.lOperModeInConfigFile = OPERMODE_DEMO
             SetOperatingMode = False
         End If
         cProfile = Nothing
@@ -1288,7 +1288,7 @@ Module modFileIO
                 End Try
 
                 'modify IP_Address fields for MSU2 only when mode is 8 (EGC-233)
-                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = 8 AndAlso MSU2.Exists AndAlso MSUNew2.IpAddress.Length > 0 Then
+                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU AndAlso MSU2.Exists AndAlso MSUNew2.IpAddress.Length > 0 Then
                     MSU2.IpAddress = (MSUNew2.IpAddress)
                     MSU2.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew2.IpAddress)
                     ' SMediaPath is set to the same share path as Drive.
@@ -1319,7 +1319,7 @@ Module modFileIO
                 End Try
 
                 'Updating MSU3 only when mode is 8 (EGC-233)
-                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = 8 AndAlso MSU3.Exists AndAlso MSUNew3.IpAddress.Length > 0 Then
+                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU AndAlso MSU3.Exists AndAlso MSUNew3.IpAddress.Length > 0 Then
                     MSU3.IpAddress = (MSUNew3.IpAddress)
                     MSU3.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew3.IpAddress)
                     MSU3.SMediaPath = (MSU3.Drive)
@@ -1347,7 +1347,7 @@ Module modFileIO
                 End Try
 
                 'Updating MSU4 only when mode is 8 (EGC-233)
-                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = 8 AndAlso MSU4.Exists AndAlso MSUNew4.IpAddress.Length > 0 Then
+                If Not UI Is Nothing AndAlso UI.lOperModeInConfigFile = OPERMODE_MULTI_MSU AndAlso MSU4.Exists AndAlso MSUNew4.IpAddress.Length > 0 Then
                     MSU4.IpAddress = (MSUNew4.IpAddress)
                     MSU4.Drive = ("\\Msu\u02\audio").Replace("Msu", MSUNew4.IpAddress)
                     MSU4.SMediaPath = (MSU4.Drive)

@@ -262,7 +262,7 @@ Module modGraphics
                         .lblStudentPair(objStudent.sRefKey).Enabled = True
 
                         'writes short name into labels
-                        WriteShortName(CStr(objStudent.sStudentName), .lblStudentName(objStudent.sRefKey))
+                        WriteShortName(objStudent.sStudentName, .lblStudentName(objStudent.sRefKey))
 
                         'writes pair into labels
                         Dim sTemp As String
@@ -460,9 +460,7 @@ Module modGraphics
                 'Convert to Bitmap in order to have a handle that can be converted to a Cursor
                 Dim pbmp As Bitmap = New System.Drawing.Bitmap(img)
                 Dim graph As Graphics = Graphics.FromImage(pbmp)
-                Dim tempCur As IntPtr = pbmp.GetHicon
-                Dim cur As Cursor = New Cursor(tempCur)
-                GetCursorFromImage = cur
+                GetCursorFromImage = New Cursor(pbmp.GetHicon)
             Catch ex As Exception
                 GetCursorFromImage = Cursors.Default
             End Try

@@ -441,7 +441,7 @@ Module modMain
                     ChangePanelLineID = True
                     ' An lOperMode of 0, the value of OPERMODE_DEMO, changes only the in-memory
                     ' student. Any other mode also re-creates the student in the system manager.
-                    If UI.lOperMode <> 0 Then
+                    If UI.lOperMode <> OPERMODE_DEMO Then
                         APPLOG.WriteLine("-> smCreateStudent(" & CStr(lToPos - 1) & "," & .DeviceID & "," & CStr(.LineID) & ",1)")
                         lRes = smCreateStudent(lToPos - 1, .DeviceID, .LineID, 1)
                         If lRes <> 0 Then smErrorHandler(lRes, "smCreateStudent(" & CStr(lToPos - 1) & "," & CStr(.LineID) & ",1)")
@@ -473,7 +473,7 @@ Module modMain
                             .bConnected = True
                             .lVersion = lVersion
                             UpdatePanelVersion = True
-                            If UI.lOperMode <> 0 Then
+                            If UI.lOperMode <> OPERMODE_DEMO Then
                                 ' Counts the smCreateStudent calls made from here.
                                 m_tmpCounter = m_tmpCounter + 1
                                 APPLOG.WriteLine("UpdatePanelVersion : -> smCreateStudent(" & CStr(.lStudentID) & "," & .DeviceID & "," & CStr(.LineID) & ",1)")
@@ -810,15 +810,15 @@ Module modMain
         Dim value1 As Short
         Dim value2 As Short
         Dim i As Short
-        Dim second_try As Short
+        Dim iSwapCount As Short
         Dim Done As Boolean
         Dim lTmp As Integer
 
         Done = False
-        second_try = 0
+        iSwapCount = 0
         'Loop until no more directions
         While Not Done
-            second_try = 0
+            iSwapCount = 0
             For i = 1 To GROUP.cGroupMembers.Count - 1
                 ' Collection indexes start at 1, so the loop compares pairs (1,2) through
                 ' (Count-1, Count).
@@ -847,11 +847,11 @@ Module modMain
                     lTmp = stud1.lVersion
                     stud1.lVersion = stud2.lVersion
                     stud2.lVersion = lTmp
-                    second_try += 1
+                    iSwapCount += 1
                 End If
             Next
             ' Passes repeat until one pass makes no swap, so n members take at most n passes.
-            If second_try = 0 Then Done = True
+            If iSwapCount = 0 Then Done = True
         End While
     End Sub
     Public Function getCOMMON_DOC_DIR() As String
