@@ -19,7 +19,7 @@ Partial Friend Class frmSettings
 	'Folder selection form
 	Private WithEvents fFolderSelection As frmFolderSelection
 	Private WithEvents fRFolderSelection As frmFolderSelection
-	Private WithEvents fQolderSelection As frmFolderSelection
+	Private WithEvents fQuizFolderSelection As frmFolderSelection
     'Method settings form
     Private WithEvents fMethodControls As frmMethodControls
 	'Grade and MP3 collection menus
@@ -287,7 +287,7 @@ Partial Friend Class frmSettings
 		ucBtnSheet1.ForeColorDisabled = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.White)
 	End Sub
 	
-	Private Sub fQolderSelection_FolderSelected(ByRef sFolder As String) Handles fQolderSelection.FolderSelected
+	Private Sub fQuizFolderSelection_FolderSelected(ByRef sFolder As String) Handles fQuizFolderSelection.FolderSelected
 		' Quiz folders come from their own selection form, so no foldType check is needed.
 		sQuizFolder = sFolder
 		txtQuizFolder.Text = sFolder

@@ -275,8 +275,8 @@ Partial Friend Class frmSettings
 
     Private Sub ucBtnSelectFolderQuiz_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucBtnSelectFolderQuiz.Click
         ' The quiz folder has its own WithEvents field, so it does not depend on foldType.
-        fQolderSelection = New frmFolderSelection
-        With fQolderSelection
+        fQuizFolderSelection = New frmFolderSelection
+        With fQuizFolderSelection
             .FolderName = sQuizFolder
             .Title = TRANSLATION.text(11138, "Select Quiz Files Collection Folder (When Used for Test Link)")
             .LoadWindow()
@@ -284,7 +284,7 @@ Partial Friend Class frmSettings
             .Close()
             .Dispose()
         End With
-        fQolderSelection = Nothing
+        fQuizFolderSelection = Nothing
     End Sub
 
     Private Sub ucBtnDefaultSeatingPlanBrowse_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucBtnDefaultSeatingPlanBrowse.MouseMove
