@@ -559,7 +559,7 @@ Friend Class frmConvertBG
         End If
 
         Dim file As clsFile = New clsFile
-        Dim j5 As Integer
+        Dim iMP3Bitrate As Integer
         Dim sFolderName As String
         Dim bResult As Boolean
         Dim lCounter As Integer
@@ -617,17 +617,17 @@ Friend Class frmConvertBG
                         sIBSavePath = m_sCollectedFilesfolder + "\" + file.FileNameMP3
 
                         ' Quality codes 1, 6 and 2 map to 64, 128 and 192. Any other code leaves
-                        ' j5 unchanged, at 0 on the first file.
-                        If UI.lMP3EncodeQuality = 1 Then j5 = 64
-                        If UI.lMP3EncodeQuality = 6 Then j5 = 128
-                        If UI.lMP3EncodeQuality = 2 Then j5 = 192
+                        ' iMP3Bitrate unchanged, at 0 on the first file.
+                        If UI.lMP3EncodeQuality = 1 Then iMP3Bitrate = 64
+                        If UI.lMP3EncodeQuality = 6 Then iMP3Bitrate = 128
+                        If UI.lMP3EncodeQuality = 2 Then iMP3Bitrate = 192
 
                         ' .mp4 sources and MP4 destinations go through CodecConvert. Everything
                         ' else goes through Converter with the value chosen above.
                         If file.FileCopyFrom.ToLower.EndsWith(".mp4") Or UI.lBackgroundCollectionDestFileType = clsFile.FILE_TYPE.MP4 Then
                             AudioConvert.CodecConvert.Convert(file.FileCopyFrom, sIBSavePath, False)
                         Else
-                            AudioConvert.Converter.Convert(file.FileCopyFrom, sIBSavePath, True, False, j5)
+                            AudioConvert.Converter.Convert(file.FileCopyFrom, sIBSavePath, True, False, iMP3Bitrate)
                         End If
                         RenameFile(sTmpargument, m_sCollectedFilesfolder + "\" + file.FileNameMP3)
                     End If
