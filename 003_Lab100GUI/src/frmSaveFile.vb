@@ -37,11 +37,11 @@ Friend Class frmSaveFile
 
 
             Using dest As New IO.FileStream(fileTo, IO.FileMode.Create)
-                Dim bbb As Byte() = New Byte(BUFFER_SIZE - 1) {}
-                Dim bytesread As Integer = org.Read(bbb, 0, BUFFER_SIZE)
+                Dim buffer As Byte() = New Byte(BUFFER_SIZE - 1) {}
+                Dim bytesread As Integer = org.Read(buffer, 0, BUFFER_SIZE)
                 Do While bytesread > 0
-                    dest.Write(bbb, 0, bytesread)
-                    bytesread = org.Read(bbb, 0, BUFFER_SIZE)
+                    dest.Write(buffer, 0, bytesread)
+                    bytesread = org.Read(buffer, 0, BUFFER_SIZE)
                     ' The destination position after each block drives UpdateSlider; DoEvents per
                     ' 512,000-byte block keeps the window painting.
                     UI.TestFileSavePos = dest.Position
