@@ -408,25 +408,25 @@ Partial Friend Class frmTMethod
         End If
     End Sub
     ''' <summary>
-    ''' Sections 4 to 8 each have a name. Any other section leaves s8 unset, so the label shows no
+    ''' Sections 4 to 8 each have a name. Any other section leaves sSectionName unset, so the label shows no
     ''' section name, plus the timer when displayTimer is set.
     ''' </summary>
     Private Sub showTEM8SectionName(Optional ByVal displayTimer As Boolean = False)
         lblExam.Text = ""
-        Dim s8 As String
+        Dim sSectionName As String
         Select Case m_lTEM8Section
             Case 4
-                s8 = TRANSLATION.text(4, "")
+                sSectionName = TRANSLATION.text(4, "")
             Case 5
-                s8 = TRANSLATION.text(5, "")
+                sSectionName = TRANSLATION.text(5, "")
             Case 6
-                s8 = TRANSLATION.text(6, "")
+                sSectionName = TRANSLATION.text(6, "")
             Case 7
-                s8 = TRANSLATION.text(7, "")
+                sSectionName = TRANSLATION.text(7, "")
             Case 8
-                s8 = TRANSLATION.text(8, "")
+                sSectionName = TRANSLATION.text(8, "")
         End Select
-        lblExam.Text = s8
+        lblExam.Text = sSectionName
         If displayTimer Then
             lblExam.Text = lblExam.Text & " " & strDuration(m_lTEM8Duration)
         End If
