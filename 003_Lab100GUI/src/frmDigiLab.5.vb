@@ -639,11 +639,11 @@ Partial Friend Class frmDigiLab
                     Index = Item.IndexOf("\") + 1
                     Item = "\" & Item.Substring(Index)
                     APPLOG.WriteLine("-> smSelfAssociateC(" & x & ", " & Item & ")")
-                    Dim u8a As New System.Text.UTF8Encoding()
+                    Dim oUTF8 As New System.Text.UTF8Encoding()
                     Dim abItem() As Byte
                     ' The path goes to the DLL as UTF-8 bytes, so non-ASCII file names keep their
                     ' characters.
-                    abItem = u8a.GetBytes(Item)
+                    abItem = oUTF8.GetBytes(Item)
                     m_lRetVal = smSelfAssociateC(x, abItem)
                     If m_lRetVal <> 0 Then ShowDLLErrorWindow(ERR_FUNC & "smSelfAssociateC(" & x & "," & Item & ")" & ERR_CANNOT_CONTINUE, False, "")
                 End If
