@@ -131,16 +131,16 @@ Partial Friend Class frmDigiLab
 
                             ' Check if the student is last source
 
-                            Dim yy As clsStudent = (GROUP.cGroupMembers(CStr(arrStudentIndex(intCounter))))
+                            Dim oStudent As clsStudent = (GROUP.cGroupMembers(CStr(arrStudentIndex(intCounter))))
 
                             ' This check runs after the student has been moved into the active
                             ' session. If that student was the audio source, its source flag is
                             ' cleared and the session audio is switched to the ProgramSource_NONE
                             ' line.
-                            If (isSourceStudent(yy)) Then
+                            If (isSourceStudent(oStudent)) Then
 
                                 ' Source student is dragged out of the session
-                                SetSourceStudentID(False, yy.lStudentID)
+                                SetSourceStudentID(False, oStudent.lStudentID)
 
                                 sm_Set_SessionAudioSource(UI.ActiveSession.lSessionID, CInt(UI.cProgramSources("ProgramSource_NONE").LineID))
 
