@@ -72,7 +72,7 @@ Partial Friend Class frmDigiLab
                         If lArraySize > 0 Then
 
                             ' Loop thru selected students
-                            For intCounter = 1 To CInt(lArraySize)
+                            For intCounter = 1 To lArraySize
 
                                 ' New selection functionality
                                 ' - if student is present - set student absent 
@@ -104,7 +104,7 @@ Partial Friend Class frmDigiLab
                         If lArraySize > 0 Then
 
                             ' Loop thru selected students
-                            For intCounter = 1 To CInt(lArraySize)
+                            For intCounter = 1 To lArraySize
 
                                 ' Student attend in current session -> absent
                                 SetAbsentStudent(arrStudentIndex(intCounter), -1)
@@ -124,7 +124,7 @@ Partial Friend Class frmDigiLab
                     If lArraySize > 0 Then
 
                         ' Loop thru selected students
-                        For intCounter = 1 To CInt(lArraySize)
+                        For intCounter = 1 To lArraySize
 
                             ' Set student to active session
                             SetStudentToActiveSession(arrStudentIndex(intCounter))
@@ -184,7 +184,7 @@ Partial Friend Class frmDigiLab
 
 
                     ' Assign only to those students in active session
-                    For intCounter = 1 To CInt(lArraySize)
+                    For intCounter = 1 To lArraySize
 
                         Dim student_ As clsStudent = (GROUP.cGroupMembers(CStr(arrStudentIndex(intCounter))))
 

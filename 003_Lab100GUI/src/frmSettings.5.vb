@@ -268,7 +268,7 @@ Partial Friend Class frmSettings
 
             ' This is stored before ShowDialog, which blocks until the dialog closes, so it
             ' already holds the row for as long as the dialog is open.
-            Me.advancedSettings_actindex = CShort(Index)
+            Me.advancedSettings_actindex = Index
 
             ' eventSender is late-bound here, which works only because Option Strict is Off. The
             ' dialog opens at a fixed offset from the clicked button, in screen terms relative to

@@ -368,7 +368,7 @@ Partial Friend Class frmTMethod
                             ' of the other students with the same lPairID.
                             For Each student2 In GROUP.cGroupMembers
                                 If student2.lPairID = student.lPairID And student.lStudentID <> student2.lStudentID Then
-                                    WriteShortName(CStr(student.sStudentName), frmDigiLab.lblStudentPair(student2.lStudentID))
+                                    WriteShortName(student.sStudentName, frmDigiLab.lblStudentPair(student2.lStudentID))
                                     frmDigiLab.lblStudentPair(student.lStudentID).ForeColor = ColorTranslator.FromOle(RGB(80, 80, 80))
                                     frmDigiLab.lblStudentPair(student.lStudentID).Visible = True
                                 End If

@@ -238,10 +238,10 @@ Friend Class frmTab
         'set window to invisible for other sessions
         For iCount = 1 To UI.cMethodForms.Count
             ' Only sessions that have a method form get their media player window hidden.
-            sTemp = UI.cMethodForms.Item(CShort(iCount)).sessionid
+            sTemp = UI.cMethodForms.Item(iCount).sessionid
             If sTemp <> UI.sActiveTab Then
 
-                If KeyExistsInCollection(UI.cMethodForms.Item(CShort(iCount)).sessionid, UI.cCDPlayerWindows, i) Then
+                If KeyExistsInCollection(UI.cMethodForms.Item(iCount).sessionid, UI.cCDPlayerWindows, i) Then
                     UI.cCDPlayerWindows.Item(sTemp).Visible = False
                 End If
 
