@@ -383,7 +383,7 @@ Partial Friend Class frmTMethod
                     ' section 2 samples gender with 1 entry, reaching 3 opens the school info
                     ' dialog, and 4 means finished.
                     Select Case m_lTEM8Section
-                        Case 1
+                        Case TEM8_SECTION_ENTERID
                             m_lRetVal = smSetUAPEntryCount(m_oSes.lSessionID, 8)
                             If m_lRetVal <> 0 Then
                                 frmDigiLab.ShowDLLErrorWindow(ERR_FUNC & "smSetUAPEntryCount(" & m_oSes.lSessionID & "," & 8 & ")" & ERR_CANNOT_CONTINUE, False, "")
@@ -393,7 +393,7 @@ Partial Friend Class frmTMethod
                             m_oSes.ActivityState = 8
                             MarkSessionMembersNotPaired(m_ID, False)
 
-                        Case 2    'sample the gender
+                        Case TEM8_SECTION_ENTERGENDERID    'sample the gender
                             ' The state is set to 8 again a few lines below, before anything else
                             ' reads it.
                             m_oSes.ActivityState = 9
@@ -416,7 +416,7 @@ Partial Friend Class frmTMethod
                 Else
                     ' Ending one TEM8 section moves on to the next section, not out of the exam.
                     Select Case m_lTEM8Section
-                        Case 1
+                        Case TEM8_SECTION_ENTERID
                             UI.bDemoStop = True    'the test is going to end
                             If Not IsAllStudentsAnswered(m_oSes.lSessionID, False) Then
                                 ShowNoAnswersWindow()
@@ -437,7 +437,7 @@ Partial Friend Class frmTMethod
                             'activate the gender sample button
                             UpdateActivityButton(picAPSample, 3, False)
 
-                        Case 2    'sample gender
+                        Case TEM8_SECTION_ENTERGENDERID    'sample gender
                             ' The gender check returns before the section advances, so the teacher
                             ' stays in section 2 until every student has given a gender.
                             If Not IsAllStudentsAnsweredGender(m_oSes.lSessionID, False) Then
@@ -457,7 +457,7 @@ Partial Friend Class frmTMethod
 
                     ' The section reaches 3 only after gender sampling has ended, so the school
                     ' info dialog opens once, at the very end of the exam.
-                    If m_lTEM8Section = 3 Then
+                    If m_lTEM8Section = TEM8_SECTION_ENTERSCHOOLDATA Then
                         frmDigiLab.UpdateMainButtons()
                         m_oSes.ActivityState = 9
 

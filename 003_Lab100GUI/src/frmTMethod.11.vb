@@ -130,7 +130,7 @@ Partial Friend Class frmTMethod
                     UpdateActivityButton(picAPStop, 0, False)
                     showTEM8SectionName() 'just in case, normally - repeat of sample of a section name
                     Select Case m_lTEM8Section
-                        Case 4, 6
+                        Case TEM8_SECTION_LIST1, TEM8_SECTION_LIST2
                             ' Sections 4 and 6 record neither track.
                             m_oSes.bRecordStudentTrack = False
                             m_oSes.bRecordMasterTrack = False
@@ -152,8 +152,8 @@ Partial Friend Class frmTMethod
                                 Call sm_Set_SessionAudioSource(iSource, UI.cProgramSources.Item(sSourceName).LineID)
                             End If
                             UpdateTrackOptions()
-                        Case 5, 7, 8
-                            If m_lTEM8Section = 8 Then Call setStudentActionTimer_TEM8(180)
+                        Case TEM8_SECTION_REC1, TEM8_SECTION_REC2, TEM8_SECTION_COMMENT
+                            If m_lTEM8Section = TEM8_SECTION_COMMENT Then Call setStudentActionTimer_TEM8(TEM8_WAIT_TIME1)
                             m_oSes.bRecordStudentTrack = True
                             m_oSes.bRecordMasterTrack = False
                             UI.ActiveStatusbar.lblFile.Text = UI.cProgramSources.Item("ProgramSource_STUDENT").sName
@@ -163,15 +163,15 @@ Partial Friend Class frmTMethod
                             strMsg = TEM8_UNINAME & " Exam " & TEM8_EXAMNUM
                             ' Each student section passes its own suffix, _1, _2 or _3, with the
                             ' exam message to SetSessionState.
-                            If m_lTEM8Section = 5 Then Call SetSessionState(1, False, False, "_1", strMsg)
-                            If m_lTEM8Section = 7 Then Call SetSessionState(1, False, False, "_2", strMsg)
-                            If m_lTEM8Section = 8 Then Call SetSessionState(1, False, False, "_3", strMsg)
+                            If m_lTEM8Section = TEM8_SECTION_REC1 Then Call SetSessionState(1, False, False, "_1", strMsg)
+                            If m_lTEM8Section = TEM8_SECTION_REC2 Then Call SetSessionState(1, False, False, "_2", strMsg)
+                            If m_lTEM8Section = TEM8_SECTION_COMMENT Then Call SetSessionState(1, False, False, "_3", strMsg)
                             UpdateTrackOptions()
                             ' Section 8 moves on to section 9 as soon as it starts, not on Stop.
                             ' Start is disabled and Collect is enabled so the exam can only go on
                             ' to collection.
-                            If m_lTEM8Section = 8 Then
-                                Call setStudentActionTimer_TEM8(240)
+                            If m_lTEM8Section = TEM8_SECTION_COMMENT Then
+                                Call setStudentActionTimer_TEM8(TEM8_WAIT_TIME2)
                                 UpdateActivityButton(picAPStart, 3, False)
                                 UpdateActivityButton(picAPCollect, 0, False)
                                 m_lTEM8Section = m_lTEM8Section + 1
@@ -315,7 +315,7 @@ Partial Friend Class frmTMethod
                 End Select
             Case 2022
                 Select Case m_lTEM8Section
-                    Case 8
+                    Case TEM8_SECTION_COMMENT
                 End Select
         End Select
     End Sub
@@ -415,15 +415,15 @@ Partial Friend Class frmTMethod
         lblExam.Text = ""
         Dim sSectionName As String
         Select Case m_lTEM8Section
-            Case 4
+            Case TEM8_SECTION_LIST1
                 sSectionName = TRANSLATION.text(4, "")
-            Case 5
+            Case TEM8_SECTION_REC1
                 sSectionName = TRANSLATION.text(5, "")
-            Case 6
+            Case TEM8_SECTION_LIST2
                 sSectionName = TRANSLATION.text(6, "")
-            Case 7
+            Case TEM8_SECTION_REC2
                 sSectionName = TRANSLATION.text(7, "")
-            Case 8
+            Case TEM8_SECTION_COMMENT
                 sSectionName = TRANSLATION.text(8, "")
         End Select
         lblExam.Text = sSectionName
@@ -515,19 +515,19 @@ Partial Friend Class frmTMethod
                 Call EnableComboControls(txtSourceCombo, True)
                 'go to next step when stopped
                 Select Case m_lTEM8Section
-                    Case 4
+                    Case TEM8_SECTION_LIST1
                         ' After section 4 the source combo is locked again, although it was
                         ' enabled just above, and Collect is disabled.
                         Call EnableComboControls(txtSourceCombo, False)
                         UpdateActivityButton(picAPCollect, 3, False)
-                    Case 6
+                    Case TEM8_SECTION_LIST2
                         UpdateActivityButton(picAPCollect, 3, False)
-                    Case 5
+                    Case TEM8_SECTION_REC1
                         Call SetSessionState(5, False, False, "", "")
                         Call EnableComboControls(txtSourceCombo, True)
-                    Case 7
+                    Case TEM8_SECTION_REC2
                         Call SetSessionState(5, False, False, "", "")
-                    Case 8
+                    Case TEM8_SECTION_COMMENT
                         UpdateActivityButton(picAPStart, 3, False)
                         UpdateActivityButton(picAPCollect, 0, False)
                 End Select

@@ -120,7 +120,7 @@ Partial Friend Class frmTMethod
             Case CStr(11019)
                 lblExam.Text = TRANSLATION.text(10569, "")
                 m_oSes.ActivityType = 2022
-                m_lTEM8Section = 1
+                m_lTEM8Section = TEM8_SECTION_ENTERID
                 ShowTEM8Controls(True)
             Case CStr(11017)
                 lblExam.Text = TRANSLATION.text(10569, "")
