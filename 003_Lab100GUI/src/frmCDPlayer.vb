@@ -813,7 +813,7 @@ Friend Class frmCDPlayer
         Dim tmp As Integer
         Dim tmp1 As Integer
         Dim tmp_arr() As String
-        Dim stirng1 As String
+        Dim new_minutes As String
         Dim new_time As String
 
 
@@ -847,11 +847,11 @@ Friend Class frmCDPlayer
 
         ' Zero-pads by prefixing "00" and keeping the last two characters. Example: tmp = 125
         ' gives "02:05".
-        stirng1 = "00" & Int((tmp) / 60)
-        stirng1 = stirng1.Substring(stirng1.Length - 2, 2)
+        new_minutes = "00" & Int((tmp) / 60)
+        new_minutes = new_minutes.Substring(new_minutes.Length - 2, 2)
         new_time = "00" & (tmp - Int((tmp) / 60) * 60)
         new_time = new_time.Substring(new_time.Length - 2, 2)
-        lblPositionText.Text = stirng1 & ":" & new_time
+        lblPositionText.Text = new_minutes & ":" & new_time
     End Sub
 
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
