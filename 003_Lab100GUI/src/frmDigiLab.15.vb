@@ -72,7 +72,7 @@ Partial Friend Class frmDigiLab
                         If lArraySize > 0 Then
 
                             ' Loop thru selected students
-                            For intCounter = 1 To CInt(lArraySize)
+                            For intCounter = 1 To lArraySize
 
                                 ' New selection functionality
                                 ' - if student is present - set student absent 
@@ -104,7 +104,7 @@ Partial Friend Class frmDigiLab
                         If lArraySize > 0 Then
 
                             ' Loop thru selected students
-                            For intCounter = 1 To CInt(lArraySize)
+                            For intCounter = 1 To lArraySize
 
                                 ' Student attend in current session -> absent
                                 SetAbsentStudent(arrStudentIndex(intCounter), -1)
@@ -124,23 +124,23 @@ Partial Friend Class frmDigiLab
                     If lArraySize > 0 Then
 
                         ' Loop thru selected students
-                        For intCounter = 1 To CInt(lArraySize)
+                        For intCounter = 1 To lArraySize
 
                             ' Set student to active session
                             SetStudentToActiveSession(arrStudentIndex(intCounter))
 
                             ' Check if the student is last source
 
-                            Dim yy As clsStudent = (GROUP.cGroupMembers(CStr(arrStudentIndex(intCounter))))
+                            Dim oStudent As clsStudent = (GROUP.cGroupMembers(CStr(arrStudentIndex(intCounter))))
 
                             ' This check runs after the student has been moved into the active
                             ' session. If that student was the audio source, its source flag is
                             ' cleared and the session audio is switched to the ProgramSource_NONE
                             ' line.
-                            If (isSourceStudent(yy)) Then
+                            If (isSourceStudent(oStudent)) Then
 
                                 ' Source student is dragged out of the session
-                                SetSourceStudentID(False, yy.lStudentID)
+                                SetSourceStudentID(False, oStudent.lStudentID)
 
                                 sm_Set_SessionAudioSource(UI.ActiveSession.lSessionID, CInt(UI.cProgramSources("ProgramSource_NONE").LineID))
 
@@ -184,7 +184,7 @@ Partial Friend Class frmDigiLab
 
 
                     ' Assign only to those students in active session
-                    For intCounter = 1 To CInt(lArraySize)
+                    For intCounter = 1 To lArraySize
 
                         Dim student_ As clsStudent = (GROUP.cGroupMembers(CStr(arrStudentIndex(intCounter))))
 
