@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The settings windows (J14 Properties, J15 My settings), opened as the main window's menu opens
+''' The settings windows (Properties, My settings), opened as the main window's menu opens
 ''' them, behind the licence check: what their OK buttons store, the program's own reader
 ''' (GetRegistryEntries) reads back. Both settings files go to a folder of the test's own.
 ''' </summary>
