@@ -57,7 +57,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Function
 
     <Fact>
-    Public Sub J6ATabOrAStatusBarMakesItsSessionTheActiveOne()
+    Public Sub ATabOrAStatusBarMakesItsSessionTheActiveOne()
         Dim a As frmTMethod = SessionOf(0), b As frmTMethod = SessionOf(1)
         Assert.Equal(CStr(b.SessionID), UI.sActiveTab)
         Calls()
@@ -80,7 +80,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J13EachSessionsStatusBarStandsUnderTheSessionWindowClearOfTheToolbar()
+    Public Sub EachSessionsStatusBarStandsUnderTheSessionWindowClearOfTheToolbar()
         Dim a As frmTMethod = SessionOf(0), b As frmTMethod = SessionOf(1)
         Dim bars() As frmStatusBar = {UI.cStatusBars(CStr(a.SessionID)), UI.cStatusBars(CStr(b.SessionID))}
         For Each sb As frmStatusBar In bars
@@ -92,7 +92,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J8TheRightButtonOnAFreeSeatCallsTheStudentUntilItIsLetGo()
+    Public Sub TheRightButtonOnAFreeSeatCallsTheStudentUntilItIsLetGo()
         Dim st As clsStudent = GROUP.cGroupMembers("1")
         Run(Main, "picStudent_MouseDown", Main.picStudent(1), Button(MouseButtons.Right))
         Dim c As String = Calls()
@@ -132,7 +132,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J8InAPairActivityTheSeatsMenuStartsAPrivateDiscussion()
+    Public Sub InAPairActivityTheSeatsMenuStartsAPrivateDiscussion()
         MethodTests.Method("11007")
         ' Private discussion, the menu's second item.
         AnsweringMenu(1, Sub() Run(Main, "picStudent_MouseDown", Main.picStudent(0), Button(MouseButtons.Right)))
@@ -143,7 +143,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J9AllCallTalksToEveryoneAndEndsAsItBegan()
+    Public Sub AllCallTalksToEveryoneAndEndsAsItBegan()
         Dim t As frmTMethod = SessionOf(0)
         Calls()
         Run(Main, "picAllCall_MouseDown", Main.picAllCall, MethodTests.Down())
@@ -167,7 +167,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J10RecStatusesShowTheRecorderKeyOnTheSeatsAndHideIt()
+    Public Sub RecStatusesShowTheRecorderKeyOnTheSeatsAndHideIt()
         Dim t As frmTMethod = SessionOf(0)
         Dim st As clsStudent = GROUP.cGroupMembers("0")
         Run(Main, "picRecStatuses_MouseDown", Main.picRecStatuses, MethodTests.Down())

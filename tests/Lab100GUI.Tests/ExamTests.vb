@@ -103,7 +103,7 @@ Public Class ExamTests : Implements IDisposable
     End Function
 
     <Fact>
-    Public Sub J9ApExamTakesItsCodeAndTheStudentsIdsAndRunsTheExam()
+    Public Sub ApExamTakesItsCodeAndTheStudentsIdsAndRunsTheExam()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1")
         Assert.EndsWith("input|", Typing({"o"}, Sub() MethodTests.ChooseActivity(t, METHOD_NAME_AP_EXAM)))
@@ -139,7 +139,7 @@ Public Class ExamTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J9GeptTakesTheBatchCodeAndCollectsIntoAFolderOfCodeAndSession()
+    Public Sub GeptTakesTheBatchCodeAndCollectsIntoAFolderOfCodeAndSession()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim root As String = NewFolder("gept")
         SetValueToIniFile("Lab\Lab100\Settings", "GeptLastID", "", True)
@@ -157,7 +157,7 @@ Public Class ExamTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J9GeptNumbersTheSessionsOfACodeFor48HoursAndWrapsAfter99()
+    Public Sub GeptNumbersTheSessionsOfACodeFor48HoursAndWrapsAfter99()
         Dim t As frmTMethod = MethodTests.Method("11000")
         UI.sStudentTracksFolder = NewFolder("gepttracks")
         Dim numbered = Function(code As String, lastId As String, lastNum As Integer, hoursAgo As Integer) As String
@@ -178,7 +178,7 @@ Public Class ExamTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J9Tem4RunsItsSectionsOnTheirLinesAndStudentTimersToTheCollection()
+    Public Sub Tem4RunsItsSectionsOnTheirLinesAndStudentTimersToTheCollection()
         Dim t As frmTMethod = MethodTests.Method("11018")
         Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1")
         Assert.Equal(2021, UI.ActiveSession.ActivityType)
@@ -212,7 +212,7 @@ Public Class ExamTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J9Tem8TakesIdsGendersAndSchoolThenRecordsItsSectionsIntoTheExamsDatabase()
+    Public Sub Tem8TakesIdsGendersAndSchoolThenRecordsItsSectionsIntoTheExamsDatabase()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1")
         UI.sStudentTracksFolder = NewFolder("tem8")
@@ -271,7 +271,7 @@ Public Class ExamTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J10QandARecordsQuestionAndAnswerTimesAndReplaysAFileOfThem()
+    Public Sub QandARecordsQuestionAndAnswerTimesAndReplaysAFileOfThem()
         Dim t As frmTMethod = MethodTests.Method("11015")
         Assert.Equal(2018, UI.ActiveSession.ActivityType)
         ' Start: the question runs; Pause: the students answer; Start: the next question.
@@ -301,7 +301,7 @@ Public Class ExamTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J10QandAAsTheDefaultSessionComesBackAsQandA()
+    Public Sub QandAAsTheDefaultSessionComesBackAsQandA()
         ' The default session is kept in the teacher's own settings, here in a folder of this test.
         Dim home As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder("home"))

@@ -50,7 +50,7 @@ Public Class LibraryTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J18SelectStudentsTakesAndGivesBackSeatsAndAllStudentsAddsTheRest()
+    Public Sub SelectStudentsTakesAndGivesBackSeatsAndAllStudentsAddsTheRest()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1")
         MethodTests.Run(t, "ucBtnSelectStudents_Click", t.ucBtnSelectStudents, EventArgs.Empty)
@@ -74,7 +74,7 @@ Public Class LibraryTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11LibraryModeListsTheMediaUnitsWavFilesAndGivesTheClickedOneToTheNextSeat()
+    Public Sub LibraryModeListsTheMediaUnitsWavFilesAndGivesTheClickedOneToTheNextSeat()
         Dim t As frmTMethod = MethodTests.Method("11011")
         Assert.Equal(2014, UI.ActiveSession.ActivityType)
         Assert.True(t.picLib.Visible)
@@ -96,7 +96,7 @@ Public Class LibraryTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J12AudioOnDemandNumbersTheCheckedItemsSavesThemAndAssociatesTheFilesAtTheEnd()
+    Public Sub AudioOnDemandNumbersTheCheckedItemsSavesThemAndAssociatesTheFilesAtTheEnd()
         ' Leaving the activity is confirmed; the length dialog takes minutes, and so does the media unit.
         Dim t As frmTMethod = MethodTests.Method("11000")
         Answer(Of Form)(Sub(f)
@@ -153,7 +153,7 @@ Public Class LibraryTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J13InterpretingMakesTheBoothsSeatsInterpretersAndUncheckedObservers()
+    Public Sub InterpretingMakesTheBoothsSeatsInterpretersAndUncheckedObservers()
         ' Behind an STS licence, as modLicense.AddLicenseInfo counts it.
         bSTSMode = True : nMaxClientsSTS = 3
         Try
@@ -183,7 +183,7 @@ Public Class LibraryTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J17StudentMediaIsCopiedToTheStudentsFolderAndPlayedWithTheActivity()
+    Public Sub StudentMediaIsCopiedToTheStudentsFolderAndPlayedWithTheActivity()
         ' Behind a hybrid licence, as modLicense.AddLicenseInfo counts it.
         bHybridMode = True : nMaxClientsHybrid = 3
         Main.StudentMediaPath = IO.Path.Combine(IO.Path.GetTempPath(), "LibraryTests_" & Guid.NewGuid().ToString("N"))

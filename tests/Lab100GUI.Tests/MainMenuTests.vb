@@ -42,7 +42,7 @@ Public Class MainMenuTests
     End Function
 
     <Fact>
-    Public Sub J18PropertiesFromTheMenuHandBackgroundCollectionToTheOpenSessions()
+    Public Sub PropertiesFromTheMenuHandBackgroundCollectionToTheOpenSessions()
         MethodTests.Method("11001")
         Dim ses As clsSession = UI.ActiveSession
         ses.bEnableBackgroundCollection = False
@@ -58,7 +58,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J18ResetWindowPositionsFromTheMenuZeroesTheStoredPlaces()
+    Public Sub ResetWindowPositionsFromTheMenuZeroesTheStoredPlaces()
         SetValueToIniFile("Lab\Lab100\Settings", "MonitorWindowX", 77, True)
         SetValueToIniFile("Lab\Lab100\Settings", "QuizGraphWindowY", 88, True)
         StudentFilesTests.MainMenu(11121)
@@ -66,7 +66,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J18SystemUsageFromTheMenuShowsTheUnitsHoursThenReadsTheTimers()
+    Public Sub SystemUsageFromTheMenuShowsTheUnitsHoursThenReadsTheTimers()
         MSU.lPowerOnTime = 12 : MSU.lEliceConnectedTime = 3
         Dim hours As String = Nothing, whileOpen As String = Nothing
         MethodTests.Calls()
@@ -81,7 +81,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J18PodcastAndClassroomManagementOpenOnceFromTheMenuAndCloseOnTheirButton()
+    Public Sub PodcastAndClassroomManagementOpenOnceFromTheMenuAndCloseOnTheirButton()
         UI.sPodcastServerAddress = "127.0.0.1" : UI.sPodcastServerPort = "1"
         MenuItem(11352) : MenuItem(11352)
         MenuItem(11212) : MenuItem(11212)
@@ -95,7 +95,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J20MinimizeHidesTheSourceWindowAndRestoringShowsItAgain()
+    Public Sub MinimizeHidesTheSourceWindowAndRestoringShowsItAgain()
         Dim t As frmTMethod = MethodTests.Method("11001")
         ' the session's media player controls, as its file options button opens them
         Dim src As New frmSourceControls With {.id = t.SessionID}
@@ -120,7 +120,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J20DraggingTheBorderMovesTheWindowAndItsSessionAndStoresThePlace()
+    Public Sub DraggingTheBorderMovesTheWindowAndItsSessionAndStoresThePlace()
         Dim t As frmTMethod = MethodTests.Method("11001")
         Dim start As Drawing.Point = Main.Location, tStart As Drawing.Point = t.Location
         Run(Main, "imgBorderLeft_MouseDown", Main.imgBorderLeft, New MouseEventArgs(MouseButtons.Left, 1, 2, 5, 0))
@@ -135,7 +135,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J21CloseAsksAndCancelKeepsTheClassroom()
+    Public Sub CloseAsksAndCancelKeepsTheClassroom()
         Dim seen As String = Nothing
         Opening(Of frmShutDownMessage)(Sub(d)
                                            seen = d.lblTitle.Text
@@ -148,7 +148,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J22TheWatchdogPingsTheUnitsAndLogsASecondMissedAnswer()
+    Public Sub TheWatchdogPingsTheUnitsAndLogsASecondMissedAnswer()
         Dim tick As Action = Sub() Run(Main, "timerPortCheck_Tick", Main.timerPortCheck, EventArgs.Empty)
         ' the units' answer to the last ping
         Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32822, IntPtr.Zero, IntPtr.Zero))
@@ -168,7 +168,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J21ExitModeChosenOnOkDecidesWhetherTheUnitsArePoweredOff()
+    Public Sub ExitModeChosenOnOkDecidesWhetherTheUnitsArePoweredOff()
         Dim mode As Integer = UI.lOperMode
         UI.lOperMode = 2
         Try
@@ -194,7 +194,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J22AMediaUnitErrorIsShownAndTheClassroomCarriesOn()
+    Public Sub AMediaUnitErrorIsShownAndTheClassroomCarriesOn()
         Dim seen As String = MethodTests.Answering(Sub() Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32815, New IntPtr(&H2001), IntPtr.Zero)))
         Assert.Contains("2001", seen)
         Assert.Contains("msu:1", seen)
@@ -202,7 +202,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J23ShiftF5FakesTheClickedStudentsCallAndShiftF12ShowsTheEventViewer()
+    Public Sub ShiftF5FakesTheClickedStudentsCallAndShiftF12ShowsTheEventViewer()
         Dim st As clsStudent = GROUP.cGroupMembers("0")
         Dim login As Boolean = UI.bStudentLogin
         UI.bStudentLogin = False
@@ -230,7 +230,7 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub J24WebHelpFromTheHelpMenuGoesToTheDesktopsOpener()
+    Public Sub WebHelpFromTheHelpMenuGoesToTheDesktopsOpener()
         Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "Opener_" & Guid.NewGuid().ToString("N"))).FullName
         ' an xdg-open that writes down what it is asked to open
         IO.File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & dir & "/opened""" & vbLf)

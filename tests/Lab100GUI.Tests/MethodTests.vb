@@ -138,7 +138,7 @@ Public Class MethodTests : Implements IDisposable
     End Function
 
     <Fact>
-    Public Sub J1ChoosingAnActivitySetsItsTypeAndShowsItsControls()
+    Public Sub ChoosingAnActivitySetsItsTypeAndShowsItsControls()
         Dim t As frmTMethod = Method("11001")
         Assert.Equal(2001, UI.ActiveSession.ActivityType)
         Assert.True(t.picCommonControls.Visible)
@@ -151,7 +151,7 @@ Public Class MethodTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J2J3TheChosenSourceIsRoutedAndStartPauseEndReachTheSystemManager()
+    Public Sub TheChosenSourceIsRoutedAndStartPauseEndReachTheSystemManager()
         Dim t As frmTMethod = Method("11001")
         Answering(Sub()
                       Run(t, "txtSourceCombo_MouseDown", t.txtSourceCombo, Down())
@@ -177,7 +177,7 @@ Public Class MethodTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J8QuizCycleMarksAndScoresTheStudentsAnswers()
+    Public Sub QuizCycleMarksAndScoresTheStudentsAnswers()
         Dim t As frmTMethod = Method("11010")
         Run(t, "picQUIZQuestion_MouseDown", t.picQUIZQuestion, Down())
         Run(t, "picQUIZStart_MouseDown", t.picQUIZStart, Down())
@@ -199,7 +199,7 @@ Public Class MethodTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J4PairDiscussionPairsTheStudentsAtRandomAndFixedPairsNeighbours()
+    Public Sub PairDiscussionPairsTheStudentsAtRandomAndFixedPairsNeighbours()
         Dim t As frmTMethod = Method("11007")
         Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1")
         Assert.Equal(2009, UI.ActiveSession.ActivityType)

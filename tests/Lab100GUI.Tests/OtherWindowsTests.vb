@@ -114,7 +114,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Function
 
     <Fact>
-    Public Sub J1CollectSavesEachStudentTrackToATimeStampedFolder()
+    Public Sub CollectSavesEachStudentTrackToATimeStampedFolder()
         Dim ses As clsSession = RecordSession()
         MakeWav(MsuDrive & "\03_S.WAV")
         MakeWav(MsuDrive & "\04_S.WAV")
@@ -140,7 +140,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J4BackgroundConversionTurnsTheCollectedWavsIntoWmaAndShowsTheFolder()
+    Public Sub BackgroundConversionTurnsTheCollectedWavsIntoWmaAndShowsTheFolder()
         Dim ses As clsSession = RecordSession()
         ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bg_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
@@ -169,7 +169,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J3BackgroundCollectionFollowsTheRecordingsIntoWavsUntilTheCollectWindowEndsIt()
+    Public Sub BackgroundCollectionFollowsTheRecordingsIntoWavsUntilTheCollectWindowEndsIt()
         Dim ses As clsSession = RecordSession()
         ses.bEnableBackgroundCollection = True
         UI.lBackgroundCollectionDestFileType = clsFile.FILE_TYPE.WAV
@@ -218,7 +218,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J3WithoutATracksFolderTheTeacherPicksTheCopiersFolder()
+    Public Sub WithoutATracksFolderTheTeacherPicksTheCopiersFolder()
         Dim ses As clsSession = RecordSession()
         ses.bEnableBackgroundCollection = True
         UI.sStudentTracksFolder = IO.Path.Combine(Folder, "no such folder")
@@ -241,7 +241,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J5SaveCopiesTheSessionsMasterTrackWhereTheTeacherSaysAndAddsWav()
+    Public Sub SaveCopiesTheSessionsMasterTrackWhereTheTeacherSaysAndAddsWav()
         Dim ses As clsSession = RecordSession()
         ses.bRecordMasterTrack = True
         UI.iDefaultSaveFormat = clsFile.FILE_TYPE.WAV
@@ -265,7 +265,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J8AttendanceButtonsSwitchTheClassroomsModeAndLoginIsStored()
+    Public Sub AttendanceButtonsSwitchTheClassroomsModeAndLoginIsStored()
         ' the classroom with its seats, before any session starts
         Dim main As frmDigiLab = MainWindow()
         Environment.SetEnvironmentVariable("LAB100_COMMON_DOCS", Folder)
@@ -307,7 +307,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J8ANameEmptiedInTheNameBoxAndTypedAnewIsKept()
+    Public Sub ANameEmptiedInTheNameBoxAndTypedAnewIsKept()
         Dim main As frmDigiLab = MainWindow()
         UI.lLastClickedStudent = 0 ' the seat clicked in name mode
         Dim st As clsStudent = UI.LastClickedStudent
@@ -322,7 +322,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J9SaveSeatingPlanWritesTheSeatsNamesAndPresence()
+    Public Sub SaveSeatingPlanWritesTheSeatsNamesAndPresence()
         Dim main As frmDigiLab = MainWindow()
         UI.sSeatingPlanFolderRoot = IO.Path.Combine(Folder, "plans9")
         IO.Directory.CreateDirectory(UI.sSeatingPlanFolderRoot)
@@ -343,7 +343,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11GradeScalesAddedAndRemovedInMySettingsAreKept()
+    Public Sub GradeScalesAddedAndRemovedInMySettingsAreKept()
         RecordSession()
         Dim f As New frmSettings
         f.Show()
@@ -369,7 +369,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J13ChatReachesThePcStudentAndItsMessageTheTeacher()
+    Public Sub ChatReachesThePcStudentAndItsMessageTheTeacher()
         Dim main As frmDigiLab = MainWindow()
         Dim port As String = CStr(47200 + New Random().Next(500))
         Environment.SetEnvironmentVariable("LAB100_PC_SERVER_PORT", port)
@@ -424,7 +424,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J10DemoModeCountsTheRecordersAndLightsTheLcdSymbols()
+    Public Sub DemoModeCountsTheRecordersAndLightsTheLcdSymbols()
         Dim ses As clsSession = RecordSession()
         ses.ActivityType = 2004
         ses.bStudRecorderLocked = True
@@ -441,7 +441,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J16ReplicationAtTheEndCopiesTheMediaUnitsNewAndChangedFiles()
+    Public Sub ReplicationAtTheEndCopiesTheMediaUnitsNewAndChangedFiles()
         RecordSession()
         Dim drive As String = IO.Path.Combine(Folder, "msu16")
         IO.Directory.CreateDirectory(IO.Path.Combine(drive, "Lessons"))
@@ -464,7 +464,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J17AboutShowsTheVersionsAndTheMediaUnitsCapacityInHours()
+    Public Sub AboutShowsTheVersionsAndTheMediaUnitsCapacityInHours()
         Dim main As frmDigiLab = MainWindow()
         RecordSession()
         IO.Directory.CreateDirectory(MSU.Drive & MSU.TempPath)
@@ -485,7 +485,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J19UsageShowsTheMediaUnitsHoursAndThenAsksForNewOnes()
+    Public Sub UsageShowsTheMediaUnitsHoursAndThenAsksForNewOnes()
         Dim main As frmDigiLab = MainWindow()
         RecordSession()
         IO.File.Delete(SysmanLog)
@@ -529,7 +529,7 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J18CtrlClickOnHelpOpensSystemInfoWithTheBuildDate()
+    Public Sub CtrlClickOnHelpOpensSystemInfoWithTheBuildDate()
         Dim main As frmDigiLab = MainWindow()
         GetType(frmDigiLab).GetField("m_bCtrlKeyPressed", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(main, True)
         Run(main, "picHelp_Click", main.picHelp, EventArgs.Empty)

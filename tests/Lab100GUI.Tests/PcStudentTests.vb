@@ -103,7 +103,7 @@ Public Class PcStudentTests : Implements IDisposable
     End Function
 
     <Fact>
-    Public Sub J14APcStudentTakesItsSeatMovesAndLeaves()
+    Public Sub APcStudentTakesItsSeatMovesAndLeaves()
         Dim pc As PcStudent = Seated(2, "Pia")
         ' Lab100.ECF names no classroom: the server serves the default one
         Assert.True(pc.Seen("Joined classroom Lab100"), pc.ToString())
@@ -133,7 +133,7 @@ Public Class PcStudentTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11TheTeachersScreenReachesThePcStudentsOfTheClassroom()
+    Public Sub TheTeachersScreenReachesThePcStudentsOfTheClassroom()
         Dim pc As PcStudent = Seated(1, "Ola")
         Dim seat As clsStudent = GROUP.cGroupMembers("0")
         Dim menu As frmScreenMenu = ScreenMenu()
@@ -148,7 +148,7 @@ Public Class PcStudentTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11ViewModelAndAutoscanShowTheStudentsScreens()
+    Public Sub ViewModelAndAutoscanShowTheStudentsScreens()
         Seated(1, "Ola")
         Dim pia As PcStudent = Seated(2, "Pia")
         Dim ola As clsStudent = GROUP.cGroupMembers("0"), piaSeat As clsStudent = GROUP.cGroupMembers("1")
@@ -178,7 +178,7 @@ Public Class PcStudentTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11LockAndThumbnailsMarkThePcStudentsSeats()
+    Public Sub LockAndThumbnailsMarkThePcStudentsSeats()
         Dim pc As PcStudent = Seated(1, "Ola")
         Dim seat As clsStudent = GROUP.cGroupMembers("0")
         Dim menu As frmScreenMenu = ScreenMenu()
@@ -212,7 +212,7 @@ Public Class PcStudentTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11SendFileLaunchesTheFileOnThePcStudentsOfTheMenusSession()
+    Public Sub SendFileLaunchesTheFileOnThePcStudentsOfTheMenusSession()
         Dim pc As PcStudent = Seated(1, "Ola")
         Dim file As String = Media & "_clip.wav"
         IO.File.WriteAllText(file, "RIFF")
@@ -227,7 +227,7 @@ Public Class PcStudentTests : Implements IDisposable
     End Sub
 
     <Fact>
-    Public Sub J11TheClassroomMenuReachesThePcStudentsOfTheSessionsToo()
+    Public Sub TheClassroomMenuReachesThePcStudentsOfTheSessionsToo()
         Dim ola As PcStudent = Seated(1, "Ola"), pia As PcStudent = Seated(2, "Pia")
         Dim file As String = Media & "_notes.txt"
         IO.File.WriteAllText(file, "notes")

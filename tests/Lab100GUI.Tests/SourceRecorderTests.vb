@@ -74,7 +74,7 @@ Public Class SourceRecorderTests
     End Sub
 
     <Fact>
-    Public Sub J5TheMediaUnitsRecorderPlaysSetsBookmarksAndSavesThemBesideTheFile()
+    Public Sub TheMediaUnitsRecorderPlaysSetsBookmarksAndSavesThemBesideTheFile()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim s As Integer = t.SessionID
         Dim wav As String = Lesson(5, 99999, 99999, 99999, 12)
@@ -115,7 +115,7 @@ Public Class SourceRecorderTests
     End Sub
 
     <Fact>
-    Public Sub J5RewindFromPlayPlaysOnAtZeroAndASecondFastForwardJumpsToTheEnd()
+    Public Sub RewindFromPlayPlaysOnAtZeroAndASecondFastForwardJumpsToTheEnd()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim s As Integer = t.SessionID
         ChooseSource(t, "Media unit", Lesson())
@@ -146,7 +146,7 @@ Public Class SourceRecorderTests
     End Sub
 
     <Fact>
-    Public Sub J5OpenFileInTheRecorderLoadsTheNewFileWithItsBookmarks()
+    Public Sub OpenFileInTheRecorderLoadsTheNewFileWithItsBookmarks()
         Dim t As frmTMethod = MethodTests.Method("11000")
         Dim s As Integer = t.SessionID
         ChooseSource(t, "Media unit", Lesson())
@@ -188,7 +188,7 @@ Public Class SourceRecorderTests
     End Sub
 
     <Fact>
-    Public Sub J14TheCdPlayerShowsTheDiscAndFollowsTheButtonsAndTheSession()
+    Public Sub TheCdPlayerShowsTheDiscAndFollowsTheButtonsAndTheSession()
         Dim cd As frmCDPlayer = Player()
         Try
             Assert.Equal({"1/2", "02:05"}, {cd.Text1.Text, cd.Text2.Text})
@@ -213,7 +213,7 @@ Public Class SourceRecorderTests
     End Sub
 
     <Fact>
-    Public Sub J14FastForwardHeldRunsTheShownTimeAndTheDrivePlaysOnFromThere()
+    Public Sub FastForwardHeldRunsTheShownTimeAndTheDrivePlaysOnFromThere()
         Dim cd As frmCDPlayer = Player()
         Try
             cd.StartCDIfStopped()

@@ -27,7 +27,7 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
-    Public Sub J15KeypadLogsAbsentStudentsInAndOtherwiseCallsTheTeacher()
+    Public Sub KeypadLogsAbsentStudentsInAndOtherwiseCallsTheTeacher()
         MethodTests.Method("11001")
         Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1"), sa As clsStudent = GROUP.cGroupMembers("2")
         Try
@@ -61,7 +61,7 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
-    Public Sub J16SelfAccessListSendsTheCheckedMsuFilesAndTheSeats()
+    Public Sub SelfAccessListSendsTheCheckedMsuFilesAndTheSeats()
         MethodTests.Method("11001")
         Dim dir As String = IO.Path.Combine(MSU.Drive, "SA_" & Guid.NewGuid().ToString("N").Substring(0, 6))
         IO.Directory.CreateDirectory(dir)
@@ -90,7 +90,7 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
-    Public Sub J16AnEmptyListIsSentOnlyOnceTheTeacherConfirms()
+    Public Sub AnEmptyListIsSentOnlyOnceTheTeacherConfirms()
         MethodTests.Method("11001")
         SAList = Nothing
         Dim answers As New Queue(Of String)({"Cancel", "OK"})
@@ -120,7 +120,7 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
-    Public Sub J17MsuWindowCopiesFilesThenSynchronisesTheOtherUnits()
+    Public Sub MsuWindowCopiesFilesThenSynchronisesTheOtherUnits()
         MethodTests.Method("11001")
         Dim src As String = IO.Path.Combine(IO.Path.GetTempPath(), "StudentFiles_" & Guid.NewGuid().ToString("N") & ".wav")
         IO.File.WriteAllText(src, "RIFF")
@@ -157,7 +157,7 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
-    Public Sub J13TheSyncWaitStaysUntilEveryUnitHasReportedAndTheMasterAloneHasNone()
+    Public Sub TheSyncWaitStaysUntilEveryUnitHasReportedAndTheMasterAloneHasNone()
         UI.lOperMode = 8 : MSU2.Exists = True : MSU3.Exists = True
         Try
             Main.MSU_Sync()
@@ -179,7 +179,7 @@ Public Class StudentFilesTests
     End Sub
 
     <Fact>
-    Public Sub J13FileAreaButtonOpensTheStudentsMediaFolderOfTheEcf()
+    Public Sub FileAreaButtonOpensTheStudentsMediaFolderOfTheEcf()
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "StudentFiles_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
         ' A browser on the PATH that writes down what it is asked to open.

@@ -118,7 +118,7 @@ Public Class StudentPanelTests
     End Function
 
     <Fact>
-    Public Sub J7ASeatClickOpensTheMonitorPanelToListenIntercomAndGrade()
+    Public Sub ASeatClickOpensTheMonitorPanelToListenIntercomAndGrade()
         Dim t As frmTMethod = MethodTests.Method("11001")
         ClickSeat(0)
         Dim p As frmMonitorPanel = Main.fMonitorPanel
@@ -155,7 +155,7 @@ Public Class StudentPanelTests
     End Sub
 
     <Fact>
-    Public Sub J6TheTeacherWorksTheStudentsRecorderBookmarksAndCall()
+    Public Sub TheTeacherWorksTheStudentsRecorderBookmarksAndCall()
         Dim r As frmStudRecControls = OpenRecorder(True)
         Dim st As clsStudent = GROUP.cGroupMembers("0")
         Assert.True(r.Visible)
@@ -195,7 +195,7 @@ Public Class StudentPanelTests
     End Sub
 
     <Fact>
-    Public Sub J6ALockedRecorderTakesNoTransportKeysNorChangesASetBookmark()
+    Public Sub ALockedRecorderTakesNoTransportKeysNorChangesASetBookmark()
         Dim r As frmStudRecControls = OpenRecorder(False)
         Dim st As clsStudent = GROUP.cGroupMembers("0")
         st.StudRecState = 32
@@ -221,7 +221,7 @@ Public Class StudentPanelTests
     End Sub
 
     <Fact>
-    Public Sub J6AutoMonitorStepsToTheNextConnectedStudentAndEndsTheIntercom()
+    Public Sub AutoMonitorStepsToTheNextConnectedStudentAndEndsTheIntercom()
         Dim r As frmStudRecControls = OpenRecorder(False)
         Calls()
         Run(r, "ucBtnIntercom_Click", r.ucBtnIntercom, EventArgs.Empty)
@@ -248,7 +248,7 @@ Public Class StudentPanelTests
     End Sub
 
     <Fact>
-    Public Sub J19GradesAreSavedAsAReportWhenTheSessionEndsAndThenCleared()
+    Public Sub GradesAreSavedAsAReportWhenTheSessionEndsAndThenCleared()
         Dim t As frmTMethod = GradedSession()
         Dim st As clsStudent = GROUP.cGroupMembers("0")
         Assert.Equal(2, st(UI.GradeType))
@@ -264,7 +264,7 @@ Public Class StudentPanelTests
     End Sub
 
     <Fact>
-    Public Sub J19CancelKeepsTheSessionAndItsGradesDiscardClearsThemUnsaved()
+    Public Sub CancelKeepsTheSessionAndItsGradesDiscardClearsThemUnsaved()
         Dim t As frmTMethod = GradedSession()
         Dim st As clsStudent = GROUP.cGroupMembers("0")
         Assert.Equal("grading|", ExitSession(t, 2, ""))
