@@ -54,8 +54,7 @@ namespace ADOX
         internal void Execute(string sql)
         {
             if (connection == null) throw new InvalidOperationException("The catalog has no active connection.");
-            var cmd = new ADODB.Command { ActiveConnection = connection, CommandType = ADODB.CommandTypeEnum.adCmdText, CommandText = sql };
-            cmd.Execute();
+            new ADODB.Command { ActiveConnection = connection, CommandType = ADODB.CommandTypeEnum.adCmdText, CommandText = sql }.Execute();
         }
     }
 

@@ -43,8 +43,7 @@ namespace PcStudent
             Send("HELLO", id.ToString(), uniqueId.ToString(), name);
             Console.WriteLine("Connected as " + name + ", seat " + id);
 
-            var input = new Thread(ReadCommands) { IsBackground = true };
-            input.Start();
+            new Thread(ReadCommands) { IsBackground = true }.Start();
 
             string line;
             try
