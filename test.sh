@@ -50,19 +50,23 @@ own=(
 )
 passed=0 failed=0
 run() { # run <dir> <assembly> [runner filters]
-  local dir=$1 name=$2 xml; shift 2
-  xml=$(mktemp)
+  local dir=$1 name=$2 xml log sum; shift 2
+  xml=$(mktemp) log=$(mktemp)
   # The result is the runner's report: Mono may still end it with an error from a finalizer of a
-  # window that a test left open, after the report is written.
-  (cd "$dir" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml" "$@")
+  # window that a test left open, after the summary is printed and at times before the XML is written.
+  (cd "$dir" && timeout 900 xvfb-run -a mono "$runner" "$name.dll" -noappdomain -verbose -xml "$xml" "$@") 2>&1 | tee "$log"
+  sum=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1 | tr -dc '0-9 ')
   if grep -q '<assembly ' "$xml"; then
     passed=$((passed + $(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     failed=$((failed + $(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
     failed=$((failed + $(grep -o 'errors="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)))
+  elif [ -n "$sum" ]; then
+    set -- $sum
+    passed=$((passed + $1 - $2 - $3 - $4)) failed=$((failed + $2 + $3))
   else
     echo "$name $*: the runner ended without a result" >&2; failed=$((failed + 1))
   fi
-  rm -f "$xml"
+  rm -f "$xml" "$log"
 }
 for p in "${projects[@]}"; do
   case "$p" in tests/*) ;; *) continue ;; esac
