@@ -98,7 +98,7 @@ namespace Watch2.Tests
         [Fact]
         public void PollGoesOnAfterTheUnitsNameFailedToResolve()
         {
-            w = Start(1, "no-such-unit.invalid");
+            w = Start(1, "no such unit"); // refused before any name server is asked
             Thread.Sleep(3000);
             Assert.Equal(0, Get(w, "tila"));
             typeof(W).GetField("MSUIP", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, "127.0.0.1");
