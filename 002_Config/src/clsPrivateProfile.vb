@@ -131,7 +131,7 @@ Class clsPrivateProfile
         If lReturnedBufferLength = (m_lBufferSize - 2) Then
         End If
 
-        vRegistrySections = Split(sTempBuffer, vbNullChar)   'convert entire string to array
+        vRegistrySections = Split(Left$(sTempBuffer, lReturnedBufferLength), vbNullChar)   'convert entire string to array
         lRegistrySectionLowerBound = LBound(vRegistrySections)
         lRegistrySectionUpperBound = UBound(vRegistrySections)
 
@@ -147,8 +147,12 @@ Class clsPrivateProfile
         For lCounter = lRegistrySectionLowerBound To lRegistrySectionUpperBound
             ' Collection keys are unique and compared without case. Two entries with the same text
             ' make Add throw ArgumentException.
-            m_colSectionContents.Add(vRegistrySections(lCounter), vRegistrySections(lCounter), , )
+            If vRegistrySections(lCounter) <> "" Then
+                m_colSectionContents.Add(vRegistrySections(lCounter), vRegistrySections(lCounter), , )
+            End If
         Next lCounter
+
+        GetSectionContents = True
 
     End Function
 
@@ -191,10 +195,12 @@ Class clsPrivateProfile
         If lReturnedBufferLength = (m_lBufferSize - 2) Then
         End If
 
-        ' Trim the data string & decrement returned length by 2
-        If lReturnedBufferLength > 1 Then
-            ' Lengths of 0 or 1 are left alone, so Left$ never receives a negative length.
-            sTempBuffer = Left$(sTempBuffer, lReturnedBufferLength - 2)
+        ' Trim the data string & decrement returned length by 1
+        If lReturnedBufferLength > 0 Then
+            ' A length of 0 clears the buffer, so Left$ never receives a negative length.
+            sTempBuffer = Left$(sTempBuffer, lReturnedBufferLength - 1)
+        Else
+            sTempBuffer = ""
         End If
 
         vRegistrySections = Split(sTempBuffer, vbNullChar)    'convert entire string to array
@@ -210,8 +216,12 @@ Class clsPrivateProfile
         'populate a collection class with the contents of the integer file
         For lCounter = lRegistrySectionLowerBound To lRegistrySectionUpperBound
             ' A section name that repeats, ignoring case, makes Add throw ArgumentException.
-            m_colSectionNames.Add(vRegistrySections(lCounter), vRegistrySections(lCounter), , )
+            If vRegistrySections(lCounter) <> "" Then
+                m_colSectionNames.Add(vRegistrySections(lCounter), vRegistrySections(lCounter), , )
+            End If
         Next lCounter
+
+        GetSectionNames = True
 
     End Function
 
@@ -350,7 +360,7 @@ Class clsPrivateProfile
             ' can replace it.
             m_lLastError = Err.LastDllError
             m_sLastErrorMessage = GetFormattedSystemMessage(m_lLastError)
-            MessageBox.Show(m_sLastErrorMessage.ToString & " " & Marshal.GetLastWin32Error)
+            MessageBox.Show(m_sLastErrorMessage.ToString & " " & m_lLastError)
             WriteStringValue = False
             APPLOG.WriteLine("WritePrivateProfileString failed with error code: " & m_lLastError)
             APPLOG.WriteLine("System error message: " & m_sLastErrorMessage)
