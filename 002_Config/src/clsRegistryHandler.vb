@@ -241,8 +241,8 @@ Public Class clsRegistryHandler
 
             Else
                 regKey.SetValue(sValueName, oValue)
+                jobOK = True
             End If
-            jobOK = True
         Catch ex As ArgumentNullException
             WriteExceptionToLog(ex)
         Catch ex As ArgumentException
@@ -284,9 +284,9 @@ Public Class clsRegistryHandler
                 APPLOG.WriteLine("Deleting " & sValueName & " from registry failed. Registry branch " & sKey & " cannot be found ")
                 bOK = False
             Else
-                regKey.DeleteSubKey(sValueName)
+                regKey.DeleteValue(sValueName)
+                bOK = True
             End If
-            bOK = True
         Catch ex As ArgumentNullException
             WriteExceptionToLog(ex)
         Catch ex As ArgumentException
