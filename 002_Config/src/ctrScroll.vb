@@ -68,7 +68,7 @@ Friend Class ctrScroll
 			For	Each tempCont In Me.Controls
 				If tempCnt > 0 Then
 					If m_Height < 15 * Me.Height Then
-						tempCont.Top = - (m_Height / (VScroll1.Maximum - VScroll1.LargeChange + 1) * newScrollValue)
+						tempCont.Top = - ((m_Height - Me.Height) / (VScroll1.Maximum - VScroll1.LargeChange + 1) * newScrollValue)
 					Else
 						tempCont.Top = - ((m_Height - Me.Height) / (VScroll1.Maximum - VScroll1.LargeChange + 1) * newScrollValue)
 					End If
