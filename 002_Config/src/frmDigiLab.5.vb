@@ -242,16 +242,16 @@ Partial Friend Class frmDigiLab
 		Dim oClsStud As New clsStudent
 		Dim ltoAlign As Integer
 		Dim ltoMove As Integer
+		Dim bFirst As Boolean = True
 		' The first pass only finds the target edge; nothing moves until the second pass, so every
-		' member is compared against the original positions. The first member seen seeds the value
-		' while it is still 0.
+		' member is compared against the original positions. The first member seen seeds the value.
 		For Each oClsStud In GROUP.cGroupMembers
 			If oClsStud.lStudentState = 6 Then
 				Select Case Index
 
 					'Align left
 					Case 0
-						If ltoAlign = 0 Then
+						If bFirst Then
 							ltoAlign = 15 * picStudent(oClsStud.lStudentID).Left
 						End If
 						If 15 * picStudent(oClsStud.lStudentID).Left < ltoAlign Then
@@ -269,7 +269,7 @@ Partial Friend Class frmDigiLab
 
 						'Align Top
 					Case 2
-						If ltoAlign = 0 Then
+						If bFirst Then
 							ltoAlign = 15 * picStudent(oClsStud.lStudentID).Top
 						End If
 						If (15 * picStudent(oClsStud.lStudentID).Top) < ltoAlign Then
@@ -285,6 +285,7 @@ Partial Friend Class frmDigiLab
 							ltoAlign = 15 * (picStudent(oClsStud.lStudentID).Top)
 						End If
 				End Select
+				bFirst = False
 			End If
 		Next oClsStud
 
