@@ -408,7 +408,7 @@ Partial Friend Class frmDigiLab
       End If
       fVideoConnections = New frmVideoConnections
       fVideoConnections.ShowDialog(Me)
-      fVideoConnections.Close()
+      fVideoConnections.Dispose()
     Else
       timerPortDelay.Enabled = False
       Call PopUpButton()
@@ -419,7 +419,7 @@ Partial Friend Class frmDigiLab
     If ucBtnVideoSources.ButtonState Then
       fVideoSources = New frmVideoSources
       fVideoSources.ShowDialog(Me)
-      fVideoSources.Close()
+      fVideoSources.Dispose()
     Else
       timerPortDelay.Enabled = False
       Call PopUpButton()
