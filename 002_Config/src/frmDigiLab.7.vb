@@ -31,8 +31,14 @@ Partial Friend Class frmDigiLab
         whitePen = New Pen(Color.Black, 2)
         g.DrawEllipse(whitePen, offRec)
         g.FillEllipse(Brushes.DarkGray, offRec)
-        g.DrawLine(New Pen(Brushes.Black, 3), 0, pnlSizeChange.Height - 2, pnlSizeChange.Width, pnlSizeChange.Height - 2)
-        g.DrawLine(New Pen(Brushes.Black, 2), pnlSizeChange.Width - 2, 0, pnlSizeChange.Width - 2, pnlSizeChange.Height)
+        Using linePen As New Pen(Brushes.Black, 3)
+            g.DrawLine(linePen, 0, pnlSizeChange.Height - 2, pnlSizeChange.Width, pnlSizeChange.Height - 2)
+        End Using
+        Using linePen As New Pen(Brushes.Black, 2)
+            g.DrawLine(linePen, pnlSizeChange.Width - 2, 0, pnlSizeChange.Width - 2, pnlSizeChange.Height)
+        End Using
+        whitePen.Dispose()
+        g.Dispose()
     End Sub
 
     'set screen bounderies
