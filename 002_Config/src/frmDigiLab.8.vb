@@ -38,7 +38,7 @@ Partial Friend Class frmDigiLab
                 If MSUNew.IpAddress <> Nothing And MSUNew.IpPort <> Nothing Then
                     APPLOG.WriteLine("-> smSetTcpip(" & MSUNew.DeviceID.ToString() & ", " & MSUNew.IpAddress & ", " & Val(MSUNew.IpPort).ToString() & ")")
                     m_lRetVal = smSetTcpip(MSUNew.DeviceID, MSUNew.IpAddress, Val(MSUNew.IpPort))
-                    If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSU.IpAddress & ", " & Val(MSUNew.IpPort) & ")")
+                    If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSUNew.IpAddress & ", " & Val(MSUNew.IpPort) & ")")
                 End If
 
                 'If @Multicomm setup second port
@@ -48,19 +48,19 @@ Partial Friend Class frmDigiLab
                     If MSUNew2.IpAddress <> Nothing And MSUNew2.IpPort <> Nothing Then
                         APPLOG.WriteLine("-> smSetTcpip(" & MSUNew2.DeviceID.ToString() & ", " & MSUNew2.IpAddress & ", " & Val(MSUNew2.IpPort).ToString() & ")")
                         m_lRetVal = smSetTcpip(MSUNew2.DeviceID, MSUNew2.IpAddress, Val(MSUNew2.IpPort))
-                        If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSU2.IpAddress & ", " & Val(MSUNew2.IpPort) & ")")
+                        If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSUNew2.IpAddress & ", " & Val(MSUNew2.IpPort) & ")")
                     End If
 
                     If MSUNew3.IpAddress <> Nothing And MSUNew3.IpPort <> Nothing Then
                         APPLOG.WriteLine("-> smSetTcpip(" & MSUNew3.DeviceID.ToString() & ", " & MSUNew3.IpAddress & ", " & Val(MSUNew3.IpPort).ToString() & ")")
                         m_lRetVal = smSetTcpip(MSUNew3.DeviceID, MSUNew3.IpAddress, Val(MSUNew3.IpPort))
-                        If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSU3.IpAddress & ", " & Val(MSUNew3.IpPort) & ")")
+                        If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSUNew3.IpAddress & ", " & Val(MSUNew3.IpPort) & ")")
                     End If
 
                     If MSUNew4.IpAddress <> Nothing And MSUNew4.IpPort <> Nothing Then
                         APPLOG.WriteLine("-> smSetTcpip(" & MSUNew4.DeviceID.ToString() & ", " & MSUNew4.IpAddress & ", " & Val(MSUNew4.IpPort).ToString() & ")")
                         m_lRetVal = smSetTcpip(MSUNew4.DeviceID, MSUNew4.IpAddress, Val(MSUNew4.IpPort))
-                        If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSU4.IpAddress & ", " & Val(MSUNew4.IpPort) & ")")
+                        If (m_lRetVal <> 0) Then smErrorHandler(m_lRetVal, "smSetTcpip(" & MSUNew4.IpAddress & ", " & Val(MSUNew4.IpPort) & ")")
                     End If
 
                 End If
