@@ -276,7 +276,7 @@ Module modMain
     Public Const WM_COPYDATA As Integer = &H4A
     Public Const WM_CLOSE As Integer = &H10
     Public Const WM_COMMAND As Integer = &H111
-    Public Const WM_SYSCOMMAND As Integer = &HF030
+    Public Const WM_SYSCOMMAND As Integer = &H112
 
 
     ' WM_SIZE message wParam values
