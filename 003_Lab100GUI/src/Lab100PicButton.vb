@@ -112,6 +112,8 @@ Public Class Lab100PicButton
         If m_bDisabled = True Or imgButton.Image Is Nothing Then
             lblClickSurface.Cursor = System.Windows.Forms.Cursors.Default
             ToolTip1.SetToolTip(lblClickSurface, Nothing)
+            ToolTip1.SetToolTip(imgButton, Nothing)
+            ToolTip1.SetToolTip(lblCaption, Nothing)
             Exit Sub
         End If
 
@@ -129,6 +131,8 @@ Public Class Lab100PicButton
             'setting the tooltip to the button. This means that when the mouse moves over the User control..
             'it changes color and the tooltip is shown 
             ToolTip1.SetToolTip(lblClickSurface, m_sToolTipText)
+            ToolTip1.SetToolTip(imgButton, m_sToolTipText)
+            ToolTip1.SetToolTip(lblCaption, m_sToolTipText)
         End If
 
         'raise mousemove for all button types
@@ -200,7 +204,10 @@ Public Class Lab100PicButton
         Set(ByVal value As String)
             'The toolbar should not show
             'a tooltip if this button is disabled.
-            If m_bDisabled Then Exit Property
+            If m_bDisabled Then
+                m_sToolTipText = Trim(value)
+                Exit Property
+            End If
 
             ' Only the click surface's tooltip is compared, but all three controls get the new
             ' text.
@@ -259,16 +266,20 @@ Public Class Lab100PicButton
                 .Image = value
                 ' The control, imgButton and the click surface all take the up image's size, so
                 ' the other state images should match it.
-                .Width = .Image.Width
-                .Height = .Image.Height
+                If .Image IsNot Nothing Then
+                    .Width = .Image.Width
+                    .Height = .Image.Height
+                End If
             End With
-            Me.Width = imgButton.Image.Width
-            Me.Height = imgButton.Image.Height
+            If imgButton.Image IsNot Nothing Then
+                Me.Width = imgButton.Image.Width
+                Me.Height = imgButton.Image.Height
 
-            With lblClickSurface
-                .Width = imgButton.Image.Width
-                .Height = imgButton.Image.Height
-            End With
+                With lblClickSurface
+                    .Width = imgButton.Image.Width
+                    .Height = imgButton.Image.Height
+                End With
+            End If
 
             imgButton.BringToFront()
             RelocateCaption()
@@ -426,7 +437,7 @@ Public Class Lab100PicButton
         If eventSender Is lblCaption Then
             ' Caption coordinates are shifted by the caption's offset inside imgButton. With Left
             ' = 40, X counts as inside from -39 to Me.Width - 40.
-            IsCursorInsideButton = (eventArgs.X > -lblCaption.Left) And (eventArgs.X <= Me.Width - lblCaption.Left) And (eventArgs.Y > -lblCaption.Top) And (eventArgs.Y <= lblCaption.Height)
+            IsCursorInsideButton = (eventArgs.X > -lblCaption.Left) And (eventArgs.X <= Me.Width - lblCaption.Left) And (eventArgs.Y > -lblCaption.Top) And (eventArgs.Y <= Me.Height - lblCaption.Top)
         End If
 
     End Function
@@ -577,7 +588,7 @@ Public Class Lab100PicButton
         m_iFontSize = DEFAULT_FONT_SIZE
         m_fontStyle = FontStyle.Regular
         m_sFontName = DEFAULT_FONT_NAME
-        m_bBold = True
+        m_bBold = False
 
 
         lblCaption.ForeColor = ColorTranslator.FromOle(DEFAULT_FORECOLOR_UP)
