@@ -55,11 +55,15 @@ Class clsAudioInifileHandler
             ' Lines are read by position, not matched by key. bookmarkID 2 returns the fourth line
             ' (header plus three entries), so entries must have been saved in ID order from 0.
             For i = 0 To bookmarkID + 1
+                If iFile.AtEndOfStream Then
+                    sValue = Nothing
+                    Exit For
+                End If
                 sValue = iFile.ReadLine
             Next
             iFile.Close()
         End If
-        ' "99999" is returned when the file is missing or the line holds no "=".
+        ' "99999" is returned when the file is missing, the line is past the end, or it holds no "=".
         If sValue Is Nothing Then
             getAudioBookmark = "99999"
         Else

@@ -50,6 +50,11 @@ namespace Scripting
             }
         }
 
+        public bool AtEndOfStream
+        {
+            get { return Reader.EndOfStream; }
+        }
+
         /// <summary>The rest of the file; at the end of the file (an empty file too) it fails.</summary>
         public string ReadAll()
         {
