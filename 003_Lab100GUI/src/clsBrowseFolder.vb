@@ -25,6 +25,7 @@ Friend Class clsBrowseFolder
     ' call to the Windows SHBrowseForFolder function
     Private Declare Function SHGetPathFromIDList Lib "shell32.dll" Alias "SHGetPathFromIDListA" (ByVal pidl As Integer, ByVal pszPath As String) As Integer
     Private Declare Function SHBrowseForFolder Lib "shell32.dll" Alias "SHBrowseForFolderA" (ByRef lpBrowseInfo As BROWSEINFO) As Integer
+    Private Declare Sub CoTaskMemFree Lib "ole32.dll" (ByVal pv As Integer)
 
     ' constant value used to restrict what is displayed in the dialog
     ' box.  Here we've restricted the box so that it only returns
@@ -51,6 +52,7 @@ Friend Class clsBrowseFolder
         ' allocated first. Only the text before the first null is returned.
         szPath = Space(512)
         retval = SHGetPathFromIDList(lpIDList, szPath)
+        If lpIDList <> 0 Then CoTaskMemFree(lpIDList)
         If retval Then
             BrowseFolder = Left(szPath, InStr(szPath, Chr(0)) - 1)
         Else
