@@ -215,8 +215,11 @@ Public Class clsDayLog
 
                     If Not (Me.m_oStreamWriter Is Nothing) Then
                         If Me.OpenFileForWriting(Me.m_sLogFilePathName, IO.FileMode.Append) = True Then
-                            Me.m_oStreamWriter.WriteLine(DateTime.Now.TimeOfDay.ToString() & " --  Deleting old log " & oInfo.FullName.ToString())
-                            Me.CloseFile()
+                            Try
+                                Me.m_oStreamWriter.WriteLine(DateTime.Now.TimeOfDay.ToString() & " --  Deleting old log " & oInfo.FullName.ToString())
+                            Finally
+                                Me.CloseFile()
+                            End Try
                         End If
                         Me.m_dLastLogUpDate = DateTime.Today
                     End If  'Make sure we do not get an inadvertant null ref exception
@@ -257,6 +260,8 @@ Public Class clsDayLog
             If Me.m_sLogDir.EndsWith(System.IO.Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                 Me.m_sLogDir = Me.m_sLogDir.Remove(Me.m_sLogDir.Length - 1, 1)
             End If
+            Me.m_sLogFilePathName = Me.CatenateLogfileName()
+            Me.m_dLastLogUpDate = DateTime.MinValue
         End Set
     End Property
 
@@ -323,6 +328,10 @@ Public Class clsDayLog
             Trace.WriteLine("         EXCEPTION:  " & ex.Message)
             Return False
         Catch ex As NotSupportedException
+            Trace.WriteLine("Daylog:  EXCEPTION when opening log file for writing  - " & sFileNamePath)
+            Trace.WriteLine("         EXCEPTION:  " & ex.Message)
+            Return False
+        Catch ex As System.UnauthorizedAccessException
             Trace.WriteLine("Daylog:  EXCEPTION when opening log file for writing  - " & sFileNamePath)
             Trace.WriteLine("         EXCEPTION:  " & ex.Message)
             Return False
@@ -413,11 +422,14 @@ Public Class clsDayLog
                 End If
                 ' Line format: time of day, a space, the two-digit type, two spaces, then the
                 ' entry.
-                Me.m_oStreamWriter.WriteLine(DateTime.Now.TimeOfDay.ToString() & " " & sTemp & "  " & sLogEntry)
-                If Me.m_bDebug Then
-                End If
-                Me.m_dLastLogUpDate = DateTime.Today
-                Me.CloseFile()
+                Try
+                    Me.m_oStreamWriter.WriteLine(DateTime.Now.TimeOfDay.ToString() & " " & sTemp & "  " & sLogEntry)
+                    If Me.m_bDebug Then
+                    End If
+                    Me.m_dLastLogUpDate = DateTime.Today
+                Finally
+                    Me.CloseFile()
+                End Try
             End If
 
         Finally
