@@ -424,7 +424,7 @@ Class clsLameEncoder
                 lPos = lPos + (cWavReader.ReadBufferSize * 2)
                 RaiseEvent Progress(lPos, cWavReader.AudioLength * 2, bCancel)
                 '6. Allow the user to cancel
-                bCancel = m_bCancelled
+                bCancel = bCancel Or m_bCancelled
             Loop
 
             ' A cancelled run skips beDeinitStream and deletes the partial mp3.
