@@ -21,9 +21,9 @@ Class clsLameEncoderVersion
         Public byDay As Byte
         Public byMonth As Byte
         '
-        <VBFixedArray(133)> Public btYearHomepageDetail() As Byte
+        <VBFixedArray(133), MarshalAs(UnmanagedType.ByValArray, SizeConst:=134)> Public btYearHomepageDetail() As Byte
         ' reserved for future use
-        <VBFixedArray(124)> Public btReserved() As Byte ' [125]
+        <VBFixedArray(124), MarshalAs(UnmanagedType.ByValArray, SizeConst:=125)> Public btReserved() As Byte ' [125]
         Public Sub Initialize()
             ReDim btYearHomepageDetail(133)
             ReDim btReserved(124)

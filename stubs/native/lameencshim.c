@@ -118,9 +118,7 @@ EXPORT int beCloseStream(int h)
 }
 
 /* This shim's version 1.0 and the LAME library's own version. Only the six leading byte fields are
- * written: clsLameEncoderVersion's BE_VERSION declares its arrays without MarshalAs, which Mono
- * marshals as pointers, so the caller's structure ends there (the full lame_enc layout would
- * overwrite memory past it). */
+ * written. */
 EXPORT void beVersion(BE_VERSION *v)
 {
     static const char *months = "JanFebMarAprMayJunJulAugSepOctNovDec";
