@@ -153,15 +153,14 @@ Friend Class clsLanguage
 				Case LANG_CHINESE_TRADITIONAL
 					m_sCurrentFont = FONT_CHINESE
 					m_lCurrentCharSet = CHINESEBIG5_CHARSET
-				' Only the font is reset here. m_lCurrentCharSet keeps the value from the previous
-				' language, so after Japanese, for example, a later English selection still
-				' reports 128.
+				' Both the font and the charset are reset here, so a language without its own
+				' charset goes back to ANSI_CHARSET.
 				Case Else
 					m_sCurrentFont = FONT_DEFAULT
+					m_lCurrentCharSet = ANSI_CHARSET
 			End Select
 			
-			' The log is written after the Select, so it shows the final font and charset,
-			' including any charset kept from an earlier language.
+			' The log is written after the Select, so it shows the final font and charset.
 			APPLOG.WriteLine("Current language Number: " & m_lLangNumber)
 			APPLOG.WriteLine("Current language Charset: " & m_lCurrentCharSet)
 			APPLOG.WriteLine("Current language Font: " & m_sCurrentFont)
