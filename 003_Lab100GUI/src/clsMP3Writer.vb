@@ -41,6 +41,7 @@ Friend Class clsMP3Writer
     Private Declare Function CreateFile Lib "Kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Integer, ByVal dwShareMode As Integer, ByRef lpSecurityAttributes As Object, ByVal dwCreationDisposition As Integer, ByVal dwFlagsAndAttributes As Integer, ByVal hTemplateFile As Integer) As Integer
     Private Declare Function ReadFile Lib "Kernel32" (ByVal hFile As Integer, ByRef lpBuffer As Object, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByRef lpOverlapped As Object) As Integer
     Private Declare Function WriteFile Lib "Kernel32" (ByVal hFile As Integer, ByRef lpBuffer As Object, ByVal nNumberOfBytesToWrite As Integer, ByRef lpNumberOfBytesWritten As Integer, ByRef lpOverlapped As Object) As Integer
+    Private Declare Function WriteFileFromPtr Lib "Kernel32" Alias "WriteFile" (ByVal hFile As Integer, ByVal lpBuffer As IntPtr, ByVal nNumberOfBytesToWrite As Integer, ByRef lpNumberOfBytesWritten As Integer, ByVal lpOverlapped As IntPtr) As Integer
     Private Declare Function SetFilePointer Lib "Kernel32" (ByVal hFile As Integer, ByVal lDistanceToMove As Integer, ByRef lpDistanceToMoveHigh As Integer, ByVal dwMoveMethod As Integer) As Integer
     Private Declare Function CloseHandle Lib "Kernel32" (ByVal hObject As Integer) As Integer
 
@@ -193,7 +194,7 @@ Friend Class clsMP3Writer
         End If
 
         ' Write the contents of the buffer to the file
-        lRtn = WriteFile(m_hFile, m_ptrMem, lSize, lBytesWritten, 0)
+        lRtn = WriteFileFromPtr(m_hFile, New IntPtr(m_ptrMem), lSize, lBytesWritten, IntPtr.Zero)
         lLastError = Err.LastDllError
 
         ' If failed then exit
