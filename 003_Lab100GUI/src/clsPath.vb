@@ -71,9 +71,8 @@ Friend Class clsPath
         ret = (PathCompactPathEx(sTarget, strTarget, lMaxDisplayChars + 1, 0))
 
         If ret <> 0 Then
-            ' The whole buffer is returned, so any nulls after a shorter result stay in the
-            ' string.
-            CompactPath = sTarget
+            ' The buffer is null-padded, so the text ends at the first null.
+            CompactPath = Left(sTarget, InStr(sTarget & vbNullChar, vbNullChar) - 1)
         Else
             ' On failure the result is an empty string, not the original path.
             CompactPath = ""
@@ -170,8 +169,8 @@ Friend Class clsPath
 
         ' If the API call succeeded...
         If ret <> 0 Then
-            ' The full MAX_PATH buffer is returned, including its trailing nulls.
-            RelativePath = strBuff
+            ' The MAX_PATH buffer is null-padded, so the text ends at the first null.
+            RelativePath = Left(strBuff, InStr(strBuff & vbNullChar, vbNullChar) - 1)
         Else
             RelativePath = ""
         End If
