@@ -133,7 +133,7 @@ Public Class clsRegistryHandler
 
     Public Shared Function ReadStringValueFromKey(reg As RegistryBranch, sKey As String, sValueName As String, sDefaultValue As String) As String
         'Reading given Valuename In given key from registry  returning default if not successful
-        Dim sReturnValue As String = ""
+        Dim sReturnValue As String = sDefaultValue
         Dim regkey As RegistryKey = Nothing
         Try
 
@@ -151,7 +151,7 @@ Public Class clsRegistryHandler
                 Return sDefaultValue
             End If
 
-            ' If an exception is thrown here, the result stays "", not sDefaultValue.
+            ' If an exception is thrown here, the result stays sDefaultValue.
             sReturnValue = regkey.GetValue(sValueName, sDefaultValue)
 
         Catch ex As Exception
@@ -193,10 +193,10 @@ Public Class clsRegistryHandler
                 ' SetValue picks the registry type from the .NET type: an Integer is stored as a
                 ' DWORD and a String as REG_SZ.
                 regkey.SetValue(sValueName, oValue)
+                bReturnValue = True
             End If
 
-            ' Only an exception gives False. The Nothing-key branch above also reaches this line.
-            bReturnValue = True
+            ' An exception or a Nothing key gives False.
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
