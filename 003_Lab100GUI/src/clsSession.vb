@@ -83,7 +83,7 @@ Friend Class clsSession
                     sRecState = "D"
             End Select
             '-
-            If m_sProgSourceName = "ProgramSource_ELICE_MEDIA" Then
+            If m_sProgSourceName = "ProgramSource_ELICE_MEDIA" And sRecState <> vbNullString Then
                 ' Only the ELICE media source reports its recording state to the DLL; the window
                 ' refresh below runs for every source.
                 m_lRetVal = smSetMasterRecState(lSessionID, Asc(UCase(sRecState)))
@@ -284,13 +284,13 @@ Friend Class clsSession
                         ' States 1, 3 and 5 route the video input configured for the current
                         ' program source.
                         Case 1, 3, 5
-                            With CType(UI.cProgramSources.Item(ProgSourceName), clsProgramSource)
-                                If KeyExistsInCollection(ProgSourceName, UI.cProgramSources, m_lErrCode) Then
+                            If KeyExistsInCollection(ProgSourceName, UI.cProgramSources, m_lErrCode) Then
+                                With CType(UI.cProgramSources.Item(ProgSourceName), clsProgramSource)
                                     lVideoSrcNum = .lVideoSource
-                                Else
-                                    lVideoSrcNum = 197
-                                End If
-                            End With
+                                End With
+                            Else
+                                lVideoSrcNum = 197
+                            End If
                             ' With activity type 2003 the teacher's first video output is also set
                             ' to 197.
                             If m_lActivityType = 2003 Then
