@@ -267,8 +267,8 @@ Friend Class clsUserInterface
         End Get
         Set(ByVal Value As Integer)
             Count = Value
-            For Each oStud In GROUP.cGroupMembers
-                If oStud.bConnected And oStud.Present And Not oStud.bSelfAccess Then
+            For Each oMember As clsStudent In GROUP.cGroupMembers
+                If oMember.bConnected And oMember.Present And Not oMember.bSelfAccess Then
                     Count += 1
                 End If
             Next
