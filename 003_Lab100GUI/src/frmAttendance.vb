@@ -254,7 +254,7 @@ Friend Class frmAttendance
 	
 	Private Sub optLoginOff_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLoginOff.CheckedChanged
 		If Not Me.Created Then Exit Sub
-		If eventSender.Checked Then optLoginOn_CheckedChanged(optLoginOn, New System.EventArgs())
+		If eventSender.Checked Then optLoginOn_CheckedChanged(eventSender, New System.EventArgs())
 	End Sub
 	
 	Private Sub optLoginOn_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLoginOn.CheckedChanged
