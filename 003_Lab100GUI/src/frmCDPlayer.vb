@@ -173,6 +173,7 @@ Friend Class frmCDPlayer
             ' track:min:sec:frame.
             my_mciSendString("set cd time format tmsf wait", CStr(0), 0, 0)
             'get the number of the CD tracks 
+            m_sTracksCount = Space(30)
             my_mciSendString("status cd number of tracks wait", m_sTracksCount, m_sTracksCount.Length, 0)
             m_sTracksCount = m_sTracksCount.Trim(" ")
 
@@ -822,12 +823,12 @@ Friend Class frmCDPlayer
         If lblPositionText.Text = Nothing Then Exit Sub
 
         tmp_arr = Split(lblPositionText.Text, ":")
-        If tmp_arr.Length > 0 Then
+        If tmp_arr.Length > 1 Then
             tmp = tmp_arr(0) * 60 + tmp_arr(1)
         End If
 
         tmp_arr = Split(Text2.Text, ":")
-        If tmp_arr.Length > 0 Then
+        If tmp_arr.Length > 1 Then
             tmp1 = tmp_arr(0) * 60 + tmp_arr(1)
         End If
 
