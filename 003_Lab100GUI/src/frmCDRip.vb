@@ -66,7 +66,7 @@ Friend Class frmCDRip
       ' ripped; for example, 3 tracks end at 75%.
       TrackNum = TrackNum + 1
       For Each oFile In UI.cFiles
-        nCDPointPos = InStr(LCase(oFile.FileCopyFrom), ".cda")
+        nCDPointPos = InStr(LCase(oFile.FilePathCopyFrom), ".cda")
         If nCDPointPos = 0 Then
           nTrkNum = CInt(Strings.Right(oFile.FilePathCopyFrom, 2))
         Else
@@ -87,7 +87,7 @@ Friend Class frmCDRip
 
         If Not m_bInterrupted Then
 
-          nCDPointPos = InStr(LCase(oFile.FileCopyFrom), ".cda")
+          nCDPointPos = InStr(LCase(oFile.FilePathCopyFrom), ".cda")
           If nCDPointPos = 0 Then
             nTrkNum = CInt(Strings.Right(oFile.FilePathCopyFrom, 2))
           Else
@@ -130,12 +130,14 @@ Friend Class frmCDRip
       Next ' oFile
 
       ' Concatenate files
-      AudioConvert.CodecConvert.Concatenate(oFile.FilePathCopyTo & TrackPrefix & ".wav", concatFiles)
-      ' Delete files
-      For Each concatFile In concatFiles
-        ' After joining, only the combined file remains.
-        File.Delete(concatFile)
-      Next
+      If Not m_bInterrupted Then
+        AudioConvert.CodecConvert.Concatenate(oFile.FilePathCopyTo & TrackPrefix & ".wav", concatFiles)
+        ' Delete files
+        For Each concatFile In concatFiles
+          ' After joining, only the combined file remains.
+          File.Delete(concatFile)
+        Next
+      End If
 
     Else ' Each track in separate file
       APPLOG.WriteLine("-> RIP Append(0)")
@@ -147,7 +149,7 @@ Friend Class frmCDRip
 
           APPLOG.WriteLine("RIP - oFile.FilePathCopyFrom: " & oFile.FilePathCopyFrom)
 
-          nCDPointPos = InStr(LCase(oFile.FileCopyFrom), ".cda")
+          nCDPointPos = InStr(LCase(oFile.FilePathCopyFrom), ".cda")
           If nCDPointPos = 0 Then
             nTrkNum = CInt(Strings.Right(oFile.FilePathCopyFrom, 2))
           Else
@@ -166,6 +168,7 @@ Friend Class frmCDRip
           APPLOG.WriteLine("-> RIP_AddTracks(" & (nTrkNum - 1).ToString() & ")")
           APPLOG.WriteLine("   Return value: " & rtnvalue.ToString())
 
+          If FileExists(tempfile) Then DeleteFile(tempfile)
           ExtractTrack(nTrkNum - 1, tempfile)
 
           If Not FileExists(tempfile) Then
@@ -181,7 +184,7 @@ Friend Class frmCDRip
             APPLOG.WriteLine("-> ConvertTrack(" & tempfile & ", " & outfile & ")")
             ConvertTrack(tempfile, outfile)
           End If
-          TrackCounter = TrackCounter + 1
+          If Not m_bInterrupted Then TrackCounter = TrackCounter + 1
         End If
         APPLOG.WriteLine("")
       Next ' oFile
@@ -228,6 +231,7 @@ Friend Class frmCDRip
     Catch ex As System.Exception
       APPLOG.WriteLine("AudioConvert.Converter.Convert exception: " & ex.Message)
       APPLOG.WriteLine("Exiting sub")
+      m_bInterrupted = True
       Exit Sub
     End Try
 
@@ -264,6 +268,11 @@ Friend Class frmCDRip
 
     APPLOG.WriteLine("-> RIP_ExtractTrackStr" & trk.ToString() & ", " & out & ")")
     rtnvalue = RIP_ExtractTrackStr(trk, out)
+    If rtnvalue = 0 Then
+      APPLOG.WriteLine("Return value FAILED = 0 -> Exiting sub")
+      timerProgress.Enabled = False
+      Exit Sub
+    End If
     ' Wait until file saving completed...
 
     Do While True
