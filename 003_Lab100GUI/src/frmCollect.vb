@@ -128,7 +128,9 @@ Friend Class frmCollect
         ' Replays a click chosen by the caller. The field starts at 0, which maps to Save, so a
         ' caller that wants no replay must set FakeCommand to a value outside 0-5 before the first
         ' activation.
-        Select Case m_lCollectFakeCommand
+        Dim lFakeCommand As Integer = m_lCollectFakeCommand
+        m_lCollectFakeCommand = -1 'fake command is one time only
+        Select Case lFakeCommand
             Case 0 : ucBtnSave_Click(ucBtnSave, Nothing)
             Case 1 : ucBtnPodcast_Click(ucBtnPodcast, Nothing)
             Case 2 : ucBtnCollect_Click(ucBtnCollect, Nothing)
@@ -589,9 +591,7 @@ Friend Class frmCollect
     ''' </summary>
     Private Sub CollectProc()
         Dim frmCrWav As frmCreateWav
-        frmCrWav = New frmCreateWav
 
-        frmCrWav.lSessionID = lSessionID
         ' TANT-250
         If UI.lOperMode = 2 Or UI.lOperMode = 8 Then
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -627,11 +627,14 @@ Friend Class frmCollect
                 Else
                     ' Foreground collection blocks here in the modal frmCreateWav. The test-file
                     ' window follows only when m_CreateWavCancelPressed is False.
+                    frmCrWav = New frmCreateWav
+                    frmCrWav.lSessionID = lSessionID
                     With frmCrWav
                         .TitleCaption = (TRANSLATION.text(10778))
                         .Target = 1
                         .StartPosition = FormStartPosition.CenterScreen
                         .ShowDialog(Me)
+                        .Dispose()
                     End With
 
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -891,6 +894,7 @@ Friend Class frmCollect
         'save in correct format
         'save file to new name
         saveMasterTrack()
+        If Not UI.ActiveSession.bMasterTrackSaved OrElse Not System.IO.File.Exists(m_sTempMasterTrackFile) Then Exit Sub
 
         'copy to podcast
 
