@@ -254,9 +254,11 @@ Friend Class frmCreateSeatingPlanFolder
                 foldername = UI.sSeatingPlanFolderRoot & "\" & seatingPlanFolder & "\" & sName
 
 
-                ' An existing folder leaves m_bOKButtonPressed as it was; a missing folder sets it
-                ' so the event below is raised.
+                ' An existing folder asks the user whether to go on, and the answer sets
+                ' m_bOKButtonPressed; a missing folder sets it so the event below is raised.
                 If FolderExists(foldername) Then
+                    m_bOKButtonPressed = False
+                    ShowFileExistsMessage(sName)
                 Else
                     m_bOKButtonPressed = True
                 End If
