@@ -19,7 +19,7 @@ Friend Class frmCreateWav
     Private Sub startCopyingFiles()
         Dim Student As clsStudent
         Dim sfilename As String
-        Dim bTeacherCollect As Boolean
+        Dim bTeacherCollect As Boolean = True
         Dim sMSUDir As String
         Dim cSession As clsSession
         Dim lStudentCount As Integer
