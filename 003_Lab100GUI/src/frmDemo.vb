@@ -43,7 +43,9 @@ Friend Class frmDemo
             
 			sSourceData = InputBox("Give UAP recorder command", "UAP command  DEMO", "")
 			' Only the code of the first typed character is sent.
-			dAPIReturn = PostMessage(hWND_EVENT_RECEIVER, 32776, nIndex, Asc(sSourceData))
+			If Len(sSourceData) > 0 Then
+				dAPIReturn = PostMessage(hWND_EVENT_RECEIVER, 32776, nIndex, Asc(sSourceData))
+			End If
 			
 		End If
 		
