@@ -287,9 +287,9 @@ Partial Friend Class frmDigiLab
 
                                         'Port found
                                         cProgramSource.bUserInformed = False ' Reset user informed status if port reconnects
+                                        cProgramSource.bPortMissing = False
                                         ' A source is set connected only while bPortMissing is
-                                        ' clear, and this method never clears bPortMissing for
-                                        ' sources.
+                                        ' clear, which is the case once its port is present again.
                                         If Not cProgramSource.bPortMissing Then
                                             cProgramSource.bConnected = True
                                         End If
@@ -443,9 +443,12 @@ Partial Friend Class frmDigiLab
             If cWork.bSelfAccess Then
                 APPLOG.WriteLine("-> smSelfSelect(" & cWork.lStudentID & ", " & cWork.DeviceID & ", " & cWork.LineID & ", 1, 1)")
                 m_lRetVal = smSelfSelect(cWork.lStudentID, cWork.DeviceID, cWork.LineID, 1, 1)
-                ' The first failure stops the registration, but smAODRun is still called
-                ' afterwards.
-                If m_lRetVal <> One100.ERR_SUCCESS Then Exit For
+                ' The first failure stops the registration and is reported, and smAODRun is
+                ' not called.
+                If m_lRetVal <> One100.ERR_SUCCESS Then
+                    ShowDLLErrorWindow(ERR_FUNC & "smSelfSelect(" & cWork.lStudentID & ")" & ERR_CANNOT_CONTINUE, False, "")
+                    Exit Sub
+                End If
             End If
 
         Next cWork
@@ -581,6 +584,7 @@ Partial Friend Class frmDigiLab
 
             .StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
             .ShowDialog(Me)
+            .Dispose()
         End With
 
         fMSUDoesntExist = Nothing
@@ -637,6 +641,7 @@ Partial Friend Class frmDigiLab
 
         With fShutDownMessage
             .ShowDialog(Me)
+            .Dispose()
         End With
         fShutDownMessage = Nothing
         ' Switch user: log in again, then reload registry entries and the default session, in that order.
@@ -695,6 +700,7 @@ Partial Friend Class frmDigiLab
             .ShowInTaskbar = True
             .FormBorderStyle = Windows.Forms.FormBorderStyle.None
             .ShowDialog(Me)
+            .Dispose()
         End With
         fRecoveryWindow = Nothing
     End Sub
