@@ -29,8 +29,8 @@ Partial Friend Class frmDigiLab
 
         Dim tLetter As String = ""
 
-        ' Every entry below 10 is kept as text here, including -1, which becomes "-1".
-        If lEntry < 10 Then
+        ' Every entry below 10 is kept as text here, except -1, which leaves the text empty.
+        If lEntry < 10 And lEntry <> -1 Then
             tLetter = lEntry
         End If
 
