@@ -239,7 +239,7 @@ Partial Friend Class frmDigiLab
 
         'The maximum boundary is the upper bound of the aMembers -array
         For i = 0 To UBound(aStudents)
-            If i < GROUP.cGroupMembers.Count Then
+            If i < GROUP.cGroupMembers.Count AndAlso aStudents(i) <> "" Then
                 'Create an iten object with right index
                 Dim oStudent As clsStudent
                 ' The saved student IDs are used as keys into the group collection. The i < Count
