@@ -320,7 +320,7 @@ Partial Friend Class frmDigiLab
 
                                         If m_lSessionType = 2009 Or bLocalRedir Then
                                             If student.lSessionID = UI.ActiveSession.lSessionID Then
-                                                If lblStudentPair.Item(lStudentIndex).Text = TRANSLATION.text(10628, "") Then
+                                                If lblStudentPair.Item(lStudentIndex).Text = TRANSLATION.text(10628, "") AndAlso lStudentIndex <> m_lLastPairedStudent Then
                                                     '--- cannot pair more than 2
                                                     Exit Sub
                                                 End If
