@@ -312,11 +312,13 @@ Friend Class frmFileSelection
         Err.Clear()
         If FolderExists(path) Then
             txtPath.Text = path
+            On Error Resume Next
             flMSU.Path = path
             If Err.Number <> 0 Then
                 Err.Clear()
                 flMSU.Path = myfso.GetFolder(path).ShortPath
             End If
+            On Error GoTo 0
             myfso = Nothing
 
             ' OK is enabled here only while m_newPath is empty. An invalid path always disables
@@ -596,6 +598,7 @@ Friend Class frmFileSelection
         If m_bFolderSelectionWindow Then
             RaiseEvent FolderSelected(vbNullString)
         Else
+            m_sFileName = vbNullString
             RaiseEvent FileSelected(vbNullString)
         End If
         Me.Close()
