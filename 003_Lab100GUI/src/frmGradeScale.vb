@@ -182,7 +182,7 @@ Friend Class frmGradeScale
         For Each lControl In Me.Controls
             If TypeOf lControl Is System.Windows.Forms.TextBox Or TypeOf lControl Is System.Windows.Forms.Label Then
                 ' Only the font face changes; each control keeps its size.
-                lControl.Font = New Font(LANGUAGE.CurrentFont, CSng(lControl.font.size))
+                lControl.Font = New Font(LANGUAGE.CurrentFont, CSng(lControl.font.size), CType(lControl.Font.Style, FontStyle))
 
             ElseIf TypeOf lControl Is Lab100PicButton Then
                 lControl.FontName = LANGUAGE.CurrentFont
