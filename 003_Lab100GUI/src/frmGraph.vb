@@ -400,7 +400,7 @@ Friend Class frmGraph
             With m_ShapeControls(lR)
                 .Top = cColumn.Top / 15
                 .Height = cColumn.Height / 15
-                .Left = m_ShapeControls(0).Left + lR * m_ShapeControls(0).Width + 40 / 15
+                .Left = m_ShapeControls(0).Left + lR * (m_ShapeControls(0).Width + 40 / 15)
                 .Width = _shpGraph_0.Width
                 .Visible = True
                 .FillColor = ColorTranslator.FromOle(m_lColumnColor)
