@@ -272,7 +272,7 @@ Friend Class frmLogin
         strUserName = Trim(fInputbox.StrValue)
         If strUserName <> "" Then
             bLoginOK = False
-            For i = LBound(teachers) To UBound(teachers)
+            For i = 0 To teacher_num - 1
                 If Trim(teachers(i).name) = strUserName Then
                     bLoginOK = True
                 End If
@@ -330,6 +330,8 @@ Friend Class frmLogin
                 bCorrectPwd = False
             Else
                 bCorrectPwd = True
+                fInputboxPwd.Dispose()
+                fInputboxPwd = Nothing
                 Exit Sub
             End If
         Else
@@ -506,6 +508,7 @@ Friend Class frmLogin
             inputPwd = True
         Else
             inputPwd = False
+            bCorrectPwd = False
 
             fInputboxPwd = New frmInputBox
             With fInputboxPwd
