@@ -169,18 +169,19 @@ Public Class frmMessages
 
         ElseIf sMenukey = "Session 1" Then
             If ToMenu.GetCheck(lIndex) Then
-                For i = 4 To menuMax
-                    ' This pairs group member i - 3 with menu item i + 1 and checkList(i). For
-                    ' example, i = 4 gives member 1, menu item 5 and checkList(4).
-                    Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(CInt(i - 3)), clsStudent)
+                For i = 4 To menuMax - 1
+                    ' This pairs PC student i - 4 (counted from 0) with menu item i + 1 and
+                    ' checkList(i). For example, i = 4 gives the first PC student, menu item 5 and
+                    ' checkList(4).
+                    Dim student As clsStudent = PCStudentAt(i - 4)
                     If student.lSessionID = 1 Then
                         ToMenu.SetCheck(i + 1, True)
                         checkList(i) = True
                     End If
                 Next
             Else
-                For i = 4 To menuMax
-                    Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(CInt(i - 3)), clsStudent)
+                For i = 4 To menuMax - 1
+                    Dim student As clsStudent = PCStudentAt(i - 4)
                     If student.lSessionID = 1 Then
                         ToMenu.SetCheck(i + 1, False)
                         checkList(i) = False
@@ -189,16 +190,16 @@ Public Class frmMessages
             End If
         ElseIf sMenukey = "Session 2" Then
             If ToMenu.GetCheck(lIndex) Then
-                For i = 4 To menuMax
-                    Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(CInt(i - 3)), clsStudent)
+                For i = 4 To menuMax - 1
+                    Dim student As clsStudent = PCStudentAt(i - 4)
                     If student.lSessionID = 2 Then
                         ToMenu.SetCheck(i + 1, True)
                         checkList(i) = True
                     End If
                 Next
             Else
-                For i = 4 To menuMax
-                    Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(CInt(i - 3)), clsStudent)
+                For i = 4 To menuMax - 1
+                    Dim student As clsStudent = PCStudentAt(i - 4)
                     If student.lSessionID = 2 Then
                         ToMenu.SetCheck(i + 1, False)
                         checkList(i) = False
@@ -207,16 +208,16 @@ Public Class frmMessages
             End If
         ElseIf sMenukey = "Session 3" Then
             If ToMenu.GetCheck(lIndex) Then
-                For i = 4 To menuMax
-                    Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(CInt(i - 3)), clsStudent)
+                For i = 4 To menuMax - 1
+                    Dim student As clsStudent = PCStudentAt(i - 4)
                     If student.lSessionID = 3 Then
                         ToMenu.SetCheck(i + 1, True)
                         checkList(i) = True
                     End If
                 Next
             Else
-                For i = 4 To menuMax
-                    Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(CInt(i - 3)), clsStudent)
+                For i = 4 To menuMax - 1
+                    Dim student As clsStudent = PCStudentAt(i - 4)
                     If student.lSessionID = 3 Then
                         ToMenu.SetCheck(i + 1, False)
                         checkList(i) = False
@@ -226,7 +227,7 @@ Public Class frmMessages
         Else
             ' Unchecking one entry clears the "all" flag. Checking one does not set it again.
             If Not ToMenu.GetCheck(lIndex) Then
-                ToMenu.SetCheck(0, False)
+                ToMenu.SetCheck(1, False)
                 checkList(0) = False
             End If
         End If
@@ -354,7 +355,7 @@ Public Class frmMessages
         Try
             ret.Add(New MessagingPartner With {.Key = "Teacher", .Name = TRANSLATION.text(11170, "")})
 
-            If Not checkList(3 + student_id) Then Return ret
+            If Not checkList(4 + PCIndexOf(student_id)) Then Return ret
 
             Dim student As clsStudent = CType(GROUP.cGroupMembers.Item(student_id), clsStudent)
             ' And evaluates both sides, so checkList(99) is read even for session 99. Init's 401
@@ -416,6 +417,24 @@ Public Class frmMessages
             frmDigiLab.ucbtnMessaging.ForeColorUp = ColorTranslator.ToOle(Color.Red)
         End If
     End Sub
+
+    Private Function PCStudentAt(ByVal ind As Integer) As clsStudent
+        For Each student As clsStudent In GROUP.cGroupMembers
+            If student.IsPCStudent Then
+                If ind = 0 Then Return student
+                ind = ind - 1
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    Private Function PCIndexOf(ByVal position As Integer) As Integer
+        Dim ind As Integer = 0
+        For i As Integer = 1 To position - 1
+            If CType(GROUP.cGroupMembers.Item(i), clsStudent).IsPCStudent Then ind = ind + 1
+        Next
+        Return ind
+    End Function
 
     Private Sub imgClose_Click(sender As Object, e As EventArgs) Handles imgClose.Click
         Me.Hide()
