@@ -221,7 +221,7 @@ Partial Friend Class frmMonitorPanelHybrid
         ' ContinueLoop and kuvalista are Shared, so one worker and one thumbnail list serve every
         ' open panel. A fresh list is made before the worker starts, and ContinueLoop is set True
         ' first so the loop in DoWork runs. FormClosing clears it to end that loop.
-        If ContinueLoop = False Then
+        If ContinueLoop = False AndAlso Not BackgroundWorker1.IsBusy Then
             kuvalista = New List(Of Image)
             ContinueLoop = True
             BackgroundWorker1.RunWorkerAsync()
@@ -231,10 +231,12 @@ Partial Friend Class frmMonitorPanelHybrid
             ' One thumbnail is shown per tick, oldest first. The worker adds one per second and
             ' this timer ticks every 1000 ms, so the list stays short. After any exception here
             ' the student is treated as non-PC, so later ticks and clicks skip the thumbnail.
-            If m_oStud.IsPCStudent And kuvalista.Count > 0 Then
-                PictureBox1.Image = kuvalista(0)
-                kuvalista.RemoveAt(0)
-            End If
+            SyncLock kuvalistaLock
+                If m_oStud.IsPCStudent And kuvalista.Count > 0 Then
+                    PictureBox1.Image = kuvalista(0)
+                    kuvalista.RemoveAt(0)
+                End If
+            End SyncLock
         Catch ex As Exception
             m_oStud.IsPCStudent = False
         End Try
@@ -527,6 +529,8 @@ Partial Friend Class frmMonitorPanelHybrid
     Private sGradeText As String
     Private Shared kuvalista As List(Of Image)
     Private Shared ContinueLoop As Boolean = False
+    Private Shared ReadOnly kuvalistaLock As New Object
+    Private Declare Function DeleteObject Lib "gdi32" (ByVal hObject As IntPtr) As Boolean
     Private Sub fGrademenu_MenuClick(ByRef lIndex As Integer, ByRef sMenukey As String, ByRef sMenuText As String) Handles fGrademenu.MenuClick
         ' Clear is recognised by its bracketed text, so no grade label may equal m_sClearText.
         If sMenuText.Equals(m_sClearText) Then
@@ -557,14 +561,21 @@ Partial Friend Class frmMonitorPanelHybrid
                 While ContinueLoop
                     ' The thumbnail is requested at PictureBox1's current size, so it fits without
                     ' further scaling.
-                    thumb = System.Drawing.Bitmap.FromHbitmap(m_oStud.PCStudent.callback.GetThumbnail(PictureBox1.Width, PictureBox1.Height).GetHbitmap())
+                    Dim src As System.Drawing.Bitmap = m_oStud.PCStudent.callback.GetThumbnail(PictureBox1.Width, PictureBox1.Height)
+                    Dim hBmp As IntPtr = src.GetHbitmap()
+                    thumb = System.Drawing.Bitmap.FromHbitmap(hBmp)
+                    DeleteObject(hBmp)
+                    src.Dispose()
                     ' Inserting at Count appends, which keeps the list oldest-first for the tick
                     ' handler.
-                    kuvalista.Insert(kuvalista.Count, thumb)
+                    SyncLock kuvalistaLock
+                        kuvalista.Insert(kuvalista.Count, thumb)
+                    End SyncLock
                     ' This one-second pause matches the timerUpdateRequest interval.
                     Sleep(1000)
                 End While
             Catch ex As Exception
+                ContinueLoop = False
             End Try
         End If
     End Sub

@@ -144,6 +144,15 @@ static MonoApi *mono_api(void)
     return state == 1 ? &api : NULL;
 }
 
+/* Frees a bitmap or icon handle: under Mono both are GDI+ bitmaps of libgdiplus (Bitmap.GetHbitmap,
+ * shell32's SHGetFileInfo). Nonzero when freed, as gdi32 DeleteObject and user32 DestroyIcon answer. */
+static int gdip_dispose(void *image)
+{
+    void *gdip = dlopen("libgdiplus.so.0", RTLD_LAZY);
+    int (*dispose)(void *) = gdip ? (int (*)(void *))dlsym(gdip, "GdipDisposeImage") : NULL;
+    return image && dispose && dispose(image) == 0;
+}
+
 /* Directory of the program's .exe (Windows searches it first for a DLL), or "" if unknown. */
 static void exe_dir(char *out, size_t outsz)
 {
