@@ -186,9 +186,9 @@ Partial Friend Class frmProperties
         If UBound(rdsarray) > -1 Then
             ReDim aPodcastRD(UBound(rdsarray))
             ' aPodcastRD_count holds the highest index, not the number of entries. Two records
-            ' give UBound 1, so the count is 1. The add handler depends on this when it grows the
+            ' give highest index 1, so the count is 1. The add handler depends on this when it grows the
             ' array by one.
-            aPodcastRD_count = UBound(aPodcastRD)
+            aPodcastRD_count = -1
         Else
             ' This branch runs only when the split yields no elements, so the next add goes to
             ' index 0.
@@ -200,11 +200,13 @@ Partial Friend Class frmProperties
                 ' The list shows only the third field. Every non-empty record needs at least two
                 ' ";" separators, or this index fails.
                 lstRD.Items.Add(rdssubarray(2))
-                ' Empty records add no list item but still keep their slot in aPodcastRD at the
-                ' same index i.
-                aPodcastRD(i) = rdsarray(i)
+                ' Empty records add no list item and take no slot in aPodcastRD, so list and
+                ' array indices stay aligned.
+                aPodcastRD_count += 1
+                aPodcastRD(aPodcastRD_count) = rdsarray(i)
             End If
         Next i
+        ReDim Preserve aPodcastRD(aPodcastRD_count)
 
         optStudentLoginOn.Cursor = System.Windows.Forms.Cursors.Hand
         optStudentLoginOff.Cursor = System.Windows.Forms.Cursors.Hand
@@ -352,12 +354,12 @@ Partial Friend Class frmProperties
             Sname = fInputbox.StrValue
             Ssurname = fInputbox.StrValue2
             SRD = fInputbox.StrValue3
-            ' This dialog is closed before validation, so input that fails checkPodcastInputs is
-            ' dropped rather than shown again.
-            fInputbox.Close()
+            ' This dialog is closed only after validation, so input that fails checkPodcastInputs
+            ' stays open for correction.
             If checkPodcastInputs(CStr(Sname), CStr(Ssurname), CStr(SRD)) = False Then
                 Exit Sub
             End If
+            fInputbox.Close()
             Dim temp As Boolean
             temp = False
             ' The two name fields go through correctPodcastField with different flag values. The
