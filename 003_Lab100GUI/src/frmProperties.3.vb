@@ -166,6 +166,7 @@ Partial Friend Class frmProperties
             .SetWinPosition(15 * Me.Left, 15 * Me.Top)
             .ShowDialog(Me)
         End With
+        fMessage.Dispose()
         fMessage = Nothing
     End Sub
 
