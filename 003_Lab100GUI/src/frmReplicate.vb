@@ -150,6 +150,7 @@ Friend Class frmReplicate
 	Public Sub UnhilitControls()
 		ucBtnAbort.ButtonUpPicture = frmDigiLab.imgBtn1000.Item(0).Image
 		imgMinimize.Image = imgMBMinimize.Item(0).Image
+		m_cLastHilit = Nothing
 	End Sub
 	
 	Public Function compareDotNet() As Boolean
@@ -270,15 +271,17 @@ Friend Class frmReplicate
 				' "A.wav" and "a.wav" count as different entries.
 				dirReplication = rSubFolders.Find(Function(x) x.Name.Equals(lSubFolders(0).Name))
 				If dirReplication Is Nothing = False AndAlso dirReplication.Exists Then
-					' Subfolders are descended into only when bSynchronize is True, so a compare
-					' pass counts only the files directly inside the top folders.
-					If bSynchronize = True Then compareFoldersDotNet(lSubFolders(0), dirReplication, bSynchronize)
+					' Subfolders are descended into in both passes, so a compare pass counts the
+					' files of the whole tree.
+					compareFoldersDotNet(lSubFolders(0), dirReplication, bSynchronize)
 					lSubFolders.RemoveAt(0)
 					rSubFolders.Remove(dirReplication)
 				Else
 					If bSynchronize = True Then
 						dirReplication = Directory.CreateDirectory(folderReplication.FullName & "\" & lSubFolders(0).Name)
 						compareFoldersDotNet(lSubFolders(0), dirReplication, bSynchronize)
+					Else
+						compareFoldersDotNet(lSubFolders(0), Nothing, bSynchronize)
 					End If
 					If dirReplication Is Nothing = False Then rSubFolders.Remove(dirReplication)
 					lSubFolders.RemoveAt(0)
@@ -288,7 +291,7 @@ Friend Class frmReplicate
 			If rSubFolders.Count > 0 Then
 				dirMSU = lSubFolders.Find(Function(x) x.Name.Equals(rSubFolders(0).Name))
 				If dirMSU Is Nothing = False AndAlso dirMSU.Exists Then
-					If bSynchronize = True Then compareFoldersDotNet(dirMSU, rSubFolders(0), bSynchronize)
+					compareFoldersDotNet(dirMSU, rSubFolders(0), bSynchronize)
 					rSubFolders.RemoveAt(0)
 					lSubFolders.Remove(dirMSU)
 				Else
@@ -465,24 +468,27 @@ nextIteration:
 	''' </summary>
 	Private Function CopyFilesDotNet(ByRef source As String, ByRef destination As String)
 		Dim fromStream As FileStream
-		Dim toStream As FileStream
+		Dim toStream As FileStream = Nothing
 		Dim buffer(BUFFER_SIZE) As Byte
 		Dim bytesRead As Integer = 0
 
 		fromStream = New FileStream(source, FileMode.Open, FileAccess.Read, FileShare.Read)
-		toStream = New FileStream(destination, FileMode.Create, FileAccess.Write, FileShare.None)
+		Try
+			toStream = New FileStream(destination, FileMode.Create, FileAccess.Write, FileShare.None)
 
-		Do
-			' Lets the Abort click be handled while the copy runs.
-			Application.DoEvents()
-			bytesRead = fromStream.Read(buffer, 0, BUFFER_SIZE)
-			Call Progress(bytesRead / BUFFER_SIZE)
-			toStream.Write(buffer, 0, bytesRead)
-		Loop While bytesRead <> 0 AndAlso bAbortPressed = False
+			Do
+				' Lets the Abort click be handled while the copy runs.
+				Application.DoEvents()
+				bytesRead = fromStream.Read(buffer, 0, BUFFER_SIZE)
+				Call Progress(bytesRead / BUFFER_SIZE)
+				toStream.Write(buffer, 0, bytesRead)
+			Loop While bytesRead <> 0 AndAlso bAbortPressed = False
 
-		toStream.Flush(True)
-		toStream.Close()
-		fromStream.Close()
+			toStream.Flush(True)
+		Finally
+			If toStream Is Nothing = False Then toStream.Close()
+			fromStream.Close()
+		End Try
 
 		' A half-copied file is removed so it cannot later pass the length check as complete.
 		If bAbortPressed = True Then File.Delete(destination)
