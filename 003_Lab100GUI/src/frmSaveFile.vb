@@ -110,6 +110,7 @@ Friend Class frmSaveFile
         Dim sStereoFileName As String
         Dim bFromStereo As Boolean
         Dim sStereoWavFile As String
+        Dim cStereoWavFiles As New List(Of String)
 
 
         m_bContinueDummyLoop = True
@@ -163,7 +164,7 @@ Friend Class frmSaveFile
                                 iDeviceId = 0
                             End If
                         Else
-                            iDeviceId = 0
+                            iDeviceId = oFile.FileDeviceId
                         End If
                         ' The bar counts 512,000-byte blocks plus one, so even a file under half a
                         ' block gets a maximum of 1. Example: 1,300,000 bytes gives 2.54 + 1,
@@ -200,7 +201,7 @@ Friend Class frmSaveFile
                         Else
                             Dim isStereo As Boolean = False
                             Dim wavefilename As String = Nothing
-                            If oFile.bStereo AndAlso Not oFile.FileCopyTo.ToLower.EndsWith(".mp4") Then
+                            If oFile.bStereo AndAlso Not oFile.FileCopyFrom.ToLower.EndsWith(".mp4") Then
 
                                 ' The partner mono file is found by dropping the last six
                                 ' characters and putting "M" before the four-character extension,
@@ -211,7 +212,8 @@ Friend Class frmSaveFile
 
                                 ' GetTempFileName creates an empty temp file; appending ".wav"
                                 ' gives a separate path for the combined output.
-                                wavefilename = IO.Path.GetTempFileName & ".wav"
+                                sStereoWavFile = IO.Path.GetTempFileName
+                                wavefilename = sStereoWavFile & ".wav"
                                 AudioConvert.Converter.CombineMonosToStereo(sStereoFileName, oFile.FileCopyFrom, wavefilename)
                             Else
                             End If
@@ -288,6 +290,10 @@ Friend Class frmSaveFile
                         End Select
 
                     Loop
+                    If sStereoWavFile IsNot Nothing Then
+                        DeleteStereoTempFiles(sStereoWavFile)
+                        sStereoWavFile = Nothing
+                    End If
                     If m_bInterrupted Then
                         APPLOG.WriteLine("File saving interrupted")
                         oFile.bSaved = False
@@ -378,7 +384,9 @@ Friend Class frmSaveFile
                                 sStereoFileName = oFile.FileCopyFrom.Substring(0, Len(oFile.FileCopyFrom) - 6) & "M" & oFile.FileCopyFrom.Substring(oFile.FileCopyFrom.Length - 4, 4)
 
                                 FromStereo = True
-                                WaveFileName = IO.Path.GetTempFileName & ".wav"
+                                sStereoWavFile = IO.Path.GetTempFileName
+                                cStereoWavFiles.Add(sStereoWavFile)
+                                WaveFileName = sStereoWavFile & ".wav"
                                 AudioConvert.Converter.CombineMonosToStereo(sStereoFileName, oFile.FileCopyFrom, WaveFileName)
 
                                 If UI.lMP3EncodeQuality = 1 Then bytesize = 64
@@ -445,9 +453,19 @@ Friend Class frmSaveFile
             Application.DoEvents()
             Sleep(50)
         Loop
+        For Each sStereoWavFile In cStereoWavFiles
+            DeleteStereoTempFiles(sStereoWavFile)
+        Next
         timerDemo.Enabled = False
         Me.Close()
         oFile = Nothing
+    End Sub
+    Private Sub DeleteStereoTempFiles(ByVal sTempFile As String)
+        Try
+            IO.File.Delete(sTempFile & ".wav")
+            IO.File.Delete(sTempFile)
+        Catch ex As IO.IOException
+        End Try
     End Sub
     Private Sub Convert_OnMessage(msg As Integer, param As Integer)
 
