@@ -218,6 +218,10 @@ Friend Class frmSaveSeatingPlan
 			.FreeMemory()
 		End With
 		
+		With ucPicBtnCreateFolder
+			.FreeMemory()
+		End With
+		
 		With ucPicBtnCancel
 			.FreeMemory()
 		End With
