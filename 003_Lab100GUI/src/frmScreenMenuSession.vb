@@ -483,6 +483,12 @@ Friend Class frmScreenMenuSession
                 If (myStream IsNot Nothing) Then
                     myStream.Close()
                 End If
+                If TempFile IsNot Nothing Then
+                    Try
+                        File.Delete(frmDigiLab.StudentMediaPath & "\\temp\\." & TempFile)
+                    Catch
+                    End Try
+                End If
             End Try
         End If
 
@@ -514,20 +520,23 @@ Friend Class frmScreenMenuSession
 
         ' Open failures are not caught here. They go to the caller's Catch, which hides the
         ' progress window and shows the message.
-        ff = File.OpenRead(fromf)
-        tt = File.OpenWrite(tof)
+        Try
+            ff = File.OpenRead(fromf)
+            tt = File.OpenWrite(tof)
 
-        l = ff.Read(buffer, 0, 1000)
-        While l > 0
-            tt.Write(buffer, 0, l)
-            Application.DoEvents()
             l = ff.Read(buffer, 0, 1000)
-        End While
+            While l > 0
+                tt.Write(buffer, 0, l)
+                Application.DoEvents()
+                l = ff.Read(buffer, 0, 1000)
+            End While
 
-        ff.FlushAsync()
-        tt.FlushAsync()
-        ff.Close()
-        tt.Close()
+            ff.FlushAsync()
+            tt.FlushAsync()
+        Finally
+            If ff IsNot Nothing Then ff.Close()
+            If tt IsNot Nothing Then tt.Close()
+        End Try
     End Sub
     Private Sub picbtnClose_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles picbtnClose.Click
         frmDigiLab.BringToFront()
