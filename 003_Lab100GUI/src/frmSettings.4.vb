@@ -149,14 +149,14 @@ Partial Friend Class frmSettings
                     ' are all True. A stored selection is kept only under that same condition.
                     Dim enable12 As Boolean = Lab90 And MSU.Exists And bSTSMode
                     txtActivity(i).Text = IIf(sActivityNames(i) = "", TRANSLATION.text(11013, ""), sActivityNames(i))
-                    chkActivity(i).Checked = IIf(sActivityNames(i) = "", bSTSMode, cActivitySelected(i) And enable12)
+                    chkActivity(i).Checked = IIf(sActivityNames(i) = "", enable12, cActivitySelected(i) And enable12)
                     txtActivity(i).Enabled = enable12
                     chkActivity(i).Enabled = enable12
 
                 Case 15
                     Dim enable13 As Boolean = Lab90 And MSU.Exists And bSTSMode
                     txtActivity(i).Text = IIf(sActivityNames(i) = "", TRANSLATION.text(11014, ""), sActivityNames(i))
-                    chkActivity(i).Checked = IIf(sActivityNames(i) = "", bSTSMode, cActivitySelected(i) And enable13)
+                    chkActivity(i).Checked = IIf(sActivityNames(i) = "", enable13, cActivitySelected(i) And enable13)
                     txtActivity(i).Enabled = enable13
                     chkActivity(i).Enabled = enable13
 
