@@ -278,6 +278,7 @@ Partial Friend Class frmSettings
             .lWidth = 0
             .LoadWindow()
             .ShowDialog(frmDigiLab)
+            .Dispose()
 
         End With
 
