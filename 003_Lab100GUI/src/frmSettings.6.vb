@@ -13,7 +13,7 @@ Partial Friend Class frmSettings
     ''' picture is set, and Index defaults to -1 when the caller passes none.
     ''' </summary>
     Private Sub SetButtonHilit(ByRef cHilitControl As Control, Optional ByRef Index As Short = -1)
-        Dim lIndex As Short
+        Dim lIndex As Short = Index
 
 
         'First UN-Hilit any previously hilit buttons
