@@ -117,8 +117,8 @@ Friend Class frmSimpleMessage
 		
 		Select Case lButtonCount
 			Case 1 'just OK
-				ucPicBtnOK.Left = (Me.Width) / 2
 				SetButtonProperties(ucPicBtnOK, 1500)
+				ucPicBtnOK.Left = (Me.Width - ucPicBtnOK.Width) / 2
 			Case 2 'OK - Cancel
 				SetButtonProperties(ucPicBtnOK, 1500)
 				SetButtonProperties(ucPicBtnCancel, 1500)
@@ -131,7 +131,7 @@ Friend Class frmSimpleMessage
 				SetButtonProperties(ucPicBtn3rd, 1000)
 				ucPicBtn3rd.Top = ucPicBtnOK.Top
 				ucPicBtn3rd.Left = Me.Width - ucPicBtn3rd.Width - ucPicBtnOK.Left
-				ucPicBtnCancel.Left = ucPicBtnOK.Left + ucPicBtn3rd.Left / 2
+				ucPicBtnCancel.Left = (ucPicBtnOK.Left + ucPicBtn3rd.Left) / 2
 		End Select
 		bCaptionsSet = True
 	End Sub
