@@ -763,12 +763,6 @@ Friend Class frmSourceControls
         Dim X As Single = eventArgs.X
         Dim y As Single = eventArgs.Y
 
-        If Not UI.lOperMode = 0 Then
-            If m_lRetVal Then
-                My.Forms.frmDigiLab.ShowDLLErrorWindow(ERR_FUNC & "smSetTapecount(" & m_lID & "," & 0 & ")" & ERR_CANNOT_CONTINUE, False, "")
-            End If
-        End If
-
         ' Stop leaves the count where it is; only the timer and the state change. The button stays
         ' pressed (Tag 2) until MouseUp.
         timerRecorder.Enabled = False
@@ -1099,12 +1093,12 @@ Friend Class frmSourceControls
 
         ' The bookmark file name replaces the last four characters of the media path with ".BKM",
         ' which assumes a three-letter extension. "lesson.wav" gives "lesson.BKM", while
-        ' "clip.mpeg" gives "clip.m.BKM". A path shorter than four characters makes Substring
-        ' throw.
+        ' "clip.mpeg" gives "clip.m.BKM". A path shorter than four characters is not saved.
         sBMFile = m_sMediaFileNameFull
 
         ' change extension to bkm
 
+        If sBMFile Is Nothing OrElse sBMFile.Length < 4 Then Exit Sub
         sBMFile = sBMFile.Substring(0, sBMFile.Length - 4) & ".BKM"
 
         APPLOG.WriteLine("Saving bookmarks to file: " & sBMFile)
@@ -1263,6 +1257,11 @@ Friend Class frmSourceControls
                 ' This uses the same naming rule as saveBookmarks, so a file saved from this form
                 ' is found again here.
                 ini = ini.Substring(0, ini.Length - 4) & ".BKM"
+                For X = 0 To 9
+                    bBookmarks(X).FileName = ""
+                    bBookmarks(X).SessionID = 0
+                    bBookmarks(X).value = 99999
+                Next X
                 ' Whether or not the file exists, GetBookmarkTapeCounts(False) below resets every
                 ' label to not set without asking the DLL again.
                 If File.Exists(ini) Then
