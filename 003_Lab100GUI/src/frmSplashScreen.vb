@@ -46,8 +46,10 @@ Friend Class frmSplashScreen
         If procArray.Length > 1 Then
             ' If another copy is already running, its window is restored and brought forward, and
             ' End stops this process before any settings are read.
-            iValue = ShowWindow(CInt(procArray(1).MainWindowHandle), 1)
-            iValue = SetForegroundWindow(CInt(procArray(1).MainWindowHandle))
+            Dim oOther As Process = procArray(0)
+            If oOther.Id = System.Diagnostics.Process.GetCurrentProcess.Id Then oOther = procArray(1)
+            iValue = ShowWindow(CInt(oOther.MainWindowHandle), 1)
+            iValue = SetForegroundWindow(CInt(oOther.MainWindowHandle))
             End
         End If
 
