@@ -363,5 +363,6 @@ Friend Class frmStatusBar
         bClear = Not bClear
         p.Dispose()
         g.Dispose()
+        Myfont.Dispose()
     End Sub
 End Class
