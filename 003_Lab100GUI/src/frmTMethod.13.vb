@@ -528,11 +528,14 @@ Partial Friend Class frmTMethod
         'Set the STSBooth status
         If bSTSMode Then
             If node.Checked And (bStudent1 Or bStudent2) Then
-                ' A single student is sent as both booth members. When only the second student
-                ' belongs to this session, the first ID passed is the 99 sentinel.
+                ' A single student is sent as both booth members, whichever of the two belongs
+                ' to this session.
                 If lStudentID2 = 99 Then
                     APPLOG.WriteLine("-> smSTSBooth(" & lStudentID1 & ", " & lStudentID1 & ", " & oInterp.lInterpreterID & ")")
                     m_lRetVal = smSTSBooth(lStudentID1, lStudentID1, oInterp.lInterpreterID)
+                ElseIf lStudentID1 = 99 Then
+                    APPLOG.WriteLine("-> smSTSBooth(" & lStudentID2 & ", " & lStudentID2 & ", " & oInterp.lInterpreterID & ")")
+                    m_lRetVal = smSTSBooth(lStudentID2, lStudentID2, oInterp.lInterpreterID)
                 Else
                     APPLOG.WriteLine("-> smSTSBooth(" & lStudentID1 & ", " & lStudentID2 & ", " & oInterp.lInterpreterID & ")")
                     m_lRetVal = smSTSBooth(lStudentID1, lStudentID2, oInterp.lInterpreterID)
