@@ -215,11 +215,16 @@ Partial Friend Class frmTMethod
                     ' the path built from it is StudentMediaPath & "\\clip.mp4".
                     fname = m_oSes.ProgSourceFileName.Substring(m_oSes.ProgSourceFileName.LastIndexOf("\"))
                     Try
-                        ' The copy overwrites an existing file. If it throws, the error is only
-                        ' logged, and the session still switches to the path of the copy.
+                        ' The copy overwrites an existing file. If it throws and no copy exists,
+                        ' the media error is shown and nothing is opened or sent to students.
                         System.IO.File.Copy(m_oSes.ProgSourceFileName, frmDigiLab.StudentMediaPath & "\" & fname, True)
                     Catch ex As Exception
                         APPLOG.WriteLine("File was already existing and it was in use: " & m_oSes.ProgSourceFileName)
+                        If Not System.IO.File.Exists(frmDigiLab.StudentMediaPath & "\" & fname) Then
+                            APPLOG.WriteLine("Copying to student media folder failed: " & ex.Message)
+                            ShowMediaErrorWindow(TRANSLATION.text(10805))
+                            Exit Sub
+                        End If
                     End Try
 
 
@@ -442,12 +447,16 @@ Partial Friend Class frmTMethod
         SetButtonHilit(ucBtnOpenQA)
     End Sub
     Private Sub ucBtnStartAutoQA_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucBtnStartAutoQA.Click
+        Static bRunning As Boolean
         Dim i As Short
         ' An empty array has UBound -1, so nothing is played.
         If UBound(m_QTimes) < 0 Then
             Return
 
         End If
+
+        If bRunning Then Return
+        bRunning = True
 
         m_QATimesLoaded = True
 
@@ -459,11 +468,12 @@ Partial Friend Class frmTMethod
 
         Me.TimerAutoQA.Enabled = True
         ' This busy wait keeps the form responsive through DoEvents, so other clicks and timer
-        ' ticks run inside this loop. Only the TimerAutoQA tick ends it.
-        While m_QATimeExpired = False
+        ' ticks run inside this loop. The TimerAutoQA tick or closing the form ends it.
+        While m_QATimeExpired = False And Not Me.IsDisposed
             Application.DoEvents()
             Sleep(10)
         End While
+        If Me.IsDisposed Then Return
         picStart_MouseDown(picStart, New System.Windows.Forms.MouseEventArgs(0, 0, 0, 0, 0))
 
         ' m_QTimes(i) and m_ATimes(i) are a pair in milliseconds, so m_ATimes needs at least as
@@ -477,10 +487,11 @@ Partial Friend Class frmTMethod
             m_QATimeExpired = False
 
             Me.TimerAutoQA.Enabled = True
-            While m_QATimeExpired = False
+            While m_QATimeExpired = False And Not Me.IsDisposed
                 Application.DoEvents()
                 Sleep(10)
             End While
+            If Me.IsDisposed Then Return
 
 
             ' PAUSE THE PLAYBACK
@@ -492,10 +503,11 @@ Partial Friend Class frmTMethod
             m_QATimeExpired = False
 
             Me.TimerAutoQA.Enabled = True
-            While m_QATimeExpired = False
+            While m_QATimeExpired = False And Not Me.IsDisposed
                 Application.DoEvents()
                 Sleep(10)
             End While
+            If Me.IsDisposed Then Return
 
 
             ' RESTART THE PLAYBACK
@@ -510,6 +522,7 @@ Partial Friend Class frmTMethod
 
 
         m_QATimesLoaded = False
+        bRunning = False
         APPLOG.WriteLine(" --- QA-File performed activity ended ")
 
     End Sub
