@@ -627,10 +627,10 @@ Partial Friend Class frmTMethod
                         ' The media source is set only when it is connected and the named file
                         ' exists. If the file has fewer than two lines, this throws, and the Catch
                         ' returns False.
-                        If ps.bConnected And FileExists(Lines(1)) Then
+                        If ps.bConnected And FileExists(Lines(1).TrimStart(ControlChars.Lf)) Then
                             txtSourceCombo.Text = Space(2) & ps.sName
                             ' Count is the 1-based position of the entry just added.
-                            SetAudioType(UI.cProgramSourceList.Count, ps.sName, Lines(1))
+                            SetAudioType(UI.cProgramSourceList.Count, ps.sName, Lines(1).TrimStart(ControlChars.Lf))
                         End If
                     End If
                 End If
