@@ -12,6 +12,7 @@ Partial Friend Class frmTMethod
         Dim arr() As String
         Dim s As String
         Dim ofd As New OpenFileDialog
+        Dim bLoaded As Boolean
         Try
             Dim ofdResult As DialogResult
             Dim s_InitialDirectory As String
@@ -57,6 +58,7 @@ Partial Friend Class frmTMethod
                 ReDim aodList(999)
                 ReDim aodTypeList(999)
                 n = 0
+                bLoaded = True
 
                 aodList = Split(vbCrLf & ReadStringFromFile(ofd.FileName), vbCrLf, 1000) 'split contents of file
 
@@ -102,6 +104,7 @@ Partial Friend Class frmTMethod
                                 ' the line "A\B\C" this looks up "A\B" under A, then "A\B\C" under
                                 ' that node, with "\" as the separator.
                                 node = getNodeByFullPath(node.Nodes, s)
+                                If node Is Nothing Then Exit For
                                 If Not node.IsExpanded And Not node.FirstNode Is Nothing Then
                                     m_bRecursionDenied = True
                                     node.Expand()
@@ -126,14 +129,17 @@ Partial Friend Class frmTMethod
             End If
         Catch ex As Exception
             WriteExceptionToLog(ex)
+            MessageBox.Show(ex.Message)
         Finally
             ofd.Dispose()
             ofd = Nothing
             ' This trims both lists to the n entries the loop handled. The last split element is
-            ' dropped, which is the empty entry after the file's final CrLf. A cancelled dialog
-            ' also gets here with n = 0, and that leaves both lists empty.
-            ReDim Preserve aodList(n - 1)
-            ReDim Preserve aodTypeList(n - 1)
+            ' dropped, which is the empty entry after the file's final CrLf. When no file was
+            ' loaded, both lists stay as they were.
+            If bLoaded Then
+                ReDim Preserve aodList(n - 1)
+                ReDim Preserve aodTypeList(n - 1)
+            End If
             trvMSUandProgramSources.Cursor = Cursors.Default
             trvMSUandProgramSources.EndUpdate()
         End Try
@@ -228,7 +234,7 @@ Partial Friend Class frmTMethod
                 .Filter = TRANSLATION.text(10770, "") & "|*.aod|" & TRANSLATION.text(10516, "") & "|*.*"
                 .DefaultExt = "*.aod"
                 .FileName = Nothing
-                .DefaultExt = "*.qaa"
+                .DefaultExt = "*.aod"
                 .ValidateNames = True
                 .CheckPathExists = True
 
