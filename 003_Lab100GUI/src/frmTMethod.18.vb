@@ -65,6 +65,7 @@ Partial Friend Class frmTMethod
         'Make pairs
         Select Case m_lPairingMethod
             Case 0, 1
+                If CInt(Val(txtGroupSize.Text)) < 1 Then Exit Select
                 With frmDigiLab
 
 
@@ -369,8 +370,8 @@ Partial Friend Class frmTMethod
                             For Each student2 In GROUP.cGroupMembers
                                 If student2.lPairID = student.lPairID And student.lStudentID <> student2.lStudentID Then
                                     WriteShortName(student.sStudentName, frmDigiLab.lblStudentPair(student2.lStudentID))
-                                    frmDigiLab.lblStudentPair(student.lStudentID).ForeColor = ColorTranslator.FromOle(RGB(80, 80, 80))
-                                    frmDigiLab.lblStudentPair(student.lStudentID).Visible = True
+                                    frmDigiLab.lblStudentPair(student2.lStudentID).ForeColor = ColorTranslator.FromOle(RGB(80, 80, 80))
+                                    frmDigiLab.lblStudentPair(student2.lStudentID).Visible = True
                                 End If
                             Next
                         End If
