@@ -170,7 +170,7 @@ Partial Friend Class frmTMethod
 
             Case "ucBtnOpenQA"
                 ucBtnOpenQA.ButtonUpPicture = frmDigiLab.imgBtn1500(1).Image
-            Case "ucBtnStartAutoQA "
+            Case "ucBtnStartAutoQA"
                 ucBtnStartAutoQA.ButtonUpPicture = frmDigiLab.imgBtn1500(1).Image
             Case "ucBtnFixed"
                 If ucBtnFixed.Enabled = True And ucBtnFixed.ButtonState = False Then
