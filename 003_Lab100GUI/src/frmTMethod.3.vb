@@ -207,6 +207,7 @@ Partial Friend Class frmTMethod
             .ShowDialog(Me)
         End With
 
+        fNotEnoughAnswers.Dispose()
         fNotEnoughAnswers = Nothing
     End Sub
 
@@ -227,6 +228,7 @@ Partial Friend Class frmTMethod
             .ShowDialog(Me)
         End With
 
+        fNotEnoughAnswers.Dispose()
         fNotEnoughAnswers = Nothing
     End Sub
 
@@ -269,6 +271,7 @@ Partial Friend Class frmTMethod
             .ShowDialog(Me)
         End With
 
+        fNotEnoughAnswers.Dispose()
         fNotEnoughAnswers = Nothing
 
     End Sub
