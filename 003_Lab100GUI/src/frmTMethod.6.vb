@@ -290,7 +290,7 @@ Partial Friend Class frmTMethod
 
                         node.SelectedImageKey = node.ImageKey
                     Else
-                        node = trv.Nodes.Find(folder.Name, True)(0).Nodes.Add(root, "Empty")
+                        node = trv.Nodes.Find(folder.Name, True)(0).Nodes.Add("", root, "Empty")
                     End If
                     ' A numeric Tag marks a file node; makeAoDList treats any node whose Tag is a
                     ' String as a folder and leaves its image alone.
@@ -323,7 +323,7 @@ Partial Friend Class frmTMethod
             If Not child.FirstNode Is Nothing Then
                 removeChildren(trv, child)
             End If
-            trv.Nodes.RemoveAt(child.Index)
+            Node.Nodes.RemoveAt(child.Index)
             child = Node.FirstNode
         End While
     End Function
@@ -367,6 +367,7 @@ Partial Friend Class frmTMethod
             oGr.DrawImage(ImageList3.Images(hDec), New Point(0, 0))
             oGr.DrawImage(ImageList3.Images(tDec + 10), New Point(picSmall.Width / 3, 0))
             oGr.DrawImage(ImageList3.Images(unDec + 20), New Point(2 * picSmall.Width / 3, 0))
+            oGr.Dispose()
             ' The first three images are folder icons, so number q is stored under key "k" & (q +
             ' 3), giving "k4" to "k1002".
             m_ilstAOD.Images.Add(("k" & (q2 + 3)), oBmp)
