@@ -840,9 +840,9 @@ Partial Friend Class frmTMethod
 
                 lblAnswer(i).Top = lblAnswer(0).Top
 
-                ' Each label is offset from the template by i widths plus 2. With Left 10 and
-                ' Width 40, label 1 sits at 52 and label 2 at 92.
-                lblAnswer(i).Left = lblAnswer(0).Left + (i * lblAnswer(0).Width) + 2
+                ' Each label is offset from the template by i times (width plus 2). With Left 10
+                ' and Width 40, label 1 sits at 52 and label 2 at 94.
+                lblAnswer(i).Left = lblAnswer(0).Left + (i * (lblAnswer(0).Width + 2))
 
                 ' Captions are one-based: with lAnswerCount = 2 there are three buttons, and
                 ' labels 1 and 2 show "2" and "3".
