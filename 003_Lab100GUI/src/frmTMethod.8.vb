@@ -27,7 +27,7 @@ Partial Friend Class frmTMethod
 				' CD player windows are keyed by the session ID as text, so this window's entry
 				' goes with its player.
 				If KeyExistsInCollection(CStr(m_oSes.lSessionID), UI.cCDPlayerWindows, m_lErrCode) = True Then
-					UI.cCDPlayerWindows.Remove(m_oSes.lSessionID)
+					UI.cCDPlayerWindows.Remove(CStr(m_oSes.lSessionID))
 				End If
 			End If
 			' The in-use flag is cleared for every source and set again only in the CD branch once
@@ -313,6 +313,7 @@ Partial Friend Class frmTMethod
 		End If
 
 		If blnFound = False Then
+			lEnumIndex = 1
 			sKey = "ProgramSource_NONE"
 			While lEnumIndex <= UI.cProgramSourceList.Count And blnFound = False
 				sTmpSource = UI.cProgramSourceList.Item(lEnumIndex)
