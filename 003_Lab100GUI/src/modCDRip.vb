@@ -19,12 +19,12 @@ Module modCDRip
     ''' Despite the name, this is CDRip.dll's own GetVolumeInformation export, not the Windows one.
     ''' </summary>
     <DllImport("CDRip.dll", EntryPoint:="GetVolumeInformation", CallingConvention:=CallingConvention.Cdecl)>
-    Public Function GetVolumeInformation(ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, _
+    Public Function GetVolumeInformation(ByVal lpRootPathName As String, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpVolumeNameBuffer As String, _
                                          ByVal nVolumeNameSize As Integer, _
                                          ByRef lpVolumeSerialNumber As Integer, _
                                          ByRef lpMaximumComponentLength As Integer, _
                                          ByRef lpFileSystemFlags As Integer, _
-                                         ByVal lpFileSystemNameBuffer As String, _
+                                         <MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpFileSystemNameBuffer As String, _
                                          ByVal nFileSystemNameSize As Integer) As Integer
     End Function
 
