@@ -22,6 +22,7 @@ Module modDatabase
                 ";Jet OLEDB:Engine Type=5;"
 
         db.Create(strDBcmd)
+        CType(db.ActiveConnection, ADODB.Connection).Close()
         db = Nothing
 
     End Sub
@@ -95,6 +96,7 @@ Module modDatabase
         col = Nothing
         tbl = Nothing
 
+        CType(db.ActiveConnection, ADODB.Connection).Close()
         db = Nothing
 
     End Sub
@@ -121,6 +123,7 @@ Module modDatabase
                     "Data Source=" & sDatabaseName & _
                     ";Persist Security Info=False"
         cnnAccess.Open()
+        Try
 
         ' The value goes through a parameter, so quotes in the text are stored as typed and do not
         ' alter the SQL.
@@ -132,7 +135,9 @@ Module modDatabase
         AddTextParameter(cmdInsert, universityinfo)
         cmdInsert.Execute()
 
-        cnnAccess.Close()
+        Finally
+            cnnAccess.Close()
+        End Try
 
     End Sub
     'Write score data to score table
@@ -148,6 +153,7 @@ Module modDatabase
                     "Data Source=" & sDatabaseName & _
                     ";Persist Security Info=False"
         cnnAccess.Open()
+        Try
 
         ' There are seven columns, seven placeholders and seven AddTextParameter calls below, all
         ' in the same order. ID is filled by Autoincrement.
@@ -165,7 +171,9 @@ Module modDatabase
         AddTextParameter(cmdInsert, Score_note)
         cmdInsert.Execute()
 
-        cnnAccess.Close()
+        Finally
+            cnnAccess.Close()
+        End Try
 
     End Sub
     'Create TEM4 database tables(Score table,Universityinfo table)
@@ -231,6 +239,7 @@ Module modDatabase
         col = Nothing
         tbl = Nothing
 
+        CType(db.ActiveConnection, ADODB.Connection).Close()
         db = Nothing
 
     End Sub
@@ -245,6 +254,7 @@ Module modDatabase
                     "Data Source=" & sDatabaseName & _
                     ";Persist Security Info=False"
         cnnAccess.Open()
+        Try
 
         sSQL = "INSERT INTO T_universityinfo (universityinfo) " & _
                "VALUES (?)"
@@ -254,7 +264,9 @@ Module modDatabase
         AddTextParameter(cmdInsert, universityinfo)
         cmdInsert.Execute()
 
-        cnnAccess.Close()
+        Finally
+            cnnAccess.Close()
+        End Try
 
     End Sub
     'Write score data to score table
@@ -270,6 +282,7 @@ Module modDatabase
                     "Data Source=" & sDatabaseName & _
                     ";Persist Security Info=False"
         cnnAccess.Open()
+        Try
 
         ' There are nine columns here, matching the nine parameters below. Score_Role and
         ' Partner_filename must stay in these positions in both lists.
@@ -289,7 +302,9 @@ Module modDatabase
         AddTextParameter(cmdInsert, Score_note)
         cmdInsert.Execute()
 
-        cnnAccess.Close()
+        Finally
+            cnnAccess.Close()
+        End Try
 
     End Sub
 
