@@ -45,6 +45,7 @@ Module modDemo
 				End If
 			End If
 		Next cStudent
+		bStop = False
 		cStudent = Nothing
 		
 	End Sub
@@ -134,17 +135,18 @@ Module modDemo
 				
 			Case 4
 				
-			' Counts down the minute digit; only at minute 0 do seconds drop, stopping at 0:00.
+			' Counts down one second at a time, borrowing from the minute digit, stopping at 0:00.
 			Case 1
-				lTempSeconds = Val(Mid(cStudent.sRecCounter, 5, 2))
-				lMinutes = Val(Mid(cStudent.sRecCounter, 3, 1)) - 1
+				lTempSeconds = Val(Mid(cStudent.sRecCounter, 5, 2)) - 1
+				lMinutes = Val(Mid(cStudent.sRecCounter, 3, 1))
+				
+				If lTempSeconds = -1 Then
+					lMinutes = lMinutes - 1
+					lTempSeconds = 59
+				End If
 				
 				If lMinutes = -1 Then
 					lMinutes = 0
-					lTempSeconds = lTempSeconds - 1
-				End If
-				
-				If lTempSeconds = -1 Then
 					lTempSeconds = 0
 				End If
 				
