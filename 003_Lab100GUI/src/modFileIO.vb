@@ -206,6 +206,7 @@ Module modFileIO
 
         Try
             oFS.DeleteFile(sFileName)
+            DeleteFilesWithWildChar = True
         Catch ex As Exception
             MessageBox.Show("Couldn't delete file " & sFileName & ": " & ex.ToString)
         End Try
@@ -684,6 +685,7 @@ Module modFileIO
                 SubCollection.Add(TempCollection, oSubFolder.Path)
             Next
         Loop
+        Return True
 
     End Function
 
@@ -912,11 +914,11 @@ Module modFileIO
                 If Not (sName Is Nothing) Then
                     With Student
                         'split name by ","
-                        .sStudentName = sName.Substring(0, sName.IndexOf(","))
+                        .sStudentName = sName.Substring(0, sName.LastIndexOf(","))
                         ' In student-login mode everyone starts absent, whatever the file's flag
                         ' says.
                         If Not UI.bStudentLogin Then
-                            If sName.Substring(sName.IndexOf(",") + 1, 1) = "0" Then
+                            If sName.Substring(sName.LastIndexOf(",") + 1, 1) = "0" Then
                                 .lStudentState = StudentStateConstants.NOT_LOGGED_IN
                                 .Absent = True
                             Else
@@ -1073,6 +1075,7 @@ Module modFileIO
                         sMSUSectionName = CONF_SECTION_MSU4
                 End Select
 
+                If Not IniFile Is Nothing Then IniFile.Dispose()
                 IniFile = New clsIniFileHandler(sFileName)
 
                 sIpaddr = IniFile.GetValue(sMSUSectionName, CONF_KEY_TCPIP)
@@ -1112,7 +1115,7 @@ Module modFileIO
                     End If
                     ' Drops the last five characters of unit 1's path, and later units reuse it.
                     ' MSURemote.Drive is only set when m = 1.
-                    UI.sMSURootPath = Microsoft.VisualBasic.Left(MSURemote.Drive, Len(MSURemote.Drive) - 5)
+                    UI.sMSURootPath = Microsoft.VisualBasic.Left(MSURemote.Drive, Math.Max(0, Len(MSURemote.Drive) - 5))
 
                     'check if temp folder exists
                     MSUDevice.TempPath = "\temp"
@@ -1241,7 +1244,8 @@ Module modFileIO
         sTextRead = TStream.ReadAll
         TStream.Close()
         If Len(sTextRead) >= 2 Then
-            If Len(sTextRead) <> LenB(sTextRead) Then
+            Dim bHead() As Byte = System.IO.File.ReadAllBytes(FileName)
+            If bHead.Length >= 2 AndAlso bHead(0) = &HFF AndAlso bHead(1) = &HFE Then
                 Try
                     TStream = oFSO.OpenTextFile(FileName, Scripting.IOMode.ForReading, False, Scripting.Tristate.TristateTrue)
                 Catch ex As Exception
