@@ -207,6 +207,7 @@ Module modGraphics
     End Structure
 
     Private Declare Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
 
     ''' <summary>
     ''' SHGFI_ICON is needed for hIcon to be filled. LARGEICON is 0, so SHGFI_ICON alone gives the
@@ -338,7 +339,7 @@ Module modGraphics
                         stud.lStudentStateOld = stud.lStudentState
                         stud.lStudentState = 1
                     Else
-                        If IsNothing(bConnectOthers) Then
+                        If bConnectOthers Then
                             If bConnectOthers Then
                                 stud.lStudentState = 3
                             Else
@@ -525,8 +526,8 @@ Module modGraphics
                                         End If
                                         iActiveCntr += 1
                                     Case 3
-                                        If Not .picStudent(stud.sRefKey).Image.Equals((.imgStud(STUD_PIC_LISTENING).Image)) Then
-                                            .picStudent(stud.sRefKey).Image = .imgStud(STUD_PIC_LISTENING).Image
+                                        If Not .picStudent(stud.sRefKey).Image.Equals((.imgStud(CShort(STUD_PIC_LISTENING + yOff)).Image)) Then
+                                            .picStudent(stud.sRefKey).Image = .imgStud(CShort(STUD_PIC_LISTENING + yOff)).Image
                                         End If
                                         iActiveCntr += 1
                                     Case 7
@@ -888,6 +889,7 @@ Module modGraphics
         Try
             Dim bm As New Bitmap(img)
             Dim g As Graphics = Graphics.FromImage(bm)
+            g.Dispose()
             ' GetHicon creates an unmanaged icon handle from the copied bitmap, and the cursor is
             ' built from that handle.
             Dim h As IntPtr = bm.GetHicon()
@@ -909,7 +911,8 @@ Module modGraphics
             Else
                 fi = SHGetFileInfo(fName, 0, SFI, Marshal.SizeOf(SFI), SHGFI_ICON)
             End If
-            icon = Icon.FromHandle(SFI.hIcon)
+            icon = CType(Icon.FromHandle(SFI.hIcon).Clone(), Icon)
+            DestroyIcon(SFI.hIcon)
         Catch ex As Exception
             WriteExceptionToLog(ex)
         End Try

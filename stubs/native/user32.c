@@ -170,6 +170,9 @@ EXPORT intptr_t RegisterDeviceNotification(intptr_t recipient, void *filter, int
 }
 EXPORT int UnregisterDeviceNotification(intptr_t handle) { return handle > 0 && handle <= notify_handles; }
 
+/* An icon handle here is a GDI+ bitmap (see gdip_dispose). */
+EXPORT int DestroyIcon(void *icon) { return gdip_dispose(icon); }
+
 /* Strings of a language table that kernel32 LoadLibraryA loaded; 0 when the id has none. */
 EXPORT int LoadStringA(int module, unsigned id, char *buf, int nmax)
 {
