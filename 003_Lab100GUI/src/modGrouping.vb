@@ -155,6 +155,7 @@ Module modGrouping
                     gs = 0
                 End If
                 ' Fills groups only while enough free students remain to complete the current one.
+                z = False
                 Do While remainingFreeStudentInDevice(d) >= (m_iGroupSize - gs)
                     sn = getFreeStudent(d)
                     If sn >= 0 Then
@@ -170,14 +171,18 @@ Module modGrouping
                         If gs >= m_iGroupSize Then
                             gs = 0
                             g = g + 1
+                            z = True
                         End If
+                    Else
+                        Exit Do
                     End If
                 Loop
 
                 ' A lone leftover joins the last filled group instead of standing alone. Size 3
                 ' with 7 free students gives groups of 3 and 4.
                 If remainingFreeStudentInDevice(d) = 1 Then
-                    If gs = 0 Then g -= 1
+                    If gs = 0 And z Then g -= 1
+                    If g = 0 Then g = getMaxGroupNum(-1) + 1
                     sn = getFreeStudent(d)
                     If sn >= 0 Then
                         gs += 1
