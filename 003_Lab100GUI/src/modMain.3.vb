@@ -52,7 +52,7 @@ Partial Module modMain
         End With
 
         ' Val returns 0 for an empty or non-numeric box. The loop below only removes entries from
-        ' delTokenList when i is at least 1, so the group size must be 1 or more.
+        ' delTokenList when i is at least 1, so it does not run for a smaller group size.
         i = CInt(Val(UI.cMethodForms(UI.sActiveTab).txtGroupSize.text)) 'How many students are to be paired
 
         pcStudent = GetNextFreePairNrandStudentsCollection(delTokenList, lSessionID, i, DeviceID)
@@ -62,8 +62,9 @@ Partial Module modMain
             ' by one. Entries are used as keys into GROUP.cGroupMembers and lblStudentPair. A
             ' student whose DeviceID differs from lPairDeviceID is still removed from the list but
             ' keeps lPairID 99, so it stays unpaired.
-            Do While delTokenList.Count > 0
+            Do While delTokenList.Count > 0 AndAlso i > 0
                 j = delTokenList.Item(1)
+                lPairDeviceID = DeviceID
                 If delTokenList.Count >= i Then
                     For lPairID = 1 To i
                         j = delTokenList.Item(1)
@@ -71,7 +72,7 @@ Partial Module modMain
                         For Each udtCurStudent In GROUP.cGroupMembers
                             ' The device of a group is taken from any member already carrying
                             ' pcStudent, and the last one found wins. If none carries it yet,
-                            ' lPairDeviceID keeps its value from the previous pass, starting at 0.
+                            ' lPairDeviceID stays at DeviceID, set at the start of each pass.
                             If udtCurStudent.lPairID = pcStudent Then lPairDeviceID = udtCurStudent.DeviceID
                         Next udtCurStudent
 
