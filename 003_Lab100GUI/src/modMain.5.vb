@@ -159,7 +159,7 @@ Partial Module modMain
 
         ' When exactly two members remain they are linked as a normal pair again; with three or
         ' more left, positions and labels stay as they were.
-        If UBound(nNewGroupMemberList) = 1 Then
+        If nNewCount = 2 Then
             GROUP.cGroupMembers(CStr(nNewGroupMemberList(0))).lPairPosition = (nNewGroupMemberList(1) + 1)
             GROUP.cGroupMembers(CStr(nNewGroupMemberList(1))).lPairPosition = (nNewGroupMemberList(0) + 1)
 
