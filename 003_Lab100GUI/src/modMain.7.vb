@@ -411,6 +411,7 @@ Partial Module modMain
 		Return ret
 	End Function
 
+	Private mDeviceNotify As IntPtr = IntPtr.Zero
 	Public Sub RegisterCDEvents(ByVal hwnd As IntPtr)
 		Try
 			Dim devBroadcastDeviceInterface As New DEV_BROADCAST_DEVICEINTERFACE()
@@ -419,12 +420,14 @@ Partial Module modMain
 			' passed to the API.
 			size = System.Runtime.InteropServices.Marshal.SizeOf(devBroadcastDeviceInterface)
 			devBroadcastDeviceInterface.dbcc_size = size
-			devBroadcastDeviceInterface.dbcc_devicetype = 2
+			devBroadcastDeviceInterface.dbcc_devicetype = 5
 			Dim devBroadcastDeviceInterfaceBuffer As IntPtr = IntPtr.Zero
 			devBroadcastDeviceInterfaceBuffer = System.Runtime.InteropServices.Marshal.AllocHGlobal(size)
 			System.Runtime.InteropServices.Marshal.StructureToPtr(devBroadcastDeviceInterface, devBroadcastDeviceInterfaceBuffer, True)
 			Dim hDeviceNotify As IntPtr = IntPtr.Zero
 			hDeviceNotify = RegisterDeviceNotification(hwnd, devBroadcastDeviceInterfaceBuffer, 4)
+			System.Runtime.InteropServices.Marshal.FreeHGlobal(devBroadcastDeviceInterfaceBuffer)
+			mDeviceNotify = hDeviceNotify
 		Catch e As Exception
 			APPLOG.WriteLine("Exception while registering device events.")
 			WriteExceptionToLog(e)
@@ -432,7 +435,8 @@ Partial Module modMain
 	End Sub
 	Public Sub UnRegisterCDEvents(ByVal hwnd As IntPtr)
 		Try
-			UnregisterDeviceNotification(hwnd)
+			UnregisterDeviceNotification(mDeviceNotify)
+			mDeviceNotify = IntPtr.Zero
 		Catch e As Exception
 			APPLOG.WriteLine("Exception while unregistering device events.")
 			WriteExceptionToLog(e)
