@@ -364,7 +364,7 @@ Module modMain
     Public Const OPERMODE_MSU_MULTI As Short = 8
 
     Public Const MIN_RES_HEIGHT As Short = 768
-    Public Const MIN_RES_WIDTH As Short = 1026
+    Public Const MIN_RES_WIDTH As Short = 1024
 
     ''' <summary>
     ''' 15360 is 15 × 1024 and 11520 is 15 × 768, the same pair that SCREEN_SIZE_1024_768 names.
@@ -577,7 +577,7 @@ Module modMain
     Public Const WM_COPYDATA As Integer = &H4A
     Public Const WM_CLOSE As Integer = &H10
     Public Const WM_COMMAND As Integer = &H111
-    Public Const WM_SYSCOMMAND As Integer = &HF030
+    Public Const WM_SYSCOMMAND As Integer = &H112
 
     ''' <summary>
     ''' SIZE_ values are the wParam of WM_SIZE.
