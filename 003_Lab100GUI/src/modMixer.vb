@@ -116,9 +116,9 @@ Module modMixer
     Private Const MIXERCONTROL_CONTROLTYPE_SIGNEDMETER As Boolean = (MIXERCONTROL_CT_CLASS_METER Or MIXERCONTROL_CT_SC_METER_POLLED Or MIXERCONTROL_CT_UNITS_SIGNED)
     Private Const MIXERCONTROL_CONTROLTYPE_PEAKMETER As Boolean = (MIXERCONTROL_CONTROLTYPE_SIGNEDMETER + 1)
     Private Const MIXERCONTROL_CONTROLTYPE_UNSIGNEDMETER As Boolean = (MIXERCONTROL_CT_CLASS_METER Or MIXERCONTROL_CT_SC_METER_POLLED Or MIXERCONTROL_CT_UNITS_UNSIGNED)
-    Private Const MIXERCONTROL_CONTROLTYPE_BOOLEAN As Boolean = (MIXERCONTROL_CT_CLASS_SWITCH Or MIXERCONTROL_CT_SC_SWITCH_BOOLEAN Or MIXERCONTROL_CT_UNITS_BOOLEAN)
+    Private Const MIXERCONTROL_CONTROLTYPE_BOOLEAN As Integer = (MIXERCONTROL_CT_CLASS_SWITCH Or MIXERCONTROL_CT_SC_SWITCH_BOOLEAN Or MIXERCONTROL_CT_UNITS_BOOLEAN)
     Private Const MIXERCONTROL_CONTROLTYPE_ONOFF As Boolean = (MIXERCONTROL_CONTROLTYPE_BOOLEAN + 1)
-    Private Const MIXERCONTROL_CONTROLTYPE_MUTE As Boolean = (MIXERCONTROL_CONTROLTYPE_BOOLEAN Or &H2)
+    Private Const MIXERCONTROL_CONTROLTYPE_MUTE As Integer = (MIXERCONTROL_CONTROLTYPE_BOOLEAN Or &H2)
     Private Const MIXERCONTROL_CONTROLTYPE_MONO As Boolean = (MIXERCONTROL_CONTROLTYPE_BOOLEAN Or &H3)
     Private Const MIXERCONTROL_CONTROLTYPE_LOUDNESS As Boolean = (MIXERCONTROL_CONTROLTYPE_BOOLEAN Or &H4)
     Private Const MIXERCONTROL_CONTROLTYPE_STEREOENH As Boolean = (MIXERCONTROL_CONTROLTYPE_BOOLEAN Or &H5)
@@ -132,8 +132,8 @@ Module modMixer
     Private Const MIXERCONTROL_CONTROLTYPE_SLIDER As Boolean = (MIXERCONTROL_CT_CLASS_SLIDER Or MIXERCONTROL_CT_UNITS_SIGNED)
     Private Const MIXERCONTROL_CONTROLTYPE_PAN As Boolean = (MIXERCONTROL_CONTROLTYPE_SLIDER + 1)
     Private Const MIXERCONTROL_CONTROLTYPE_QSOUNDPAN As Boolean = (MIXERCONTROL_CONTROLTYPE_SLIDER Or &H2)
-    Private Const MIXERCONTROL_CONTROLTYPE_FADER As Boolean = (MIXERCONTROL_CT_CLASS_FADER Or MIXERCONTROL_CT_UNITS_UNSIGNED)
-    Private Const MIXERCONTROL_CONTROLTYPE_VOLUME As Boolean = (MIXERCONTROL_CONTROLTYPE_FADER + 1)
+    Private Const MIXERCONTROL_CONTROLTYPE_FADER As Integer = (MIXERCONTROL_CT_CLASS_FADER Or MIXERCONTROL_CT_UNITS_UNSIGNED)
+    Private Const MIXERCONTROL_CONTROLTYPE_VOLUME As Integer = (MIXERCONTROL_CONTROLTYPE_FADER + 1)
     Private Const MIXERCONTROL_CONTROLTYPE_BASS As Boolean = (MIXERCONTROL_CT_CLASS_FADER Or MIXERCONTROL_CT_UNITS_SIGNED Or &H2)
     Private Const MIXERCONTROL_CONTROLTYPE_TREBLE As Boolean = (MIXERCONTROL_CT_CLASS_FADER Or MIXERCONTROL_CT_UNITS_SIGNED Or &H3)
     Private Const MIXERCONTROL_CONTROLTYPE_EQUALIZER As Boolean = (MIXERCONTROL_CT_CLASS_FADER Or MIXERCONTROL_CT_UNITS_SIGNED Or &H4)
@@ -203,6 +203,9 @@ Module modMixer
     ''' </summary>
     Private Declare Sub CopyStructFromPtr Lib "Kernel32" Alias "RtlMoveMemory" (ByRef struct As Object, ByVal ptr As Integer, ByVal cb As Integer)
     Private Declare Sub CopyPtrFromStruct Lib "Kernel32" Alias "RtlMoveMemory" (ByVal ptr As Integer, ByRef struct As Object, ByVal cb As Integer)
+    Private Declare Sub CopyStructFromPtr Lib "Kernel32" Alias "RtlMoveMemory" (ByRef struct As MIXERCONTROL, ByVal ptr As Integer, ByVal cb As Integer)
+    Private Declare Sub CopyStructFromPtr Lib "Kernel32" Alias "RtlMoveMemory" (ByRef struct As MIXERCONTROLDETAILS_UNSIGNED, ByVal ptr As Integer, ByVal cb As Integer)
+    Private Declare Sub CopyPtrFromStruct Lib "Kernel32" Alias "RtlMoveMemory" (ByVal ptr As Integer, ByRef struct As MIXERCONTROLDETAILS_UNSIGNED, ByVal cb As Integer)
 
     Private Declare Function GlobalAlloc Lib "Kernel32" (ByVal wFlags As Integer, ByVal dwBytes As Integer) As Integer
     Private Declare Function GlobalLock Lib "Kernel32" (ByVal hMem As Integer) As Integer
@@ -284,11 +287,11 @@ Module modMixer
         Dim dwControlType As Integer   ' MIXERCONTROL_CONTROLTYPE_xxx
         Dim fdwControl As Integer   ' MIXERCONTROL_CONTROLF_xxx
         Dim cMultipleItems As Integer   ' if MIXERCONTROL_CONTROLF_MULTIPLE set
-        <VBFixedArray(MIXER_SHORT_NAME_CHARS)> Dim szShortName() As Byte     ' short name of control
-        <VBFixedArray(MIXER_LONG_NAME_CHARS)> Dim szName() As Byte
+        <VBFixedArray(MIXER_SHORT_NAME_CHARS - 1), MarshalAs(UnmanagedType.ByValArray, SizeConst:=MIXER_SHORT_NAME_CHARS)> Dim szShortName() As Byte     ' short name of control
+        <VBFixedArray(MIXER_LONG_NAME_CHARS - 1), MarshalAs(UnmanagedType.ByValArray, SizeConst:=MIXER_LONG_NAME_CHARS)> Dim szName() As Byte
         Dim lMinimum As Integer  ' Minimum value
         Dim lMaximum As Integer   ' Maximum value
-        <VBFixedArray(10)> Dim RESERVED() As Integer
+        <VBFixedArray(9), MarshalAs(UnmanagedType.ByValArray, SizeConst:=10)> Dim RESERVED() As Integer
 
         Public Sub Initialize()
             ReDim szShortName(MIXER_SHORT_NAME_CHARS)
