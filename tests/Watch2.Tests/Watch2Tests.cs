@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.ComponentModel;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -54,7 +55,15 @@ namespace Watch2.Tests
 
         public void Dispose()
         {
-            if (w != null) typeof(W).GetField("loop", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, false);
+            if (w != null)
+            {
+                // The poll's tray changes run on its own thread here (the form has no window): the next
+                // test starts only after the poll has ended (its end is posted to this thread), so no two
+                // threads change tray windows at once.
+                typeof(W).GetField("loop", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, false);
+                var poll = (BackgroundWorker)Get(w, "backgroundWorker1");
+                Until(() => { typeof(W).GetField("refresh", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, true); Application.DoEvents(); return !poll.IsBusy; }, 10000);
+            }
             w?.Dispose();
             ShareOn(true);
             File.Delete(Dir + "Properties.ecf");
