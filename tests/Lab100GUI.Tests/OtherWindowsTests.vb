@@ -424,6 +424,29 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub ChatSessionBoxChecksAndUnchecksThePcStudentsOfThatSession()
+        MainWindow()
+        RecordSession()
+        For Each s As clsStudent In GROUP.cGroupMembers
+            s.IsPCStudent = True
+        Next s
+        Dim chat As New frmMessages
+        Try
+            ' the teacher opens the chat's "to" menu and unchecks session 1, then checks it again
+            Run(chat, "picToCombo_Click", chat.picToCombo, EventArgs.Empty)
+            chat.ToMenu.SetCheck(2, False)
+            Run(chat, "ToMenu_CheckBocClick", 2, "Session 1", "")
+            Assert.False(chat.checkList(4) Or chat.checkList(5))
+            chat.ToMenu.SetCheck(2, True)
+            Run(chat, "ToMenu_CheckBocClick", 2, "Session 1", "")
+            Assert.True(chat.checkList(4) And chat.checkList(5))
+        Finally
+            chat.ToMenu.Hide()
+            chat.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DemoModeCountsTheRecordersAndLightsTheLcdSymbols()
         Dim ses As clsSession = RecordSession()
         ses.ActivityType = 2004
