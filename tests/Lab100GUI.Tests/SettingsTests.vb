@@ -96,4 +96,27 @@ Public Class SettingsTests
         Assert.Equal("127.0.0.1", UI.sPodcastServerAddress)
     End Sub
 
+    <Fact>
+    Public Sub PropertiesPodcastFolderAddedAndDeletedAgainIsNotStored()
+        ' no podcast folders stored yet
+        UI.sPodcastDirs1 = "" : UI.sPodcastDirs2 = "" : UI.sPodcastDirs3 = "" : UI.sPodcastDirs4 = ""
+        UI.sPodcastDirs5 = "" : UI.sPodcastDirs6 = "" : UI.sPodcastDirs7 = "" : UI.sPodcastDirs8 = ""
+        Dim f As New frmProperties
+        f.Show()
+        f.optPodcastFeatureEnabled.Checked = True
+        Answer(Of frmInputBoxMultiline)(Sub(box)
+                                            box.StrValue = "Ann" : box.StrValue2 = "Lee" : box.StrValue3 = "lessons"
+                                            Press(box.ucPicBtnOK)
+                                        End Sub, Sub() Press(f.ucBtnPodcastRDAdd))
+        Assert.Equal(1, f.lstRD.Items.Count)
+        f.lstRD.SelectedIndex = 0
+        Press(f.ucBtnPodcastRDDelete)
+        Press(f.ucBtnOK)
+        f.Close()
+
+        UI.sPodcastDirs1 = Nothing
+        GetRegistryEntries()
+        Assert.Equal("", UI.sPodcastDirs1)
+    End Sub
+
 End Class
