@@ -163,6 +163,24 @@ Public Class SourceRecorderTests
         MethodTests.Run(f, "ucPicBtnOK_Click", f.ucPicBtnOK, EventArgs.Empty)
     End Sub
 
+    <Fact>
+    Public Sub OpenFileInTheRecorderSavesNoBookmarkOfTheFileBefore()
+        Dim t As frmTMethod = MethodTests.Method("11000")
+        Dim s As Integer = t.SessionID
+        ChooseSource(t, "Media unit", Lesson())
+        Dim f As frmSourceControls = Recorder(t)
+        Try
+            ' bookmark 3 is set on the first file, then the second file is opened and saved
+            MethodTests.Run(Main, "WndProc", Message.Create(IntPtr.Zero, 32774, New IntPtr(3 * 256 + s), New IntPtr(420)))
+            Dim other As String = Lesson()
+            Answering(other, Sub() MethodTests.Run(f, "ucPicBtnOpenFile_Click", f.ucPicBtnOpenFile, EventArgs.Empty))
+            Answering(Nothing, Sub() MethodTests.Run(f, "ucPicBtnSave_Click", f.ucPicBtnSave, EventArgs.Empty))
+            Assert.Contains("BID3=99999", IO.File.ReadAllLines(other.Substring(0, other.Length - 4) & ".BKM"))
+        Finally
+            MethodTests.Run(f, "ucPicBtnOK_Click", f.ucPicBtnOK, EventArgs.Empty)
+        End Try
+    End Sub
+
     ' The CD source is offered only where IO.DriveInfo finds a CD-ROM drive, which this machine has
     ' not: the player is made as SetAudioSource's CD branch makes it and shows it, on a disc of the
     ' winmm MCI stand-in, two tracks of 2:05 and 1:01 (100 bytes a second).
