@@ -181,6 +181,18 @@ Public Class SourceRecorderTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ABookmarkFileShorterThanTenEntriesGivesTheBookmarksItHolds()
+        Dim t As frmTMethod = MethodTests.Method("11000")
+        Dim s As Integer = t.SessionID
+        Dim wav As String = Lesson()
+        IO.File.WriteAllLines(wav.Substring(0, wav.Length - 4) & ".BKM", {"[bookmarks]", "BID0=5", "BID1=12"})
+        ChooseSource(t, "Media unit", wav)
+        Dim c As String = MethodTests.Calls()
+        Assert.Contains("smStoreBookmark(" & s & ", 0, 50)", c)
+        Assert.Contains("smStoreBookmark(" & s & ", 1, 120)", c)
+    End Sub
+
     ' The CD source is offered only where IO.DriveInfo finds a CD-ROM drive, which this machine has
     ' not: the player is made as SetAudioSource's CD branch makes it and shows it, on a disc of the
     ' winmm MCI stand-in, two tracks of 2:05 and 1:01 (100 bytes a second).
