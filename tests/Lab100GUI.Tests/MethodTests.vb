@@ -214,4 +214,42 @@ Public Class MethodTests : Implements IDisposable
         Assert.Contains("smGroupSessionMembers(" & t.SessionID & ")", Calls())
     End Sub
 
+    ' Runs the job on this thread; one that has not ended after 20 s is cut off and fails the test.
+    Private Shared Sub Ends(ByVal job As Action)
+        Dim runner As Threading.Thread = Threading.Thread.CurrentThread
+        Dim hung As Boolean
+        Using watch As New Threading.Timer(Sub()
+                                                hung = True
+                                                runner.Abort()
+                                            End Sub, Nothing, 20000, Threading.Timeout.Infinite)
+            Try
+                job()
+            Catch ex As Exception When hung
+                Threading.Thread.ResetAbort()
+            End Try
+        End Using
+        Assert.False(hung, "the job did not end")
+    End Sub
+
+    <Fact>
+    Public Sub GroupingEndsWhenTheGroupSizeBoxReadsZero()
+        Dim t As frmTMethod = Method("11004")
+        Assert.Equal(2004, UI.ActiveSession.ActivityType)
+        ' The box reads 0 once the session's last member has left it.
+        Dim size As String = t.txtGroupSize.Text
+        t.txtGroupSize.Text = "0"
+        Try
+            Ends(Sub() Run(t, "ucBtnRandom_Click", t.ucBtnRandom, EventArgs.Empty))
+            Assert.Contains("smGroupSessionMembers(" & t.SessionID & ")", Calls())
+            ' A seat taken out of the session and back: the others are grouped again each time.
+            Run(t, "ucBtnSelectStudents_Click", t.ucBtnSelectStudents, EventArgs.Empty)
+            Ends(Sub() Run(Main, "picStudent_MouseDown", Main.picStudent(1), Down()))
+            Ends(Sub() Run(Main, "picStudent_MouseDown", Main.picStudent(1), Down()))
+            Run(t, "ucBtnSelectStudents_Click", t.ucBtnSelectStudents, EventArgs.Empty)
+            Assert.Equal(t.SessionID, GROUP.cGroupMembers("1").lSessionID)
+        Finally
+            t.txtGroupSize.Text = size
+        End Try
+    End Sub
+
 End Class
