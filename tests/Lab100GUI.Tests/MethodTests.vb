@@ -252,4 +252,20 @@ Public Class MethodTests : Implements IDisposable
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RemoveFromGroupTakesAStudentOutOfAPairWhosePartnerIsAbsent()
+        Method("11007")
+        Dim a As clsStudent = GROUP.cGroupMembers("0"), b As clsStudent = GROUP.cGroupMembers("1")
+        Assert.Equal(a.lPairID, b.lPairID)
+        b.Present = False
+        Try
+            UI.lLastClickedStudent = 0
+            Main.mnuRemoveFromGroup_Click()
+            Assert.Equal(99, a.lPairID)
+            Assert.Contains("smRemoveFromGroup(0)", Calls())
+        Finally
+            b.Present = True
+        End Try
+    End Sub
+
 End Class
