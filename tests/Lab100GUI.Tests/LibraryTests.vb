@@ -153,6 +153,14 @@ Public Class LibraryTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub AnAnsiListFromAnotherEditorIsReadAsItsText()
+        ' The program writes its lists in Unicode with a byte order mark; an editor may write ANSI.
+        Dim aod As String = IO.Path.Combine(IO.Path.GetTempPath(), "LibraryTests_" & Guid.NewGuid().ToString("N") & ".aod")
+        IO.File.WriteAllText(aod, "MSU\Intro" & vbCrLf & "Radio" & vbCrLf, Text.Encoding.ASCII)
+        Assert.Equal("MSU\Intro" & vbCrLf & "Radio" & vbCrLf, ReadStringFromFile(aod))
+    End Sub
+
+    <Fact>
     Public Sub InterpretingMakesTheBoothsSeatsInterpretersAndUncheckedObservers()
         ' Behind an STS licence, as modLicense.AddLicenseInfo counts it.
         bSTSMode = True : nMaxClientsSTS = 3
