@@ -343,6 +343,24 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub ASeatingPlanNameWithACommaComesBackWholeWithItsAbsence()
+        Dim main As frmDigiLab = MainWindow()
+        Dim plan As String = IO.Path.Combine(Folder, "Commas.CLF")
+        Dim st As clsStudent = CType(GROUP.cGroupMembers(2), clsStudent)
+        st.sStudentName = "Smith, Ann"
+        st.Absent = True
+        Try
+            Assert.True(SaveNewSeatingPlanFile(plan))
+            main.UpdateStudentNames(plan, False)
+            Assert.Equal("Smith, Ann", st.sStudentName)
+            Assert.True(st.Absent)
+        Finally
+            ' back to the default names (the seating plan menu's first item), everyone present
+            main.UpdateStudentNames(TRANSLATION.text(10504, ""), True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GradeScalesAddedAndRemovedInMySettingsAreKept()
         RecordSession()
         Dim f As New frmSettings
