@@ -307,6 +307,34 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub StudentLoginSwitchedOffInTheAttendanceWindowIsStored()
+        ' student login on, with the class's seating plan, when the window opens
+        Dim main As frmDigiLab = MainWindow()
+        Environment.SetEnvironmentVariable("LAB100_COMMON_DOCS", Folder)
+        UI.sSeatingPlanFolderRoot = IO.Path.Combine(Folder, "plans")
+        IO.Directory.CreateDirectory(UI.sSeatingPlanFolderRoot)
+        IO.File.WriteAllText(IO.Path.Combine(UI.sSeatingPlanFolderRoot, "Class A.CLF"), "[SEATING_PLAN]" & vbCrLf & "Student1=Ann,1" & vbCrLf, Text.Encoding.Unicode)
+        UI.sSeatingPlanFolder = ""
+        UI.sTeacherName = "Class A"
+        UI.bStudentLogin = True
+        UI.bStudentLoginShowInAttendance = True
+        nMaxMSU = 1
+        Run(main, "picAttendance_MouseDown", main.picAttendance, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+        Try
+            Application.OpenForms.OfType(Of frmAttendance)().Single().optLoginOff.Checked = True
+            Assert.False(UI.bStudentLogin)
+            UI.bStudentLogin = True
+            GetRegistryEntries()
+            Assert.False(UI.bStudentLogin)
+        Finally
+            Run(main, "picAttendance_MouseDown", main.picAttendance, New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+            nMaxMSU = 0
+            UI.bStudentLogin = False
+            main.UpdateStudentNames(TRANSLATION.text(10504, ""), True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ANameEmptiedInTheNameBoxAndTypedAnewIsKept()
         Dim main As frmDigiLab = MainWindow()
         UI.lLastClickedStudent = 0 ' the seat clicked in name mode
