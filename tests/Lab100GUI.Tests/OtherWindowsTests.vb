@@ -611,4 +611,26 @@ Public Class OtherWindowsTests : Implements IDisposable
         Application.OpenForms.OfType(Of frmSystemInfo)().Single().Close()
     End Sub
 
+    <Fact>
+    Public Sub ALoginPasswordBoxClosedWithoutAButtonLetsNobodyIn()
+        ' Ann's password is asked twice in one login window: typed right, then the box is closed.
+        Dim f As New frmLogin
+        Dim saved As TEACHER_TYPE = Teacher
+        Teacher = New TEACHER_TYPE With {.name = "Ann", .pwd = "ann", .Role = TEACHER_ROLE.OTHER}
+        Dim inputPwd As MethodInfo = GetType(frmLogin).GetMethod("inputPwd", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim ok As Boolean
+        Try
+            Answer(Of frmInputBox)(Sub(b)
+                                       b.txtInput.Text = "ann"
+                                       Press(b.ucPicBtnOK)
+                                   End Sub, Sub() ok = CBool(inputPwd.Invoke(f, {False})))
+            Assert.True(ok)
+            Answer(Of frmInputBox)(Sub(b) b.Close(), Sub() ok = CBool(inputPwd.Invoke(f, {False})))
+            Assert.False(ok)
+        Finally
+            Teacher = saved
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
