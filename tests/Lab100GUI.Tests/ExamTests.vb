@@ -322,6 +322,24 @@ Public Class ExamTests : Implements IDisposable
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ADefaultSessionSavedWithoutStudentsOpensAndLeavesTheClassroomUsable()
+        ' What is stored when the program ends with no session open: the lone delimiter.
+        Dim home As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder("home"))
+        Try
+            Dim t As frmTMethod = MethodTests.Method("11015")
+            MethodTests.Answering(Sub() Run(t, "ucBtnExitSession_Click", t.ucBtnExitSession, EventArgs.Empty))
+            MethodTests.Session = Nothing
+            Main.SaveDefaultSession()
+            MethodTests.Answering(Sub() Run(Main, "timerCUAnswerDelay_Tick", Main, EventArgs.Empty))
+            MethodTests.Session = UI.ActiveMethodForm
+            Assert.True(Main.Enabled)
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", home)
+        End Try
+    End Sub
+
     Private Shared ReadOnly Property Main As frmDigiLab
         Get
             Return MethodTests.Main
