@@ -196,7 +196,7 @@ Public Class SourceRecorderTests
     ' The CD source is offered only where IO.DriveInfo finds a CD-ROM drive, which this machine has
     ' not: the player is made as SetAudioSource's CD branch makes it and shows it, on a disc of the
     ' winmm MCI stand-in, two tracks of 2:05 and 1:01 (100 bytes a second).
-    Private Shared Function Player() As frmCDPlayer
+    Private Shared Function Player(Optional ByVal cd As frmCDPlayer = Nothing) As frmCDPlayer
         Dim disc As String = IO.Path.Combine(Folder, "disc")
         IO.Directory.CreateDirectory(disc)
         For Each track In {New With {.Name = "01.wav", .Seconds = 125}, New With {.Name = "02.wav", .Seconds = 61}}
@@ -205,7 +205,7 @@ Public Class SourceRecorderTests
             IO.File.WriteAllBytes(IO.Path.Combine(disc, track.Name), wav)
         Next
         Environment.SetEnvironmentVariable("LAB100_CD_DISC", disc)
-        Dim cd As New frmCDPlayer
+        If cd Is Nothing Then cd = New frmCDPlayer
         cd.StartCD()
         cd.Show()
         Return cd
@@ -237,6 +237,20 @@ Public Class SourceRecorderTests
             Assert.Equal(frmCDPlayer.CD_STATUS.PLAYING, cd.CDplayerState)
             cd.CDStop()
             Assert.Equal({"STOPPED", "2/2", ""}, {cd.CDplayerState.ToString(), cd.Text1.Text, cd.lblPositionText.Text})
+        Finally
+            Eject(cd)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ADiscPutInAfterThePlayerStartedOnAnEmptyDriveIsRead()
+        Environment.SetEnvironmentVariable("LAB100_CD_DISC", Nothing)
+        Dim cd As New frmCDPlayer
+        cd.StartCD()
+        ' the disc goes in; the player tries again, as its timer does
+        Player(cd)
+        Try
+            Assert.Equal({"1/2", "02:05"}, {cd.Text1.Text, cd.Text2.Text})
         Finally
             Eject(cd)
         End Try
