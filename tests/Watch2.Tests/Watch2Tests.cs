@@ -62,7 +62,8 @@ namespace Watch2.Tests
                 // threads change tray windows at once.
                 typeof(W).GetField("loop", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, false);
                 var poll = (BackgroundWorker)Get(w, "backgroundWorker1");
-                Until(() => { typeof(W).GetField("refresh", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(w, true); Application.DoEvents(); return !poll.IsBusy; }, 10000);
+                var refresh = typeof(W).GetField("refresh", BindingFlags.NonPublic | BindingFlags.Instance);
+                Until(() => { refresh.SetValue(w, true); Application.DoEvents(); return !poll.IsBusy; }, 10000);
             }
             w?.Dispose();
             ShareOn(true);
