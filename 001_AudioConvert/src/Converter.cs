@@ -357,10 +357,19 @@ namespace AudioConvert
                     File.Delete(IntermediateFile);
                 }
 
-                // Completion is reported only after the output file exists on disk.
-                while ( !File.Exists(fileTo))
+                // Completion is reported only after the output file exists on disk; an encoder
+                // that has ended without writing it is reported as error 4.
+                while ( !File.Exists(fileTo) && encoder.Working)
                 {
                     Thread.Sleep(10);
+                }
+                if (!File.Exists(fileTo))
+                {
+                    if (m_audioconvertmessage != null)
+                    {
+                        m_audioconvertmessage.Invoke(4, 1);
+                    }
+                    return;
                 }
             }
             else

@@ -242,5 +242,14 @@ namespace AudioConvert.Tests
             Assert.Equal(new[] { 4, 1 }, messages.Last());
             Assert.DoesNotContain(messages, m => m[0] == 1);
         }
+
+        [Fact]
+        public void FailedMp3EncodingSendsMessage4()
+        {
+            var t = System.Threading.Tasks.Task.Run(() => Converter.Convert(Sine("a.wav", 32000, 1, 1), F("missing/a.mp3"), false, true, 64));
+            Assert.True(t.Wait(30000));
+            Assert.Equal(new[] { 4, 1 }, messages.Last());
+            Assert.DoesNotContain(messages, m => m[0] == 1);
+        }
     }
 }
