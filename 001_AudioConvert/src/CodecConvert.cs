@@ -438,9 +438,8 @@ namespace AudioConvert
 
         /// <summary>
         /// Message 2 with 100 switches the host to a percent scale. The format checks are
-        /// independent ifs, so an unmatched pair still reports completion. Any exception is
-        /// swallowed and the same 100 and 1 messages are sent, so callbacks cannot tell failure
-        /// from success.
+        /// independent ifs, so an unmatched pair still reports completion. Any exception ends
+        /// with 100 and error message 4 (param 1) in place of 1.
         /// </summary>
         private void doConversion()
         {
@@ -507,6 +506,8 @@ namespace AudioConvert
                     }
                     catch
                     {
+                        File.Delete(wavefirst);
+                        throw;
                     }
                     File.Delete(wavefirst);
                 }
@@ -534,7 +535,7 @@ namespace AudioConvert
                 }
                 if (m_audioconvertmessage != null)
                 {
-                    m_audioconvertmessage.Invoke(1, 0);
+                    m_audioconvertmessage.Invoke(4, 1);
                 }
 
                 has_ended = true;

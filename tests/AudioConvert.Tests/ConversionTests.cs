@@ -244,6 +244,15 @@ namespace AudioConvert.Tests
         }
 
         [Fact]
+        public void FailedCodecConversionSendsMessage4()
+        {
+            CodecConvert c = CodecConvert.Convert(F("missing.wav"), F("b.wav"), true);
+            Assert.True(c.HasEnded());
+            Assert.Equal(new[] { 4, 1 }, messages.Last());
+            Assert.DoesNotContain(messages, m => m[0] == 1);
+        }
+
+        [Fact]
         public void FailedMp3EncodingSendsMessage4()
         {
             var t = System.Threading.Tasks.Task.Run(() => Converter.Convert(Sine("a.wav", 32000, 1, 1), F("missing/a.mp3"), false, true, 64));
