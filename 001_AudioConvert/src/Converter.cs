@@ -12,7 +12,7 @@ namespace AudioConvert
     /// <summary>
     /// Progress callback codes as used here: 2 announces the total (bytes, or 100 for a percent
     /// scale), 3 reports the position reached on that scale, 1 signals completion, and 4 with 1 is
-    /// sent when both copy attempts in FileCopy fail.
+    /// sent on failure (both copy attempts in FileCopy fail, the source or the MP3 output is missing).
     /// </summary>
     public delegate void AudioConverterMessage(int msg, int param);
 
@@ -128,13 +128,16 @@ namespace AudioConvert
         }
 
         /// <summary>
-        /// If the source is missing this returns without any callback, so the host never receives
-        /// message 1.
+        /// If the source is missing this sends error message 4 and returns.
         /// </summary>
         private void doConversion()
         {
             if (!File.Exists(FileFrom))
             {
+                if (m_audioconvertmessage != null)
+                {
+                    m_audioconvertmessage.Invoke(4, 1);
+                }
                 return;
             }
 

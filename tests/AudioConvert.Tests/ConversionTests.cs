@@ -244,6 +244,13 @@ namespace AudioConvert.Tests
         }
 
         [Fact]
+        public void MissingSourceSendsMessage4()
+        {
+            Converter.Convert(F("missing.wav"), F("b.mp3"), true, true, 64);
+            Assert.Equal(new[] { new[] { 4, 1 } }, messages);
+        }
+
+        [Fact]
         public void FailedCodecConversionSendsMessage4()
         {
             CodecConvert c = CodecConvert.Convert(F("missing.wav"), F("b.wav"), true);
