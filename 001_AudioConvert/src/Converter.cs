@@ -244,6 +244,7 @@ namespace AudioConvert
                 }
                 NAudio.WindowsMediaFormat.WM.ProfileManager.LoadProfileByID(ref profileNow, out profile);
                 NAudio.WindowsMediaFormat.WmaWriter WMAwriter = new NAudio.WindowsMediaFormat.WmaWriter(new FileStream(fileTo, FileMode.Create), new WaveFormat(32000, 1), profile);
+                MediaFoundationResampler resampler = new MediaFoundationResampler(waveStream, new WaveFormat(32000, 16, 1));
                 using (WMAwriter)
                 {
                     // About 20 reads per file, rounded up to an even count so each chunk holds
@@ -260,11 +261,11 @@ namespace AudioConvert
 
                     byteArray = new byte[bytesToRead];
 
-                    bytesread = waveStream.Read(byteArray, 0, bytesToRead);
+                    bytesread = resampler.Read(byteArray, 0, bytesToRead);
                     while (bytesread > 0)
                     {
                         WMAwriter.Write(byteArray, 0, bytesread);
-                        bytesread = waveStream.Read(byteArray, 0, bytesToRead);
+                        bytesread = resampler.Read(byteArray, 0, bytesToRead);
                     }
                 }
             }

@@ -139,6 +139,13 @@ namespace AudioConvert.Tests
         }
 
         [Fact]
+        public void StereoCdWavEncodesToWma()
+        {
+            Converter.Convert(Sine("cd.wav", 44100, 2, 2), F("a.wma"), true, true, 64);
+            AssertTone(F("a.wma"), 2);
+        }
+
+        [Fact]
         public void WmaDecodesToMsuWav()
         {
             Run("ffmpeg", "-nostdin -v error -f lavfi -i sine=f=440:r=44100:d=2 -ac 2 -c:a wmav2 -b:a 128k \"" + F("in.wma") + "\"");
