@@ -294,7 +294,7 @@ Module modFileIO
             DeleteProgramSources(sFileNamePath)
         Else
             CreateUnicodeTextFile(sFileNamePath)
-            'allow full access rights to file to everyone
+            'allow everyone to read the file
             SetFileFullAccess(sFileNamePath)
         End If
 
@@ -1096,7 +1096,7 @@ Module modFileIO
 
         If Not fsoFileSystem.FileExists(sFileName) Then
             CreateUnicodeTextFile(sFileName)
-            'allow full access rights to file to everyone
+            'allow everyone to read the file
             SetFileFullAccess(sFileName)
         End If
 
@@ -1119,7 +1119,7 @@ Module modFileIO
 
         If Not fsoFileSystem.FileExists(sFileName) Then
             CreateUnicodeTextFile(sFileName)
-            'allow full access rights to file to everyone
+            'allow everyone to read the file
             SetFileFullAccess(sFileName)
         End If
 
@@ -1152,7 +1152,7 @@ Module modFileIO
 
         If Not fsoFileSystem.FileExists(sFileName) Then
             CreateUnicodeTextFile(sFileName)
-            'allow full access rights to file to everyone
+            'allow everyone to read the file
             SetFileFullAccess(sFileName)
         End If
 
@@ -1253,7 +1253,7 @@ Module modFileIO
         If MSU.Exists Or MSU.IpAddress <> "" Or bSpecialSave Then
             If Not System.IO.File.Exists(sFileName) Then
                 CreateUnicodeTextFile(sFileName)
-                'allow full access rights to file to everyone
+                'allow everyone to read the file
                 SetFileFullAccess(sFileName)
             End If
 
@@ -1648,14 +1648,14 @@ Module modFileIO
     End Sub
     Private Sub SetFileFullAccess(ByVal filename As String)
 
-        'grant full control of the file to everyone
+        'let everyone read the file (only Config, run as administrator, writes it)
         Try
             Dim fileSecurity As New FileSecurity()
-            ' True blocks inheritance, and False discards the inherited rules instead of copying
-            ' them, so the file's list holds only the Everyone full-control rule added below. Any
-            ' failure is ignored and the permissions stay as they were.
-            fileSecurity.SetAccessRuleProtection(True, False)
-            fileSecurity.AddAccessRule(New FileSystemAccessRule(New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing), FileSystemRights.FullControl, AccessControlType.Allow))
+            ' The file keeps the rules it inherits from its folder and gains an Everyone read rule,
+            ' for 003 and Watch2, which read it. Any failure is ignored and the permissions stay as
+            ' they were.
+            fileSecurity.SetAccessRuleProtection(False, True)
+            fileSecurity.AddAccessRule(New FileSystemAccessRule(New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing), FileSystemRights.Read, AccessControlType.Allow))
             System.IO.File.SetAccessControl(filename, fileSecurity)
         Catch ex As Exception
 
@@ -1740,7 +1740,7 @@ Module modFileIO
 
         If Not fsoFileSystem.FileExists(sFileName) Then
             CreateUnicodeTextFile(sFileName)
-            'allow full access rights to file to everyone
+            'allow everyone to read the file
             SetFileFullAccess(sFileName)
         End If
         '~~~~~~~~~~~~~~~~~~save data to file~~~~~~~~~~~~~~~~
