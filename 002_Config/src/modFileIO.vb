@@ -1771,9 +1771,10 @@ Module modFileIO
     End Function
 
     ''' <summary>
-    ''' A file without a byte order mark keeps the given ASCII instance as CurrentEncoding, so the
-    ''' Is test matches and the file is rewritten as UTF-16; this includes UTF-8 text without a
-    ''' mark. Files whose mark names another encoding are left alone.
+    ''' A file without a byte order mark keeps the given system code page (Encoding.Default, which
+    ''' the ANSI profile calls wrote it in and 003 reads it in) as CurrentEncoding, so the Is test
+    ''' matches and the file is rewritten as UTF-16. Files whose mark names another encoding are
+    ''' left alone.
     ''' </summary>
     Public Sub TestAndConvertAsciitoUnicode(ByVal filename As String)
 
@@ -1785,7 +1786,7 @@ Module modFileIO
         Try
 
             'create input stream, detecting the encoding
-            InStream = New System.IO.StreamReader(filename, System.Text.Encoding.ASCII, True)
+            InStream = New System.IO.StreamReader(filename, System.Text.Encoding.Default, True)
 
             ' must read avalilable data to define encoding
             ' Peek does that but doesn't move the pointer to the
@@ -1793,12 +1794,11 @@ Module modFileIO
             InStream.Peek()
 
             'test encoding
-            If InStream.CurrentEncoding Is System.Text.Encoding.ASCII Then
+            If InStream.CurrentEncoding Is System.Text.Encoding.Default Then
 
-                'if file is ASCII encoded then convert to Unicode:
+                'if file is ANSI encoded then convert to Unicode:
                 'read all stream content
                 Dim strContent As String
-                ' Read as ASCII, bytes above 127 come back as '?' and are written that way.
                 strContent = InStream.ReadToEnd()
 
                 'close input stream

@@ -246,4 +246,14 @@ Public Class ConfigJobsTests
         Run(m, "lblMenuItem_Click", m.lblMenuItem(1), EventArgs.Empty)
         Assert.Equal("UserGuide", sKey)
     End Sub
+
+    <Fact>
+    Public Sub LegacyConfigFileKeepsItsAccentedClassroomName()
+        ' Written without a byte order mark in the system code page, as the ANSI profile calls did.
+        IO.File.WriteAllBytes(CONFIG_FILE_FULL_PATHNAME, Text.Encoding.Default.GetBytes("[Application]" & vbCrLf & "ClassroomName=Salle " & ChrW(233) & vbCrLf))
+        TestAndConvertAsciitoUnicode(CONFIG_FILE_FULL_PATHNAME)
+        CLASSROOMNAME = ""
+        GetAppInfo(CONFIG_FILE_FULL_PATHNAME)
+        Assert.Equal("Salle " & ChrW(233), CLASSROOMNAME)
+    End Sub
 End Class
