@@ -1063,10 +1063,9 @@ Module modFileIO
         Dim cProfile As New clsPrivateProfile
         Dim sStr As String
 
-        ' An empty or non-numeric value makes CShort throw, and nothing here catches it;
-        ' GetScreenSize instead maps empty to 0.
+        ' A missing or empty value gives 0, as 003 reads it.
         sStr = cProfile.GetStringValueFromFile(CONF_SECTION_SCREEN, CONF_KEY_ICONSIZE, sFileName)
-        UI.iIconSize = CShort(sStr)
+        UI.iIconSize = Val(sStr)
 
         Return True
 
@@ -1080,7 +1079,7 @@ Module modFileIO
         Dim sStr As String
 
         sStr = cProfile.GetStringValueFromFile(CONF_SECTION_SCREEN, CONF_KEY_SCREENSIZE, sFileName)
-        If Not sStr.Equals("") Then
+        If Not sStr.Equals("") And Not sStr.Equals(ERRSTRING_VALUENOTFOUND) Then
             UI.iScreenSize = CShort(sStr)
         Else
             UI.iScreenSize = SCREEN_SIZE_1024_768

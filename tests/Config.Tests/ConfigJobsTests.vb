@@ -248,6 +248,16 @@ Public Class ConfigJobsTests
     End Sub
 
     <Fact>
+    Public Sub ConfigFileWithoutScreenKeysLoadsWithSmallIcons()
+        IO.File.WriteAllText(CONFIG_FILE_FULL_PATHNAME, "[MODE]" & vbCrLf & "Mode=0" & vbCrLf, Text.Encoding.Unicode)
+        UI.iScreenSize = 2 : UI.iIconSize = 1
+        GetScreenSize(CONFIG_FILE_FULL_PATHNAME)
+        GetIconSize(CONFIG_FILE_FULL_PATHNAME)
+        Assert.Equal(SCREEN_SIZE_1024_768, UI.iScreenSize)
+        Assert.Equal(0S, UI.iIconSize)
+    End Sub
+
+    <Fact>
     Public Sub LegacyConfigFileKeepsItsAccentedClassroomName()
         ' Written without a byte order mark in the system code page, as the ANSI profile calls did.
         IO.File.WriteAllBytes(CONFIG_FILE_FULL_PATHNAME, Text.Encoding.Default.GetBytes("[Application]" & vbCrLf & "ClassroomName=Salle " & ChrW(233) & vbCrLf))
