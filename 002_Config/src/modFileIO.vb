@@ -1279,10 +1279,12 @@ Module modFileIO
 
                 'Delete Temp folder Files
                 Try
-                    ' Force True also deletes read-only files. Only FileNotFoundException is
-                    ' caught; any other failure goes to the caller and stops the remaining writes.
+                    ' Force True also deletes read-only files. An empty temp folder or an unreachable
+                    ' unit is passed over; any other failure goes to the caller and stops the
+                    ' remaining writes.
                     If MSU.Drive <> "" Then fsoFileSystem.DeleteFile(MSU.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
+                Catch ex As IO.DirectoryNotFoundException
 
                 End Try
 
@@ -1314,6 +1316,7 @@ Module modFileIO
                 Try
                     If MSU2.Drive <> "" Then fsoFileSystem.DeleteFile(MSU2.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
+                Catch ex As IO.DirectoryNotFoundException
 
                 End Try
 
@@ -1342,6 +1345,7 @@ Module modFileIO
                 Try
                     If MSU3.Drive <> "" Then fsoFileSystem.DeleteFile(MSU3.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
+                Catch ex As IO.DirectoryNotFoundException
 
                 End Try
 
@@ -1370,6 +1374,7 @@ Module modFileIO
                 Try
                     If MSU4.Drive <> "" Then fsoFileSystem.DeleteFile(MSU4.Drive & "\temp\*.*", True)
                 Catch ex As IO.FileNotFoundException
+                Catch ex As IO.DirectoryNotFoundException
 
                 End Try
 

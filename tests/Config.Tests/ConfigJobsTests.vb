@@ -266,4 +266,12 @@ Public Class ConfigJobsTests
         GetAppInfo(CONFIG_FILE_FULL_PATHNAME)
         Assert.Equal("Salle " & ChrW(233), CLASSROOMNAME)
     End Sub
+
+    <Fact>
+    Public Sub SaveWithAnUnreachableUnitWritesTheOtherUnits()
+        ' The unit at 127.0.0.9 has no share here, as a unit that is switched off.
+        MSUNew.IpAddress = "127.0.0.9"
+        SaveMSUPath(CONFIG_FILE_FULL_PATHNAME, True)
+        Assert.Contains("[MSU4]", IO.File.ReadAllText(CONFIG_FILE_FULL_PATHNAME))
+    End Sub
 End Class
