@@ -326,7 +326,7 @@ Friend Class frmTestFiles
                 ' checked, and one hit is enough to ask once for the whole batch.
                 If UI.lOperMode <> modMain.MODE_DEMONSTRATION Then
                     If clfile.bSaveTag = True Then
-                        If System.IO.Directory.Exists(clfile.FileCopyTo) Then
+                        If System.IO.File.Exists(clfile.FileCopyTo) Then
                             bFileExists = True
                         End If
                     End If

@@ -114,6 +114,40 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Function
 
     <Fact>
+    Public Sub CollectIntoAFolderHoldingTheTracksAsksBeforeOverwritingThem()
+        RecordSession()
+        MakeWav(MsuDrive & "\03_S.WAV")
+        MakeWav(MsuDrive & "\04_S.WAV")
+        UI.sStudentTracksFolder = IO.Path.Combine(Folder, "weeks")
+        Dim earlier As String = IO.Path.Combine(UI.sStudentTracksFolder, "week1", "Student3.WAV")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(earlier))
+        IO.File.WriteAllText(earlier, "last week")
+        UI.bEnableAutomaticFolderCreation = False
+        UI.iDefaultSaveFormat = clsFile.FILE_TYPE.WAV
+
+        Dim asked As Boolean = False
+        Dim f As New frmCollect With {.lSessionID = 1, .FakeCommand = -1}
+        f.Show()
+        Using d As Timer = OnOpen(Of frmTestFileFolder)(Sub(tff)
+                                                            tff.txtFolderName.Text = "week1"
+                                                            Press(tff.ucPicBtnSave)
+                                                        End Sub),
+              m As Timer = OnOpen(Of frmSimpleMessage)(Sub(sm)
+                                                          asked = True
+                                                          Press(sm.ucPicBtnCancel)
+                                                      End Sub),
+              t As Timer = OnOpen(Of frmTestFiles)(Sub(tf)
+                                                      Press(tf.ucBtnSave)
+                                                      Press(tf.ucBtnClose)
+                                                  End Sub)
+            Press(f.ucBtnCollect)
+        End Using
+        f.Close()
+        Assert.True(asked, "no overwrite question")
+        Assert.Equal("last week", IO.File.ReadAllText(earlier))
+    End Sub
+
+    <Fact>
     Public Sub CollectSavesEachStudentTrackToATimeStampedFolder()
         Dim ses As clsSession = RecordSession()
         MakeWav(MsuDrive & "\03_S.WAV")
