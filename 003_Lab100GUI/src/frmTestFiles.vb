@@ -1178,7 +1178,7 @@ Friend Class frmTestFiles
 					If VB.Left(m_oCurrentSession.ProgSourceName, Len("ProgramSource_STS_DELEGATE_")) = "ProgramSource_STS_DELEGATE_" Then
 						If m_oCurrentSession.bStudentTracksChanged Then
 						Else
-							If UI.bDelegateSaveOneFile Then
+							If UI.bDelegateSaveOneFile And DeviceID = MSU_DEVICE_MASTER Then
                                 saveMasterTrack()
 								' The master track counts as a found file, so this device reports
 								' True even if no member track exists.

@@ -147,6 +147,43 @@ Public Class OtherWindowsTests : Implements IDisposable
         Assert.Equal("last week", IO.File.ReadAllText(earlier))
     End Sub
 
+    ' Delegate one-file mode on two media units: the master track once, then each unit's interpreter track.
+    <Fact>
+    Public Sub DelegateOneFileOnTwoUnitsListsTheMasterTrackOnceAndBothUnitsTracks()
+        Dim ses As clsSession = RecordSession()
+        ses.ActivityType = SPEECH_RECOGNITION_MODE
+        GetType(clsSession).GetField("m_sProgSourceName", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(ses, "ProgramSource_STS_DELEGATE_1")
+        UI.bDelegateSaveOneFile = True
+        UI.iDefaultSaveFormat = clsFile.FILE_TYPE.WAV
+        For Each s As clsStudent In GROUP.cGroupMembers
+            s.STS_Role = clsStudent.STS_TYPE.INTERPRETER
+            s.DeviceID = s.lStudentID - 3
+        Next s
+        Dim msu2Drive As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "msu2")).FullName
+        MakeWav(MsuDrive & "\03_S.WAV")
+        MakeWav(msu2Drive & "\04_S.WAV")
+        Dim keep() As Object = {MSU2.Exists, MSU2.Drive}
+        MSU2.Exists = True : MSU2.Drive = msu2Drive
+        Dim rows() As String = Nothing
+        Try
+            Using t As Timer = OnOpen(Of frmTestFiles)(Sub(tf)
+                                                           rows = tf.lstFiles.Items.Cast(Of String)().ToArray()
+                                                           Press(tf.ucBtnClose)
+                                                       End Sub)
+                Dim w As New frmTestFiles
+                w.LoadWindow()
+                w.Close()
+            End Using
+        Finally
+            MSU2.Exists = CBool(keep(0)) : MSU2.Drive = CStr(keep(1))
+        End Try
+        Assert.Equal(3, rows.Length)
+        Assert.StartsWith("delegates", rows(0))
+        Assert.StartsWith("Student3", rows(1))
+        Assert.StartsWith("Student4", rows(2))
+        Assert.Equal(3, UI.cFiles.Count)
+    End Sub
+
     <Fact>
     Public Sub CollectSavesEachStudentTrackToATimeStampedFolder()
         Dim ses As clsSession = RecordSession()
