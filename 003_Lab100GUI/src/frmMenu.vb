@@ -524,10 +524,9 @@ KeyExistsInCollectionExit:
         Dim l_selectedIndex As Integer
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.None Then
-            ' Converts the mouse Y into a 1-based row. CInt rounds to the nearest value rather
-            ' than truncating. With row height 24 and y = 32, (32 - 8) / 24 = 1.0 gives row 2,
-            ' while y = 21 gives 0.54, which rounds to 1 and so row 2.
-            l_selectedIndex = CInt((y - TOP_AREA_HEIGHT) / imgTxMenuHilit.Height) + 1
+            ' Converts the mouse Y into a 1-based row. With row height 24, y = 31 gives
+            ' (31 - 8) \ 24 = 0 and so row 1, and y = 32 gives row 2.
+            l_selectedIndex = (y - TOP_AREA_HEIGHT) \ imgTxMenuHilit.Height + 1
             ' The strip above the first row maps to 0, meaning no row is highlighted.
             If y < TOP_AREA_HEIGHT Then l_selectedIndex = 0
             ' Below the last row the index is clamped to the last item.

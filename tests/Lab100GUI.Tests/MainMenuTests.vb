@@ -247,4 +247,19 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+
+    <Fact>
+    Public Sub TheLowerHalfOfAMenuRowHighlightsThatRow()
+        nMaxMSU = 1
+        Run(Main, "imgMainMenuPic_MouseDown", Main.imgMainMenuPic, MethodTests.Down())
+        Dim m As frmMenu = Main.fMenu
+        Try
+            ' the pointer 2 pixels above the first row's lower edge (the rows start 8 pixels down)
+            Run(m, "frmMenu_MouseMove", m, New MouseEventArgs(MouseButtons.None, 0, 150, 8 + m.imgTxMenuHilit.Height - 2, 0))
+            Assert.Equal(m.lblMenuItem(1).Top, m.imgMenuItemBack.Top)
+        Finally
+            m.frmMenu_Deactivate(Nothing, EventArgs.Empty)
+        End Try
+    End Sub
+
 End Class
