@@ -573,7 +573,7 @@ KeyExistsInCollectionExit:
     End Function
 
     Public Function GetKey(ByVal index As Integer) As String
-        GetKey = MenuItems.Item(index)
+        GetKey = MenuItems.Item(index).sIdentifier
     End Function
     Private Sub chkboxMenuItem_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkboxMenuItem.Click
         Dim lIndex As Short = chkboxMenuItem.GetIndex(eventSender)

@@ -262,4 +262,12 @@ Public Class MainMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AMenuGivesTheKeyOfTheItemAtAPosition()
+        Using m As New frmMenu
+            m.AddMenuItem("Settings", "settingsKey")
+            Assert.Equal("settingsKey", m.GetKey(1))
+        End Using
+    End Sub
+
 End Class
