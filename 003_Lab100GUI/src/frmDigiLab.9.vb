@@ -59,10 +59,10 @@ Partial Friend Class frmDigiLab
 						End If
 					Next oStud2
 					
-					' The count includes the clicked student, so the menu item is enabled only
-					' when exactly three connected, present students share this pair ID and the
-					' session state is 0; any other count disables it.
-					If lCount = 3 And oSession.SessionState = 0 Then
+					' The count includes the clicked student, so the menu item is enabled when
+					' at least one other connected, present student shares this pair ID and the
+					' session state is 0.
+					If lCount > 1 And oSession.SessionState = 0 Then
 						mnuRemoveFromGroup.Enabled = True
 					Else
 						mnuRemoveFromGroup.Enabled = False
