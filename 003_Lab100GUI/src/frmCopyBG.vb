@@ -165,6 +165,7 @@ Friend Class frmCopyBG
     End Sub
 
     Public Sub createFiles()
+        On Error Resume Next
         Err.Clear()
         Dim i As Integer
         Dim tempFile As Scripting.File
@@ -212,6 +213,7 @@ Friend Class frmCopyBG
                 End If
                 If m_bAborted Then Exit Sub
                 i -= 1
+                Err.Clear()
             End If
 
             Application.DoEvents()
@@ -512,6 +514,7 @@ NEXT_STUDENT:
     End Function
 
     Private Sub updateFiles()
+        On Error Resume Next
         Err.Clear()
         Dim i, j As Integer
         Dim bytesToCopy As Integer

@@ -311,6 +311,31 @@ Public Class OtherWindowsTests : Implements IDisposable
         End Try
     End Sub
 
+    ' A copier of one track, from src to the 48-byte-headed WAV dst, as StartSaving and createFiles leave it.
+    Private Shared Function Copier(ByVal ses As clsSession, ByVal dir As String, ByVal src As String, ByVal dst As String) As frmCopyBG
+        Dim bg As New frmCopyBG
+        Dim f As New clsFile With {.FilePathCopyFrom = dir & "\", .FileNameCopyFrom = src, .FilePathCopyTo = dir & "\", .FileNameCopyTo = dst}
+        Dim fields As New Dictionary(Of String, Object) From {{"m_colSaveFiles", New Collection From {f}}, {"m_lSaveFilesCount", 1}, {"fileSizes", New Integer(1) {}},
+            {"m_bUpdating", True}, {"m_oSes", ses}, {"m_sFolderCopyTo", dir & "\"}, {"m_byteBuffer", New Byte(512000) {}}}
+        For Each kv In fields
+            GetType(frmCopyBG).GetField(kv.Key, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(bg, kv.Value)
+        Next kv
+        Return bg
+    End Function
+
+    <Fact>
+    Public Sub ACopyPassOverAnUnreachableTrackGoesOnAndCopiesItOnceItIsBack()
+        Dim ses As clsSession = RecordSession()
+        Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "bgu_" & Guid.NewGuid().ToString("N"))).FullName
+        IO.File.WriteAllBytes(IO.Path.Combine(dir, "Student3.WAV"), New Byte(47) {})
+        Dim bg As frmCopyBG = Copier(ses, dir, "share\ch43S.pcm", "Student3.WAV")
+        Run(bg, "updateFiles") ' the unit's share is away
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "share"))
+        IO.File.WriteAllBytes(IO.Path.Combine(dir, "share", "ch43S.pcm"), Enumerable.Repeat(CByte(7), 1000).ToArray())
+        Run(bg, "updateFiles")
+        Assert.Equal(1048L, New IO.FileInfo(IO.Path.Combine(dir, "Student3.WAV")).Length)
+    End Sub
+
     <Fact>
     Public Sub SaveCopiesTheSessionsMasterTrackWhereTheTeacherSaysAndAddsWav()
         Dim ses As clsSession = RecordSession()
