@@ -504,7 +504,8 @@ NEXT_STUDENT:
                 infile = FreeFile()
                 FileOpen(infile, fileName, OpenMode.Binary, OpenAccess.Default, OpenShare.Default)
                 Dim size As Integer = LOF(infile)
-                FileGet(infile, size)
+                ReDim wavheader(size - 1)
+                FileGet(infile, wavheader)
                 FileClose(infile)
                 getWavHeader = True
             End If
