@@ -240,9 +240,9 @@ Friend Class frmConvertBG
         End If
     End Sub
     Private Sub ucBtnCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ucBtnCancel.Click
-        ' Cancel acts only when the destination type is WMV, and then just raises ConvertFinished.
+        ' Cancel acts only when the destination type is WMV: the conversion stops after the current file.
         If UI.lBackgroundCollectionDestFileType = clsFile.FILE_TYPE.WMV Then
-            RaiseEvent ConvertFinished()
+            m_bInterrupted = True
         End If
     End Sub
 
@@ -715,6 +715,7 @@ Friend Class frmConvertBG
                         ' state does not end the next wait at once.
                         UI.TestFileSavingState = 0
                         UI.TestFileSavePos = 0
+                        If m_bInterrupted Then Exit For
 
                     End If
                     lCounter = lCounter + 1
@@ -725,7 +726,7 @@ Friend Class frmConvertBG
 
         ' Deletion targets whatever m_sCollectedFilesfolder holds at this point. Both places that
         ' set the flag also set it to the track folder.
-        If bFinishedWithConversion Then
+        If bFinishedWithConversion And Not m_bInterrupted Then
             If UI.bEnableDeleteOriginalWavs Then
                 DeleteFilesWithWildChar(m_sCollectedFilesfolder & "\*.wav")
             End If

@@ -337,6 +337,30 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub CancelDuringAWmaConversionStopsAfterTheFileAtHandAndEndsOnce()
+        Dim ses As clsSession = RecordSession()
+        ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bgc_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
+        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student3.WAV"))
+        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student4.WAV"))
+        UI.iDefaultSaveFormat = clsFile.FILE_TYPE.WMV
+        Dim c As New frmConvertBG With {.CollectTheFilesFirst = True}
+        Dim ends As Integer = 0
+        AddHandler c.ConvertFinished, Sub() ends += 1
+        ' the teacher cancels while the first file converts
+        Dim pressed As Boolean
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub() If Not pressed AndAlso c.lblFile.Text <> "" Then pressed = True : Press(c.ucBtnCancel)
+            t.Start()
+            c.Show()
+            WaitFor(Function() ends > 0, 60000)
+        End Using
+        c.Close()
+        Assert.Equal(1, ends)
+        Assert.Equal({"Student3.WMA"}, IO.Directory.GetFiles(IO.Path.Combine(ses.sStudentTrackFolder, "WMA")).Select(Function(p) IO.Path.GetFileName(p)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub SaveCopiesTheSessionsMasterTrackWhereTheTeacherSaysAndAddsWav()
         Dim ses As clsSession = RecordSession()
         ses.bRecordMasterTrack = True
