@@ -627,7 +627,7 @@ Friend Class frmConvertBG
                         If file.FileCopyFrom.ToLower.EndsWith(".mp4") Or UI.lBackgroundCollectionDestFileType = clsFile.FILE_TYPE.MP4 Then
                             AudioConvert.CodecConvert.Convert(file.FileCopyFrom, sIBSavePath, False)
                         Else
-                            AudioConvert.Converter.Convert(file.FileCopyFrom, sIBSavePath, True, False, iMP3Bitrate)
+                            AudioConvert.Converter.Convert(file.FileCopyFrom, sIBSavePath, True, True, iMP3Bitrate)
                         End If
                         RenameFile(sTmpargument, m_sCollectedFilesfolder + "\" + file.FileNameMP3)
                     End If

@@ -337,6 +337,28 @@ Public Class OtherWindowsTests : Implements IDisposable
     End Sub
 
     <Fact>
+    Public Sub Mp3ConversionDeletesTheCollectedWavsOnlyOnceTheyAreConverted()
+        Dim ses As clsSession = RecordSession()
+        ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bgm_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
+        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student3.WAV"))
+        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student4.WAV"))
+        UI.iDefaultSaveFormat = clsFile.FILE_TYPE.MP3
+        UI.lMP3EncodeQuality = 6
+        UI.bEnableDeleteOriginalWavs = True ' as the settings give it by default
+        Dim c As New frmConvertBG With {.CollectTheFilesFirst = True}
+        Dim ended As Boolean
+        AddHandler c.ConvertFinished, Sub() ended = True
+        c.Show()
+        WaitFor(Function() ended, 60000)
+        Threading.Thread.Sleep(1000) ' the converters' own threads, if any
+        c.Close()
+        Dim left() As String = IO.Directory.GetFiles(ses.sStudentTrackFolder)
+        Assert.Equal({"Student3.MP3", "Student4.MP3"}, left.Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n).ToArray())
+        Assert.All(left, Sub(p) Assert.True(New IO.FileInfo(p).Length > 1000))
+    End Sub
+
+    <Fact>
     Public Sub CancelDuringAWmaConversionStopsAfterTheFileAtHandAndEndsOnce()
         Dim ses As clsSession = RecordSession()
         ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bgc_" & Guid.NewGuid().ToString("N"))
