@@ -5,9 +5,11 @@ Imports System.Windows.Forms
 Friend Module MonoDialogs
 
     ' True inside a window's Load: a Load's DoEvents lets a test's timer in before the window is
-    ' filled, so the timers that answer windows wait until it is over.
+    ' filled, so the timers that answer windows wait until it is over. A modal window that a Load
+    ' opens runs its own message loop (RunLoop), and its answer does not wait for that Load.
     Friend Function InALoad() As Boolean
-        Return New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad")
+        Dim names As List(Of String) = New Diagnostics.StackTrace().GetFrames().Select(Function(fr) fr.GetMethod().Name).ToList()
+        Return names.Take(If(names.Contains("RunLoop"), names.IndexOf("RunLoop"), names.Count)).Contains("OnLoad")
     End Function
 
     ' Lets the program's windows and timers run until done holds or ms have passed; whether it holds.
