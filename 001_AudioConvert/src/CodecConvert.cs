@@ -504,12 +504,10 @@ namespace AudioConvert
                             m_audioconvertmessage.Invoke(3, 90);
                         }
                     }
-                    catch
+                    finally
                     {
                         File.Delete(wavefirst);
-                        throw;
                     }
-                    File.Delete(wavefirst);
                 }
             }
 
