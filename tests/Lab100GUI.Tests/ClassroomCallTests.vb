@@ -111,7 +111,7 @@ Public Class ClassroomCallTests : Implements IDisposable
     ' Runs the action while the seat's context menu that it shows is answered with its item i, as
     ' Mono's menu tracker does for a click: the menu closes, then the item's Click. The menu's
     ' own loop runs no timers of the window, so a thread of the runner closes it.
-    Private Shared Sub AnsweringMenu(ByVal i As Integer, ByVal action As Action)
+    Friend Shared Sub AnsweringMenu(ByVal i As Integer, ByVal action As Action)
         Dim menu As ContextMenu = GetType(frmDigiLab).GetField("cmenuStudent", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Main)
         Dim shown As Boolean = False
         Dim th As New Threading.Thread(Sub()

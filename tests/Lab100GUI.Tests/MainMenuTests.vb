@@ -247,7 +247,6 @@ Public Class MainMenuTests
         End Try
     End Sub
 
-
     <Fact>
     Public Sub TheLowerHalfOfAMenuRowHighlightsThatRow()
         nMaxMSU = 1

@@ -268,7 +268,6 @@ Public Class MethodTests : Implements IDisposable
         End Try
     End Sub
 
-
     <Fact>
     Public Sub TheSeatsMenuTakesAStudentOutOfAPair()
         Method("11007")
@@ -277,7 +276,7 @@ Public Class MethodTests : Implements IDisposable
         Dim menu As ContextMenu = GetType(frmDigiLab).GetField("cmenuStudent", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Main)
         ' the seat's right button, then the menu's third item: Remove from group
         Dim rightClick As Action = Sub() Run(Main, "picStudent_MouseDown", Main.picStudent(0), New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0))
-        GetType(ClassroomCallTests).GetMethod("AnsweringMenu", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {2, rightClick})
+        ClassroomCallTests.AnsweringMenu(2, rightClick)
         Assert.True(menu.MenuItems(2).Enabled)
         Assert.Equal({99, 99}, {a.lPairID, b.lPairID})
     End Sub

@@ -113,6 +113,16 @@ Public Class OtherWindowsTests : Implements IDisposable
         Return ses
     End Function
 
+    ' A recording session whose track folder, a new one, holds Student3.WAV and Student4.WAV.
+    Private Function SessionWithTracks() As clsSession
+        Dim ses As clsSession = RecordSession()
+        ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bg_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
+        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student3.WAV"))
+        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student4.WAV"))
+        Return ses
+    End Function
+
     <Fact>
     Public Sub CollectIntoAFolderHoldingTheTracksAsksBeforeOverwritingThem()
         RecordSession()
@@ -212,11 +222,7 @@ Public Class OtherWindowsTests : Implements IDisposable
 
     <Fact>
     Public Sub BackgroundConversionTurnsTheCollectedWavsIntoWmaAndShowsTheFolder()
-        Dim ses As clsSession = RecordSession()
-        ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bg_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
-        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student3.WAV"))
-        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student4.WAV"))
+        Dim ses As clsSession = SessionWithTracks()
         MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Nobody.WAV"))
         ' the WMA folder of an earlier conversion into the same folder
         Dim wma As String = IO.Directory.CreateDirectory(IO.Path.Combine(ses.sStudentTrackFolder, "WMA")).FullName
@@ -338,11 +344,7 @@ Public Class OtherWindowsTests : Implements IDisposable
 
     <Fact>
     Public Sub Mp3ConversionDeletesTheCollectedWavsOnlyOnceTheyAreConverted()
-        Dim ses As clsSession = RecordSession()
-        ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bgm_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
-        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student3.WAV"))
-        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student4.WAV"))
+        Dim ses As clsSession = SessionWithTracks()
         UI.iDefaultSaveFormat = clsFile.FILE_TYPE.MP3
         UI.lMP3EncodeQuality = 6
         UI.bEnableDeleteOriginalWavs = True ' as the settings give it by default
@@ -360,11 +362,7 @@ Public Class OtherWindowsTests : Implements IDisposable
 
     <Fact>
     Public Sub CancelDuringAWmaConversionStopsAfterTheFileAtHandAndEndsOnce()
-        Dim ses As clsSession = RecordSession()
-        ses.sStudentTrackFolder = IO.Path.Combine(Folder, "bgc_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(ses.sStudentTrackFolder)
-        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student3.WAV"))
-        MakeWav(IO.Path.Combine(ses.sStudentTrackFolder, "Student4.WAV"))
+        Dim ses As clsSession = SessionWithTracks()
         UI.iDefaultSaveFormat = clsFile.FILE_TYPE.WMV
         Dim c As New frmConvertBG With {.CollectTheFilesFirst = True}
         Dim ends As Integer = 0
